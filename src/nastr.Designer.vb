@@ -1,0 +1,56 @@
+Partial Class Настр
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ScreenShot_кн As System.Windows.Forms.Button
+    Friend WithEvents Tabl_СМС As System.Windows.Forms.DataGridView
+    Friend WithEvents FotoOt4et_Tmr As System.Windows.Forms.Timer
+    Friend WithEvents Tabb As System.Windows.Forms.TabControl
+    Friend WithEvents ОбщНастр As System.Windows.Forms.TabPage
+    Friend WithEvents Фотоотчёт As System.Windows.Forms.TabPage
+    Friend WithEvents KolvoSnyatuh_Lbl As System.Windows.Forms.Label
+    Friend WithEvents KadrovOt4eta_CB As System.Windows.Forms.ComboBox
+    Friend WithEvents KadrovOt4eta_Lbl As System.Windows.Forms.Label
+    Friend WithEvents СМС As System.Windows.Forms.TabPage
+    Friend WithEvents FotoOt4et_V As System.Windows.Forms.CheckBox
+    Friend WithEvents ДелатьДежСнимки_V As System.Windows.Forms.CheckBox
+    Friend WithEvents FotoZatvorSnd_V As System.Windows.Forms.CheckBox
+    Friend WithEvents ZonaWholeScreen_T4k As System.Windows.Forms.RadioButton
+    Friend WithEvents ZonaWorking_T4k As System.Windows.Forms.RadioButton
+    Friend WithEvents ZonaProsmotra_T4k As System.Windows.Forms.RadioButton
+    Friend WithEvents Каналы As System.Windows.Forms.TabPage
+    Friend WithEvents Opisanie_кн As System.Windows.Forms.Button
+    Friend WithEvents OpenNastrKanalov_кн As System.Windows.Forms.Button
+    Friend WithEvents СтопКадр_Нсп As System.Windows.Forms.ComboBox
+    Friend WithEvents Свернуть_кн As System.Windows.Forms.Button
+    Friend WithEvents ОбновитьНастрОбщ_кн As System.Windows.Forms.Button
+    Friend WithEvents СохранитьНастрОбщ_кн As System.Windows.Forms.Button
+    Friend WithEvents ShowФЗonСтарт_V As System.Windows.Forms.CheckBox
+    Friend WithEvents ProgCorner_T4k As System.Windows.Forms.RadioButton
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents ScreenCorner_T4k As System.Windows.Forms.RadioButton
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents СтопКадр_Л As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Inst_CB As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents FnТмрИнтервал_нсп As System.Windows.Forms.ComboBox
+    Friend WithEvents ПикатьПриПредвПоЗамиранию_V As System.Windows.Forms.CheckBox
+    Friend WithEvents Koeff_Nadpis As System.Windows.Forms.Label
+    Friend WithEvents РазДоСработкиНОЧЬЮ_нисп As System.Windows.Forms.ComboBox
+    Friend WithEvents РазДоСработкиДНЁМ_нисп As System.Windows.Forms.ComboBox
+    Friend WithEvents Коэф_НСп As System.Windows.Forms.ComboBox
+    Friend WithEvents СвернутьФО_кн As System.Windows.Forms.Button
+    Friend WithEvents ОбновитьНастрФО_кн As System.Windows.Forms.Button
+    Friend WithEvents СохранитьНастрФО_кн As System.Windows.Forms.Button
+    Friend WithEvents СвернутьСМС_кн As System.Windows.Forms.Button
+    Friend WithEvents СвернутьK_кн As System.Windows.Forms.Button
+    Friend WithEvents ОбновитьНастрК_кн As System.Windows.Forms.Button
+    Friend WithEvents СохранитьНастрК_кн As System.Windows.Forms.Button
+    Friend WithEvents ОбластьСъёмки_Л As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Руб_Л As System.Windows.Forms.Label
+    Friend WithEvents DelPictByList_кн As System.Windows.Forms.Button
+End Class
