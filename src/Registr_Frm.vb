@@ -341,7 +341,7 @@ Public Class Registr_Frm
     ''' Digits are stripped first, so only the letters in the two tables produce digits. Cyrillic
     ''' and Latin look-alike letters are distinct keys here.
     ''' </summary>
-    Private Function FromTill(ByVal Datta) As Object
+    Friend Function FromTill(ByVal Datta) As Object
 
         For I As Int16 = 0 To 9
             Datta = Replace(CStr(Datta), CStr(I), "")

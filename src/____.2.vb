@@ -19,7 +19,6 @@ Partial Public Class Фест
     Private Const WIN_CLASS As String = "TMain"
     Private Const APP_NAME As String = "BeholdTV"
     'Хэндл окна Beholda'
-    Private Const WM_BHCMD As Integer = 1224
 
     ''' <summary> Состояние звука Beholda Вкл/Выкл</summary>
     Public SoundMuteBehold As Boolean

@@ -3,7 +3,6 @@ Imports ObviLin.libZPlay
 Partial Public Class Фест
     Inherits System.Windows.Forms.Form
 
-    Private Const WM_BHCMD As Integer = &H4C8
     Public Fnn As String
 
     Dim ChnnlName1sr As String

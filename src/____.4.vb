@@ -1,11 +1,6 @@
 Partial Public Class Фест
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' WM_USER (&amp;H400) plus 200, i.e. 1224. Every command to the tuner window goes through this
-    ''' one message, with the command code in wParam.
-    ''' </summary>
-    Private Const WM_BHCMD As Integer = &H400 + 200
 
 
 #Region "   ОПРЕДЕЛЕНИЕ ПЕРЕМЕННОЙ для каждой формы СВОЮ"

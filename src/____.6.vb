@@ -2,8 +2,6 @@ Partial Public Class Фест
     Inherits System.Windows.Forms.Form
 
 
-    Private Const WM_BHCMD As Integer = &H4C8
-    Declare Auto Function SendMessageA Lib "user32.dll" (ByVal hBhWnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As UInt32) As Integer
 
 
     Private ChnlNB As Integer

@@ -10,9 +10,6 @@ Partial Public Class Настр
     Inherits System.Windows.Forms.Form
 
     Public SMSport = New SerialPort
-    <DllImport("user32.dll", CharSet:=CharSet.Auto)>
-    Public Shared Function FindWindow(<MarshalAs(UnmanagedType.LPTStr)> ByVal lpClassName As String, <MarshalAs(UnmanagedType.LPTStr)> ByVal lpWindowName As String) As IntPtr
-    End Function 'FindWindow
     Const WIN_CLASS As String = "TMain"
     Const APP_NAME As String = "BeholdTV"
     ''' <summary>
@@ -29,7 +26,6 @@ Partial Public Class Настр
     Public СМСвручную As Boolean = False
     Public WithEvents MyWBrowser As New WebBrowser
     Public EMвручную As Boolean = False
-    Private Property MyEvents As New Button
     Dim ВыделСтанция As String = ""
 
     Public Sub New()

@@ -1,0 +1,17 @@
+''' <summary>
+''' Messages to the user that must outlive the program: shown in a console window, so the caller
+''' may End right after.
+''' </summary>
+Module Communis
+
+    ''' <summary>
+    ''' Text holds "&amp;&amp; echo" separated lines, as _____.12.vb passes them to cmd.exe. Never throws.
+    ''' </summary>
+    Public Sub TeaChana(ByVal Текст As String)
+        Try
+            Shell("cmd.exe /k echo " & Текст, AppWinStyle.NormalFocus)
+        Catch
+        End Try
+    End Sub
+
+End Module
