@@ -17,9 +17,11 @@ Partial Public Class Фест
     ''' <summary>
     ''' Control of a channel is off from its Откл time ("HH:mm") to its Вкл time, as the frames'
     ''' schedules switch it; such a row gets an OrangeRed Вкл cell, which Fn_тмр_Tick skips. Rows
-    ''' without both times, or with equal times, are always on.
+    ''' without both times, or with equal times, are always on. The clock label sets its text while
+    ''' the form is still being made, before there is a channel list to mark.
     ''' </summary>
     Public Sub ПровВремениВклОтклКонтроляРст(ByVal sender As Object)
+        If Not Created Then Exit Sub
         Dim Сейчас As String = Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00")
         For J As Integer = 0 To Настр.СписокКаналов.Rows.Count - 1
             Dim Вкл As String = "" & Настр.СписокКаналов("Вкл", J).Value
