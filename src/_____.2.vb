@@ -127,7 +127,7 @@ Partial Public Class Настр
         PrintLine(НомерФайла, "Поток=" + Potok_CB.Text)
         PrintLine(НомерФайла, "Порт=" + Port_CB.Text)
         PrintLine(НомерФайла, "")
-        PrintLine(НомерФайла, "Транслитерировать_USB=" + Transliter_USB_V.Checked.ToString)
+        PrintLine(НомерФайла, "Транслитерировать USB=" + Transliter_USB_V.Checked.ToString)
         PrintLine(НомерФайла, "Показывать подсказки=" + Podskazki_V.Checked.ToString)
         PrintLine(НомерФайла, "")
         PrintLine(НомерФайла, "Шлюз•=" + Шлюз_тчк.Checked.ToString)
