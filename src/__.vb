@@ -357,10 +357,10 @@ Module ТС
                                 myProcess.StartInfo.Arguments = """" & Replace(full_http, """", "%22") & """"
                                 myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                                 myProcess.Start()
-                                ' The pause is given in seconds, e.g. "5" gives 5000 ms. "0" skips
-                                ' it and the browser is killed at once.
+                                ' The pause is given in seconds, e.g. "5" gives 5000 ms and "0.2"
+                                ' 200 ms. "0" skips it and the browser is killed at once.
                                 If Настр.CMCpause_CB.Text <> "0" Then
-                                    Dim Пауза As Short = Short.Parse(Настр.CMCpause_CB.Text) * 1000
+                                    Dim Пауза As Short = Double.Parse(Replace(Настр.CMCpause_CB.Text, ".", ",")) * 1000
                                     Thread.Sleep(Пауза)
                                 End If
                                 ' The process name is the browser path with ".exe" removed, e.g.
@@ -400,6 +400,8 @@ Module ТС
             Настр.MyWBrowser.Dispose()
             J += 1
         End While
+        ' Repaints the rows' result colours, which Mono's grid does not do by itself.
+        Настр.Tabl_СМС.Refresh()
         Настр.MyWBrowser.Dispose()
     End Sub
 

@@ -181,6 +181,8 @@ Partial Public Class Настр
                 End If
             End Try
         Next
+        ' Repaints the rows' result colours, which Mono's grid does not do by itself.
+        Tabl_EM.Refresh()
     End Sub
     Private Sub ClearTableСМС_кн_клк(sender As Object, e As EventArgs) Handles ClearTableСМС_кн.Click
 

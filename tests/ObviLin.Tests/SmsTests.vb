@@ -1,0 +1,175 @@
+Imports ObviLin.My.MyProject
+
+''' <summary>The three SMS routes of the settings form: the service gateway, the modem, http.</summary>
+<Collection("UI")>
+Public Class SmsTests
+
+    Private Shared ReadOnly Исходящие As String = Path.Combine(Ui.Папка, "MainSms.outbox.txt")
+
+    ''' <summary>The service's account with the given balance and an empty outbox.</summary>
+    Private Shared Sub Счёт(ByVal баланс As String)
+        File.WriteAllLines(Path.Combine(Ui.Папка, "MainSms.account.ini"), {"project=demo", "key=demo-key", "balance=" & баланс})
+        File.Delete(Исходящие)
+    End Sub
+
+    Private Shared Function Ящик() As String
+        Return If(File.Exists(Исходящие), File.ReadAllText(Исходящие), "")
+    End Function
+
+    ''' <summary>Chooses a route, fills the phone table and the text, and sends as the button does.</summary>
+    Private Shared Function Отправить(ByVal путь As RadioButton, ByVal текст As String, ParamArray ByVal строки()() As Object) As Снимок
+        Dim н = Forms.Настр
+        Dim с As New Снимок(н.Шлюз_тчк, н.http_Шлюз_тчк, н.Модем_тчк, н.ТекстСМС_ТБ, н.Проект_ТБ, н.КлючПроекта_ТБ)
+        путь.Checked = True
+        н.Tabl_СМС.Rows.Clear()
+        For Each с1 In строки
+            н.Tabl_СМС.Rows.Add(с1)
+        Next
+        н.ТекстСМС_ТБ.Text = текст
+        Клик(н.ОтправитьСМС_Кн)
+        Return с
+    End Function
+
+    <Fact>
+    Public Sub GatewaySendsTheTickedRowsAndChargesTheAccount()
+        Счёт("100")
+        Dim с As Снимок = Nothing
+        Ui.Run(Sub()
+                   Dim н = Forms.Настр
+                   н.Проект_ТБ.Text = "demo" : н.КлючПроекта_ТБ.Text = "demo-key"
+                   с = Отправить(н.Шлюз_тчк, "Канал 3 замёрз", {"+7 912 345-67-89", "Иванов", True}, {"8 912 000-00-00", "Петров", False}, {"8-912-1x", "Сидоров", True})
+                   Assert.Equal(Color.Green, н.Tabl_СМС.Item("Nтелефона", 0).Style.BackColor)
+                   Assert.Equal("98,5", н.Баланс_Л.Text)
+               End Sub)
+        с.Вернуть()
+        Assert.Equal({"79123456789" & vbTab & "Канал 3 замёрз"}, File.ReadAllLines(Исходящие).Select(Function(л) л.Substring(20)))
+        Assert.Contains("Канал 3 замёрз•Иванов СМС отправлено вручную через СМС-шлюз", ТекстОтчёта())
+        Assert.Contains("Канал 3 замёрз•Сидоров СМС НЕ отправлено, т.к. номер телефона не является числом.", ТекстОтчёта())
+    End Sub
+
+    <Fact>
+    Public Sub GatewayRefusalsShowAsTheCodeWritesThem()
+        Счёт("1")
+        Dim с As Снимок = Nothing
+        Ui.Run(Sub()
+                   Dim н = Forms.Настр
+                   н.Проект_ТБ.Text = "demo" : н.КлючПроекта_ТБ.Text = "demo-key"
+                   ' Too little money for the first, a number the service does not take for the second.
+                   с = Отправить(н.Шлюз_тчк, "Отказ", {"+7 912 345-67-89", "Иванов", True}, {"123-45", "Кривой", True})
+                   Assert.Equal(Color.OrangeRed, н.Tabl_СМС.Item("Nтелефона", 0).Style.BackColor)
+                   Assert.Equal(Color.OrangeRed, н.Tabl_СМС.Item("Nтелефона", 1).Style.BackColor)
+                   н.КлючПроекта_ТБ.Text = "чужой"
+                   Клик(н.ОтправитьСМС_Кн)
+                   Assert.Equal("Неверный проект или ключ", н.Табло_СМС_eeee.Text)
+                   н.ТекстСМС_ТБ.Text = ""
+                   Клик(н.ОтправитьСМС_Кн)
+                   Assert.Equal("Сообщение пустое", н.Табло_СМС_eeee.Text)
+               End Sub)
+        с.Вернуть()
+        Assert.Equal("", Ящик())
+        Assert.Contains("Отказ•Кривой СМС через СМС-шлюз отправить НЕ УДАЛОСЬ", ТекстОтчёта())
+    End Sub
+
+    <Fact>
+    Public Sub TableQueriesAndTheLowBalanceAlert()
+        Счёт("19")
+        Dim ини = Path.Combine(Ui.Папка, "Настройки", "НастрСМС.ini"), было = File.ReadAllBytes(ини)
+        File.WriteAllLines(ини, {"Проект=demo", "Ключ проекта=demo-key", "", "+7 912 345-67-89•Иванов•True", "12345•Короткий•True"})
+        Dim с As Снимок = Nothing
+        Try
+            Ui.Run(Sub()
+                       Dim н = Forms.Настр
+                       с = New Снимок(н.Шлюз_тчк, н.http_Шлюз_тчк, н.Модем_тчк, н.ТекстСМС_ТБ, н.Проект_ТБ, н.КлючПроекта_ТБ, н.СМСбаланс_V)
+                       н.Шлюз_тчк.Checked = True : н.СМСбаланс_V.Checked = True
+                       н.ТекстСМС_ТБ.Text = "Пополните баланс"
+                       ObviLin.ТС.ОбновитьСМС()
+                       Assert.Equal(1.5, н.Tabl_СМС.Item("Стоимость", 0).Value)
+                       Assert.Equal("Мобильный оператор 7912", н.Tabl_СМС.Item("ОператорСС", 0).Value)
+                       Assert.Equal("??", н.Tabl_СМС.Item("Стоимость", 1).Value)
+                       Assert.Equal("НЕ ОПРЕДЕЛЁН", н.Tabl_СМС.Item("Регион", 1).Value)
+                   End Sub)
+        Finally
+            File.WriteAllBytes(ини, было)
+            с?.Вернуть()
+        End Try
+        Assert.Contains("79123456789" & vbTab & "Пополните баланс", Ящик())
+    End Sub
+
+    <Fact>
+    Public Sub ModemSendsThroughTheStandInOnASerialPort()
+        Dim порт = Path.Combine(Ui.Папка, "ttyUSB-test"), ящик = Path.Combine(Ui.Папка, "GsmModem.outbox.txt")
+        File.Delete(ящик)
+        Dim с As Снимок = Nothing
+        Using модем As New Программа(Path.Combine(ПапкаПрограммы, "gsmmodem"), порт & " " & ящик)
+            For i = 1 To 100
+                If модем.Вывод.Contains("GSM modem on") Then Exit For
+                Threading.Thread.Sleep(50)
+            Next
+            Ui.Run(Sub()
+                       Dim н = Forms.Настр
+                       Dim с2 As New Снимок(н.Port_CB, н.Potok_CB, н.ПаузаМеждуСМС_нисп, н.Transliter_USB_V)
+                       н.Port_CB.Text = порт : н.Potok_CB.Text = "9600" : н.ПаузаМеждуСМС_нисп.Text = "0.2" : н.Transliter_USB_V.Checked = True
+                       с = Отправить(н.Модем_тчк, "Канал 3 замёрз", {"+7 912 345-67-89", "Иванов", True})
+                       Assert.Equal(Color.Green, н.Tabl_СМС.Item("Nтелефона", 0).Style.BackColor)
+                       Клик(н.ClosePort_кн)
+                       с2.Вернуть()
+                   End Sub)
+        End Using
+        Assert.EndsWith(vbTab & "89123456789" & vbTab & "Kanal 3 zamerz", File.ReadAllText(ящик).TrimEnd())
+        Assert.Contains("Kanal 3 zamerz•Иванов СМС отправлено вручную через модем", ТекстОтчёта())
+        ' With the modem gone the port cannot be opened.
+        Ui.Run(Sub()
+                   Dim н = Forms.Настр
+                   н.Port_CB.Text = порт
+                   Клик(н.ОтправитьСМС_Кн)
+                   Assert.StartsWith("Порт  " & порт & "  НЕ подключен!", н.Табло_СМС_eeee.Text)
+               End Sub)
+        с.Вернуть()
+    End Sub
+
+    <Fact>
+    Public Sub HttpGatewayGetsTheUrlThroughTheBuiltInBrowser()
+        Dim порт = СвободныйПорт()
+        Dim с As Снимок = Nothing
+        Using сервер As New ВебСервер(порт) With {.Ответ = Function(з) If(з.RawUrl.EndsWith("key=k123"), "Сообщение принято", "error: неверный ключ")}
+            Ui.Run(Sub()
+                       Dim н = Forms.Настр
+                       Dim с2 As New Снимок(н.http_сервер_ТБ, н.ПВ_ТБ, н.ВстроенныйБраузер_V, н.ВнешнийБраузер_V, н.Transliter_HTTP_V)
+                       н.http_сервер_ТБ.Text = "http://127.0.0.1:" & порт & "/send/mts.php" : н.ПВ_ТБ.Text = "k123"
+                       н.ВстроенныйБраузер_V.Checked = True : н.Transliter_HTTP_V.Checked = False
+                       с = Отправить(н.http_Шлюз_тчк, "Канал 3 замёрз", {"+7 912 345-67-89", "Иванов", True})
+                       Assert.Equal("СМС  Иванов  отправлено УСПЕШНО", н.Табло_СМС_http.Text)
+                       н.ПВ_ТБ.Text = "чужой"
+                       Клик(н.ОтправитьСМС_Кн)
+                       Assert.StartsWith("СМС  Иванов  НЕ отправлено", н.Табло_СМС_http.Text)
+                       с2.Вернуть()
+                   End Sub)
+            Assert.Equal("/send/mts.php?text=Канал_3_замёрз&phone=89123456789&key=k123", сервер.Запросы(0))
+        End Using
+        Assert.Contains("Канал 3 замёрз•Иванов СМС отправлено вручную через http-шлюз", ТекстОтчёта())
+        Assert.Contains("Канал 3 замёрз•Иванов СМС вручную через http-шлюз отправить НЕ УДАЛОСЬ", ТекстОтчёта())
+        с.Вернуть()
+    End Sub
+
+    <Fact>
+    Public Sub HttpGatewayRunsTheExternalBrowserAndEndsIt()
+        Dim порт = СвободныйПорт(), дом = Environment.GetEnvironmentVariable("HOME")
+        Dim с As Снимок = Nothing
+        Environment.SetEnvironmentVariable("HOME", Ui.Папка)
+        Using сервер As New ВебСервер(порт) With {.Ответ = Function(з) "OK"}
+            Ui.Run(Sub()
+                       Dim н = Forms.Настр
+                       Dim с2 As New Снимок(н.http_сервер_ТБ, н.ПВ_ТБ, н.ВстроенныйБраузер_V, н.ВнешнийБраузер_V, н.Transliter_HTTP_V, н.Браузер_ТБ, н.CMCpause_CB)
+                       н.http_сервер_ТБ.Text = "http://127.0.0.1:" & порт & "/send/mts.php" : н.ПВ_ТБ.Text = "k123"
+                       н.ВнешнийБраузер_V.Checked = True : н.Transliter_HTTP_V.Checked = True
+                       н.Браузер_ТБ.Text = "dillo" : н.CMCpause_CB.Text = "3"
+                       с = Отправить(н.http_Шлюз_тчк, "Канал 3 замёрз", {"+7 912 345-67-89", "Иванов", True})
+                       с2.Вернуть()
+                   End Sub)
+            Environment.SetEnvironmentVariable("HOME", дом)
+            Assert.Equal("/send/mts.php?text=Kanal_3_zamerz&phone=89123456789&key=k123", сервер.Запросы(0))
+        End Using
+        Assert.Empty(Process.GetProcessesByName("dillo"))
+        с.Вернуть()
+    End Sub
+End Class
