@@ -120,6 +120,35 @@ Public Module SmsStands
         End Sub
     End Class
 
+    ''' <summary>Waits until the server has printed the given number of letters.</summary>
+    Public Function Письма(ByVal сервер As Программа, ByVal сколько As Integer) As String()
+        Dim конец = DateTime.Now.AddSeconds(10), п As String()
+        Do
+            п = сервер.Вывод.Split({"---------- MESSAGE FOLLOWS ----------"}, StringSplitOptions.None).Skip(1).ToArray()
+            If п.Length >= сколько AndAlso п.Last().Contains("END MESSAGE") OrElse DateTime.Now > конец Then Return п
+            Threading.Thread.Sleep(100)
+        Loop
+    End Function
+
+    ''' <summary>The text of a letter's base64 parts.</summary>
+    Public Function Раскодировать(ByVal письмо As String) As String
+        Dim итог As New StringBuilder, кусок As New StringBuilder
+        For Each л In (письмо & vbLf).Split(ChrW(10)).Select(Function(x) x.TrimEnd(ChrW(13)))
+            If л.Length >= 4 AndAlso RegularExpressions.Regex.IsMatch(л, "^[A-Za-z0-9+/]+=*$") Then
+                кусок.Append(л)
+            ElseIf кусок.Length > 0 Then
+                итог.Append(Encoding.UTF8.GetString(Convert.FromBase64String(кусок.ToString())))
+                кусок.Clear()
+            End If
+        Next
+        Return итог.ToString()
+    End Function
+
+    ''' <summary>A control of a form by its name, for the forms that keep theirs private.</summary>
+    Public Function Элемент(Of T As Control)(ByVal форма As Form, ByVal имя As String) As T
+        Return CType(форма.Controls.Find(имя, True)(0), T)
+    End Function
+
     ''' <summary>A click as the button raises it, also while its form is hidden.</summary>
     Public Sub Клик(ByVal кнопка As Button)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(кнопка, {EventArgs.Empty})
