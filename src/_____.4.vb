@@ -325,13 +325,14 @@ Partial Public Class Настр
                 cTestLog = ""
                 Connectt(port)
                 ' A marker file named after the port number marks a port that must not be polled;
-                ' COM7 maps to the file "7". Such a port is closed and left out of the list.
-                If IO.File.Exists(Application.StartupPath & "\НеопрашиваемыеПорты\" & Trim(Replace(port, "COM", ""))) = True Then
+                ' COM7 maps to the file "7", /dev/ttyUSB0 to "ttyUSB0". Such a port is closed and
+                ' left out of the list.
+                If IO.File.Exists(Application.StartupPath & "\НеопрашиваемыеПорты\" & Trim(Replace(IO.Path.GetFileName(port), "COM", ""))) = True Then
                     SMSport.Close()
                     GoTo 10
                 End If
                 Application.DoEvents()
-                RC = Application.StartupPath & "\НеопрашиваемыеПорты\" & Trim(Replace(port, "COM", ""))
+                RC = Application.StartupPath & "\НеопрашиваемыеПорты\" & Trim(Replace(IO.Path.GetFileName(port), "COM", ""))
                 ' The marker file is created before the modem is queried and deleted only
                 ' afterwards. If the query throws, the file stays, so the next scan skips that
                 ' port and ShowGLports shows it.
