@@ -7,7 +7,7 @@ Public Class MailTests
     ''' <summary>The e-mail tab pointed at a local server; the returned snapshot puts it back.</summary>
     Private Shared Function Почта(ByVal порт As Integer, ParamArray ByVal строки()() As Object) As Снимок
         Dim н = Forms.Настр
-        Dim с As New Снимок(н.ИмяСервера, н.Порт, н.ИмяУчЗаписи, н.ОтКого, н.Пароль, н.SSL_V, н.Об_email_в_отчёт_V, н.ТемаEM_ТБ, н.ТекстEM_ТБ)
+        Dim с As New Снимок(н.ИмяСервера, н.Порт, н.ИмяУчЗаписи, н.ОтКого, н.Пароль, н.SSL_V, н.Об_email_в_отчёт_V, н.ТемаEM_ТБ, н.ТекстEM_ТБ, н.Tabl_EM)
         н.ИмяСервера.Text = "127.0.0.1" : н.Порт.Text = порт.ToString : н.ИмяУчЗаписи.Text = "dezhurny"
         н.ОтКого.Text = "obvilin@example.ru" : н.Пароль.Text = "p" : н.SSL_V.Checked = False : н.Об_email_в_отчёт_V.Checked = True
         н.Tabl_EM.Rows.Clear()
@@ -79,7 +79,7 @@ Public Class MailTests
             Ui.Run(Sub()
                        Dim н = Forms.Настр, ф = Forms.Фест
                        с = Почта(порт, {"Иванов", "ivanov@example.ru", True})
-                       с2 = New Снимок(н.Шлюз_тчк, н.http_Шлюз_тчк, н.Модем_тчк, н.Проект_ТБ, н.КлючПроекта_ТБ, н.СМС_С_Нисп, н.СМС_По_Нисп, н.EM_С_Нисп, н.EM_По_Нисп)
+                       с2 = New Снимок(н.Шлюз_тчк, н.http_Шлюз_тчк, н.Модем_тчк, н.Проект_ТБ, н.КлючПроекта_ТБ, н.СМС_С_Нисп, н.СМС_По_Нисп, н.EM_С_Нисп, н.EM_По_Нисп, н.Tabl_СМС)
                        н.Шлюз_тчк.Checked = True : н.Проект_ТБ.Text = "demo" : н.КлючПроекта_ТБ.Text = "demo-key"
                        н.Tabl_СМС.Rows.Clear()
                        н.Tabl_СМС.Rows.Add("+7 912 345-67-89", "Иванов", True)

@@ -95,7 +95,7 @@ Public Module SmsStands
         End Sub
     End Class
 
-    ''' <summary>Remembers the text or tick of the given controls; Вернуть puts them back.</summary>
+    ''' <summary>Remembers the text or tick of the given controls; Вернуть puts them back and empties the given tables.</summary>
     Public Class Снимок
         Private ReadOnly Возвраты As New List(Of Action)
 
@@ -105,6 +105,8 @@ Public Module SmsStands
                 If TypeOf к Is CheckBox Then
                     Dim v = CType(к, CheckBox).Checked
                     Возвраты.Add(Sub() CType(к, CheckBox).Checked = v)
+                ElseIf TypeOf к Is DataGridView Then
+                    Возвраты.Add(Sub() CType(к, DataGridView).Rows.Clear())
                 ElseIf TypeOf к Is RadioButton Then
                     Dim v = CType(к, RadioButton).Checked
                     If v Then Возвраты.Add(Sub() CType(к, RadioButton).Checked = True)

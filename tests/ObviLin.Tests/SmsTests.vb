@@ -19,7 +19,7 @@ Public Class SmsTests
     ''' <summary>Chooses a route, fills the phone table and the text, and sends as the button does.</summary>
     Private Shared Function Отправить(ByVal путь As RadioButton, ByVal текст As String, ParamArray ByVal строки()() As Object) As Снимок
         Dim н = Forms.Настр
-        Dim с As New Снимок(н.Шлюз_тчк, н.http_Шлюз_тчк, н.Модем_тчк, н.ТекстСМС_ТБ, н.Проект_ТБ, н.КлючПроекта_ТБ)
+        Dim с As New Снимок(н.Шлюз_тчк, н.http_Шлюз_тчк, н.Модем_тчк, н.ТекстСМС_ТБ, н.Проект_ТБ, н.КлючПроекта_ТБ, н.Tabl_СМС)
         путь.Checked = True
         н.Tabl_СМС.Rows.Clear()
         For Each с1 In строки
@@ -79,7 +79,7 @@ Public Class SmsTests
         Try
             Ui.Run(Sub()
                        Dim н = Forms.Настр
-                       с = New Снимок(н.Шлюз_тчк, н.http_Шлюз_тчк, н.Модем_тчк, н.ТекстСМС_ТБ, н.Проект_ТБ, н.КлючПроекта_ТБ, н.СМСбаланс_V)
+                       с = New Снимок(н.Шлюз_тчк, н.http_Шлюз_тчк, н.Модем_тчк, н.ТекстСМС_ТБ, н.Проект_ТБ, н.КлючПроекта_ТБ, н.СМСбаланс_V, н.Tabl_СМС)
                        н.Шлюз_тчк.Checked = True : н.СМСбаланс_V.Checked = True
                        н.ТекстСМС_ТБ.Text = "Пополните баланс"
                        ObviLin.ТС.ОбновитьСМС()
