@@ -42,7 +42,6 @@ Namespace Global.System.Management
             If части.Length <> 2 OrElse Not части(0).Equals("Win32_LogicalDisk", StringComparison.OrdinalIgnoreCase) Then Throw New ArgumentException("Not found: " & Путь)
             Dim буфер(111) As Byte
             If statvfs("/", буфер) <> 0 Then Throw New IO.IOException("statvfs /")
-            Me("DeviceID") = части(1).Split("="c)(1).Trim(""""c)
             Me("VolumeSerialNumber") = BitConverter.ToUInt32(буфер, 64).ToString("X8")
         End Sub
 
@@ -92,7 +91,6 @@ Namespace Global.System.Management
                     If IO.Directory.Exists("/sys/class/dmi/id") Then
                         Dim о As New ManagementObject
                         о("SerialNumber") = If(Прочесть("/sys/class/dmi/id/board_serial"), "")
-                        о("Product") = Прочесть("/sys/class/dmi/id/board_name")
                         список.Add(о)
                     End If
             End Select
@@ -124,7 +122,6 @@ Namespace Global.System.Management
                     ((модель >> 4) << 16) Or ((семья - Math.Min(семья, 15UI)) << 20)
                 Dim о As New ManagementObject
                 о("ProcessorId") = edx.ToString("X8") & eax.ToString("X8")
-                о("Name") = п("model name")
                 список.Add(о)
             Next
             Return список
