@@ -100,7 +100,7 @@ Public Class MailTests
     Public Sub RegistrationRequestListsThisMachineAndGoesBySmtp()
         Dim порт = СвободныйПорт()
         ' The disks are the block devices of /sys that a device backs; the form adds the processor.
-        Dim диски = Directory.GetDirectories("/sys/block").Count(Function(д) Directory.Exists(Path.Combine(д, "device")) AndAlso Not New DirectoryInfo(д).FullName.Contains("virtual"))
+        Dim диски = Directory.GetDirectories("/sys/block").Count(Function(д) Directory.Exists(Path.Combine(д, "device")))
         Dim с As Снимок = Nothing
         Using сервер = ПочтовыйСервер(порт)
             Ui.Run(Sub()
