@@ -256,7 +256,7 @@ Partial Public Class Фест
             g = Graphics.FromImage(bmp)
             g.CopyFromScreen(Область.X, Область.Y, 0, 0, Область.Size, CopyPixelOperation.SourceCopy)
             ' ':' is not allowed in Windows file names, so the time's colons become '-'.
-            bmp.Save(s & "\" & Replace(ВремяОтчёта, ":", "-") & "    " & ТемаОтчёта & ".png")
+            bmp.Save(Replace(s & "\" & Replace(ВремяОтчёта, ":", "-") & "    " & ТемаОтчёта & ".png", "\", IO.Path.DirectorySeparatorChar))
             ' The path added for email must match the saved file name exactly.
             If Прикреплять Then СкриныДляEmail.Add(s & "\" & Replace(ВремяОтчёта, ":", "-") & "    " & ТемаОтчёта & ".png")
         Catch

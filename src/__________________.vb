@@ -814,7 +814,7 @@ Public Class ФЗ
             img = New Bitmap(bnd.Width, bnd.Height, Imaging.PixelFormat.Format32bppArgb)
             g = Graphics.FromImage(DirectCast(img, System.Drawing.Image))
             g.CopyFromScreen(bnd.X, bnd.Y, 0, 0, bnd.Size, CopyPixelOperation.SourceCopy)
-            img.Save(ДеньОтчёта & "\" & Replace(ВремяОтчёта, ":", "-") & "    " & ТемаОтчёта & ".png")
+            img.Save(Replace(ДеньОтчёта & "\" & Replace(ВремяОтчёта, ":", "-") & "    " & ТемаОтчёта & ".png", "\", IO.Path.DirectorySeparatorChar))
             If Прикреплять = True Then Фест.СкриныДляEmail.Add(ДеньОтчёта & "\" & Replace(ВремяОтчёта, ":", "-") & "    " & ТемаОтчёта & ".png")
         Catch
             ЗаписВотчётт(ВремяОтчёта & "        " & Me.ChanalName_lbl.Text & "    Возможно, неверное название снимка экрана или ошибка захвата кадра фотоотчёта.")
