@@ -43,6 +43,24 @@ Partial Public Class Фест
         Focus_Out()
     End Sub
 
+    ''' <summary>
+    ''' The knob slides along LynkaZapisi: at its lowest place the volume is 0 %, 100 px higher it
+    ''' is 100 %. On release the tuner gets it as 0..65535, as at the start.
+    ''' </summary>
+    Private Sub DvizhokGrBehold_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DvizhokGrBehold.MouseDown
+        DvGrTop1 = e.Y
+    End Sub
+    Private Sub DvizhokGrBehold_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DvizhokGrBehold.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
+        DvGrTop2 = LynkaZapisi.Top + LynkaZapisi.Height - DvizhokGrBehold.Height
+        DvizhokGrBehold.Top = Math.Max(DvGrTop2 - 100, Math.Min(DvGrTop2, DvizhokGrBehold.Top + e.Y - DvGrTop1))
+        VolumeBehold_lbl.Text = (DvGrTop2 - DvizhokGrBehold.Top).ToString
+    End Sub
+    Private Sub DvizhokGrBehold_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DvizhokGrBehold.MouseUp
+        SendMessageA(hBhWnd, WM_BHCMD, 1304, (Byte.Parse(VolumeBehold_lbl.Text) * 65535) \ 100)
+        Focus_Out()
+    End Sub
+
     Public Sub TreyTrigger_кн_клк(ByVal sender As Object, ByVal e As System.EventArgs) Handles TreyTrigger_кн.Click
         Dim BhRezult As Integer
         Const AC_TOGGLETRAY As Integer = &H522

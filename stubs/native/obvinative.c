@@ -113,14 +113,22 @@ int SendMessage(intptr_t hwnd, int msg, int wparam, unsigned int lparam) { retur
 int PostMessage(intptr_t hwnd, int msg, int wparam, int lparam) { return talk(hwnd, msg, wparam, lparam, 0); }
 int PostMessageA(intptr_t hwnd, int msg, int wparam, int lparam) { return PostMessage(hwnd, msg, wparam, lparam); }
 
-/* 6 minimises, 9 restores; the other codes show or hide. */
+/* A window handle from Mono is its client window; the top-level window is its ancestor below the
+ * root. 6 minimises (asks the window manager to iconify it), 0 hides, the other codes show it. */
 int ShowWindow(intptr_t hwnd, int cmd)
 {
     Display *d = display();
+    Window w = (Window)hwnd, root, parent, *kids;
+    unsigned int n;
     if (!d || !hwnd) return 0;
-    if (cmd == 6 || cmd == 2 || cmd == 7) XIconifyWindow(d, (Window)hwnd, DefaultScreen(d));
-    else if (cmd == 0) XUnmapWindow(d, (Window)hwnd);
-    else XMapRaised(d, (Window)hwnd);
+    while (XQueryTree(d, w, &root, &parent, &kids, &n)) {
+        if (kids) XFree(kids);
+        if (!parent || parent == root) break;
+        w = parent;
+    }
+    if (cmd == 6 || cmd == 2 || cmd == 7) XIconifyWindow(d, w, DefaultScreen(d));
+    else if (cmd == 0) XUnmapWindow(d, w);
+    else XMapRaised(d, w);
     XFlush(d);
     return 1;
 }

@@ -9,7 +9,7 @@
  * (defaults: live, carrier present). The profile is read again whenever it changes.
  * Commands come as window message 1224 through the Unix socket named in the window's
  * _OBVILIN_SOCKET property (see stubs/native/obvinative.c): one line "msg wParam lParam", one
- * line back with the result.
+ * line back with the result. Each command is also written to standard output with its result.
  */
 #include <X11/Xlib.h>
 #include <X11/Xutil.h>
@@ -99,8 +99,11 @@ static void serve(Display *d, Window w, int ls)
     }
     line[got] = 0;
     if (sscanf(line, "%d %ld %ld", &msg, &wp, &lp) == 3) {
-        n = snprintf(line, sizeof line, "%d\n", command(d, w, msg, wp, lp));
+        int r = command(d, w, msg, wp, lp);
+        n = snprintf(line, sizeof line, "%d\n", r);
         if (write(s, line, n) != n) { /* the caller went away */ }
+        printf("%d %ld %ld -> %d\n", msg, wp, lp, r);
+        fflush(stdout);
     }
     close(s);
 }

@@ -1,0 +1,383 @@
+Imports System.Diagnostics
+Imports System.Reflection
+Imports System.Threading
+Imports ObviLin.My.MyProject
+
+''' <summary>
+''' The stand-in tuner (stubs/tuner, built beside the tests) on the tests' display, at the top-left
+''' corner where ФотоКартКан and ФЗД are set, with a profile of the three channels of the settings
+''' list. What it is told is collected from its output.
+''' </summary>
+Public Class ТюнерТестов
+    Implements IDisposable
+
+    Public ReadOnly Профиль As String = Path.Combine(Ui.Папка, "tuner.ini")
+    Public ReadOnly Сказано As New List(Of String)
+    Private ReadOnly Процесс As Process
+
+    Public Sub New()
+        Каналы("", "")
+        Dim пуск As New ProcessStartInfo(Path.Combine(Ui.Папка, "beholdtv"), Профиль) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Процесс = Process.Start(пуск)
+        AddHandler Процесс.OutputDataReceived, Sub(s, e)
+                                                   SyncLock Сказано
+                                                       If e.Data IsNot Nothing Then Сказано.Add(e.Data)
+                                                   End SyncLock
+                                               End Sub
+        Процесс.BeginOutputReadLine()
+        Dim найден As Integer
+        For i = 1 To 50
+            Ui.Run(Sub()
+                       Forms.Фест.Show()
+                       найден = Forms.Фест.InstBehold()
+                   End Sub)
+            If найден <> 0 Then Exit For
+            Thread.Sleep(100)
+        Next
+        Ui.Run(Sub() Настр().ИнтПереключКан_CB.Text = "0.3")
+    End Sub
+
+    ''' <summary>Rewrites the profile, which the tuner reads again: a still picture for one channel, no carrier for another.</summary>
+    Public Sub Каналы(ByVal замёрз As String, ByVal безНесущей As String)
+        Dim строки As New List(Of String)
+        For Each имя In {"Первый", "Второй", "Третий"}
+            строки.AddRange({"SkipThis=0", "Name=" & имя})
+            If имя = замёрз Then строки.Add("Picture=frozen")
+            If имя = безНесущей Then строки.Add("Carrier=0")
+        Next
+        File.WriteAllLines(Профиль, строки)
+        Thread.Sleep(300)
+    End Sub
+
+    Public Function Было(ByVal команда As String) As Integer
+        SyncLock Сказано
+            Return Сказано.Where(Function(с) с.StartsWith("1224 " & команда)).Count()
+        End SyncLock
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Run(Sub() Настр().ИнтПереключКан_CB.Text = "1")
+        Процесс.Kill()
+    End Sub
+
+    Public Shared Function Настр() As ObviLin.Настр
+        Return Forms.Настр
+    End Function
+End Class
+
+<Collection("UI")>
+Public Class MonitoringTests
+    Implements IClassFixture(Of ТюнерТестов)
+
+    Private ReadOnly Тюнер As ТюнерТестов
+    Private ReadOnly Начало As Integer = ТекстОтчёта().Length
+
+    Public Sub New(ByVal тюнер As ТюнерТестов)
+        Me.Тюнер = тюнер
+    End Sub
+
+    Private Shared ReadOnly Property Ф As ObviLin.Фест
+        Get
+            Return Forms.Фест
+        End Get
+    End Property
+
+    Private Shared ReadOnly Property Н As ObviLin.Настр
+        Get
+            Return Forms.Настр
+        End Get
+    End Property
+
+    Private Function Новое() As String
+        Return ТекстОтчёта().Substring(Начало)
+    End Function
+
+    Private Function Дождаться(ByVal текст As String) As Boolean
+        Dim конец = DateTime.Now.AddSeconds(40)
+        While DateTime.Now < конец
+            If Новое().Contains(текст) Then Return True
+            Ui.Pump(200)
+        End While
+        Return False
+    End Function
+
+    Private Shared Function Канал() As Integer
+        Dim н As Integer
+        Ui.Run(Sub() н = ObviLin.Фест.SendMessageA(ObviLin.Фест.FindWindow("TMain", "BeholdTV"), 1224, 1311, 0))
+        Return н
+    End Function
+
+    Private Shared Sub Выбрать(ByVal н As UInteger)
+        Ui.Run(Sub() ObviLin.Фест.SendMessageA(ObviLin.Фест.FindWindow("TMain", "BeholdTV"), 1224, 1225, н))
+        Thread.Sleep(300)
+    End Sub
+
+    Private Shared Function Рамка(ByVal имя As String) As ObviLin.ФЗ
+        Return Application.OpenForms.OfType(Of ObviLin.ФЗ)().First(Function(ф) ф.Text = имя)
+    End Function
+
+    Private Shared Function Плитка(Of T As Control)(ByVal имя As String) As T
+        Return Forms.SCREENs.Controls.OfType(Of T)().First(Function(к) к.Name = имя)
+    End Function
+
+    ''' <summary>A click, a key or a mouse action on a control, as the form's message loop would raise it.</summary>
+    Private Shared Sub Событие(ByVal к As Control, ByVal имя As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(имя, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(к, {e})
+    End Sub
+
+    Private Shared Function Снимок(ByVal тема As String) As Boolean
+        Dim папка = Path.Combine(Ui.Папка, "Отчёты", DateTime.Today.ToString("dd.MM.yyyy"))
+        Return Directory.GetFiles(папка, "*" & тема & ".png").Any(Function(ф) File.GetLastWriteTime(ф) > DateTime.Now.AddMinutes(-2))
+    End Function
+
+    Private Sub Контроль(ByVal действие As Action)
+        Ui.Run(Sub()
+                   Н.FotoOt4et_V.Checked = True
+                   Ф.StartAll_кн_клк(Nothing, EventArgs.Empty)
+               End Sub)
+        Try
+            действие()
+        Finally
+            Ui.Run(Sub()
+                       Ф.StopAll_кн_клк(Nothing, EventArgs.Empty)
+                       Н.FotoOt4et_V.Checked = False
+                   End Sub)
+            Тюнер.Каналы("", "")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StartAllSwitchesChannelsFillsTilesPausesAndStops()
+        Контроль(Sub()
+                     Ui.Pump(3000)
+                     Ui.Run(Sub()
+                                For Each имя In {"Первый", "Второй", "Третий"}
+                                    Assert.NotNull(Плитка(Of PictureBox)(имя).Image)
+                                Next
+                                Assert.Contains(Ф.НазвКанала_Л.Text, {"Первый", "Второй", "Третий"})
+                                Ф.Pause_grey_bttn.PerformClick()
+                            End Sub)
+                     Ui.Pump(1000)
+                     Dim переключений = Тюнер.Было("1227")
+                     Ui.Pump(1000)
+                     Assert.Equal(переключений, Тюнер.Было("1227"))
+                     Ui.Run(Sub() Ф.Pause_red_bttn.PerformClick())
+                     Ui.Pump(1000)
+                     Assert.True(Тюнер.Было("1227") > переключений)
+                 End Sub)
+        Assert.Contains("Контроль КАРТИНОК всех каналов ЗАПУЩЕН", Новое())
+        Assert.Contains("Контроль КАРТИНОК всех каналов ОСТАНОВЛЕН", Новое())
+        Ui.Run(Sub() Assert.False(Ф.ПереключКан_тмр.Enabled Or Ф.Fn_тмр.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub ChannelWithoutCarrierRaisesFnAlarmAndRecovers()
+        Тюнер.Каналы("", "Третий")
+        Контроль(Sub()
+                     Assert.True(Дождаться("1    Третий    нет Fn 1 раз"))
+                     Ui.Run(Sub()
+                                Assert.Contains("Третий  НЕТ НЕСУЩЕЙ 1 раз", Forms.Tablo_Fn.Tablo_lbl.Text)
+                                Assert.Equal(Color.DodgerBlue, Плитка(Of Label)("Третий").BackColor)
+                                Assert.EndsWith("Sonar.wav", Forms.PLRs.WMP_F.URL)
+                            End Sub)
+                     Assert.True(Снимок("1    Третий    нет Fn 1 раз"))
+                     Тюнер.Каналы("", "")
+                     Assert.True(Дождаться("В    Третий    Fn восстановлена"))
+                     Ui.Run(Sub()
+                                Assert.Contains("Третий  Fn восстановлена", Forms.Tablo_Fn.Tablo_lbl.Text)
+                                Assert.Equal(Color.FromArgb(255, 48, 48, 48), Плитка(Of Label)("Третий").BackColor)
+                            End Sub)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StillPictureFreezesAfterThresholdAndThaws()
+        Тюнер.Каналы("Второй", "")
+        Контроль(Sub()
+                     Assert.True(Дождаться("1    Второй    Замёрз КОНКРЕТНО 1 раз"))
+                     Assert.Contains("пр    Второй    Замёрз 1 раз", Новое())
+                     Assert.DoesNotContain("Первый    Замёрз", Новое())
+                     Ui.Run(Sub()
+                                Assert.Contains("Второй  Замёрз", Forms.Tablo_Static.Tablo_lbl.Text)
+                                Assert.Equal(Color.OrangeRed, Плитка(Of Label)("Второй").BackColor)
+                            End Sub)
+                     Assert.True(Снимок("1    Второй    Замёрз КОНКРЕТНО 1 раз"))
+                     Тюнер.Каналы("", "")
+                     Assert.True(Дождаться("О    Второй    ОТТАЯЛ"))
+                     Ui.Run(Sub() Assert.Contains("Второй  ОТТАЯЛ", Forms.Tablo_Static.Tablo_lbl.Text))
+                 End Sub)
+    End Sub
+
+    ''' <summary>One sample of the ФЗД area for channel 2 (Второй), as Fn_тмр_Tick takes it.</summary>
+    Private Shared Sub Кадры(ByVal сколько As Integer)
+        For i = 1 To сколько
+            Ui.Run(Sub() Рамка("Второй").ТестКартинки(2))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ChannelThresholdIsOneMoreAtNight()
+        Тюнер.Каналы("Второй", "")
+        Ui.Run(Sub()
+                   Н.СписокКаналов("СработокДоАварии", 1).Value = "3"
+                   Ф.ДеньНочь_кн.PerformClick()
+                   Рамка("Второй").ОпределяемРазДоСработки()
+               End Sub)
+        Try
+            Выбрать(1) : Кадры(1)
+            Выбрать(2) : Кадры(4)
+            Assert.Contains("Второй    Замёрз 3 раз", Новое())
+            Assert.DoesNotContain("Второй    Замёрз КОНКРЕТНО", Новое())
+            Кадры(1)
+            Assert.Contains("Второй    Замёрз КОНКРЕТНО 1 раз", Новое())
+            Assert.Contains("Режим НОЧЬ", Новое())
+        Finally
+            Ui.Run(Sub()
+                       Н.СписокКаналов("СработокДоАварии", 1).Value = ""
+                       Ф.ДеньНочь_кн.PerformClick()
+                       Рамка("Второй").ОпределяемРазДоСработки()
+                   End Sub)
+            Тюнер.Каналы("", "")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChannelWithAlarmOffFreezesSilently()
+        Тюнер.Каналы("Второй", "")
+        Try
+            Ui.Run(Sub()
+                       Событие(Рамка("Второй").AlarmOnOff_Л, "OnClick", EventArgs.Empty)
+                       Assert.Contains("•Второй", Forms.Инспектис.AlarmOffList)
+                       Forms.PLRs.WMP_1.URL = ""
+                   End Sub)
+            Выбрать(1) : Кадры(1)
+            Выбрать(2) : Кадры(3)
+            Assert.Contains("Второй    Замёрз КОНКРЕТНО", Новое())
+            Ui.Run(Sub()
+                       Assert.DoesNotContain("Замёрз", Forms.PLRs.WMP_1.URL)
+                       Событие(Ф.AlarmOnOff_ALL_Л, "OnClick", EventArgs.Empty)
+                       Событие(Ф.AlarmOnOff_ALL_Л, "OnClick", EventArgs.Empty)
+                       Assert.DoesNotContain("Второй", Forms.Инспектис.AlarmOffList)
+                   End Sub)
+            Кадры(1)
+            Ui.Run(Sub() Assert.EndsWith("Замёрз.wav", Forms.PLRs.WMP_1.URL))
+            Assert.Contains("Второй    Звуковое оповещение об аварии ВЫКЛючено", Новое())
+            Assert.Contains("Звуковое оповещение ВСЕХ каналов ВКЛючено", Новое())
+        Finally
+            Тюнер.Каналы("", "")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChannelOffScheduleIsSkippedAndFrameFollowsSchedule()
+        Dim сейчас = DateTime.Now.ToString("HH:mm")
+        Ui.Run(Sub()
+                   Н.СписокКаналов("Откл", 1).Value = сейчас
+                   Н.СписокКаналов("Вкл", 1).Value = DateTime.Now.AddMinutes(2).ToString("HH:mm")
+                   Ф.ЭлКлк_Л.Text = ""
+                   Assert.Equal(Color.OrangeRed, Н.СписокКаналов("Вкл", 1).Style.ForeColor)
+               End Sub)
+        Try
+            Выбрать(2)
+            Ui.Run(Sub() Ф.Fn_тмр.Start())
+            Ui.Pump(350)
+            Ui.Run(Sub()
+                       Ф.Fn_тмр.Stop()
+                       Ф.ПереключКан_тмр.Stop()
+                   End Sub)
+            Assert.Equal(3, Канал())
+            Ui.Run(Sub()
+                       Событие(Рамка("Второй").СтартМе_Л, "OnClick", EventArgs.Empty)
+                       Рамка("Второй").Расписание_Tmr.Interval = 100
+                   End Sub)
+            Ui.Pump(500)
+            Assert.Contains("Второй    Контр.карт. ВКЛ", Новое())
+            Assert.Contains("Второй    Контр.карт. ВЫКЛючен по расписанию", Новое())
+        Finally
+            Ui.Run(Sub()
+                       Рамка("Второй").Расписание_Tmr.Interval = 40000
+                       Н.СписокКаналов("Откл", 1).Value = ""
+                       Н.СписокКаналов("Вкл", 1).Value = ""
+                       Ф.ЭлКлк_Л.Text = ""
+                   End Sub)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TileGridMuteVolumeAndTrayDriveTheTuner()
+        Ui.Run(Sub() Событие(Плитка(Of PictureBox)("Третий"), "OnClick", EventArgs.Empty))
+        Assert.Equal(3, Канал())
+        Ui.Run(Sub()
+                   Н.СписокКаналов.CurrentCell = Н.СписокКаналов("Канал", 0)
+                   Н.СписокКаналов.CurrentCell = Н.СписокКаналов("Канал", 1)
+               End Sub)
+        Assert.Equal(2, Канал())
+        Ui.Run(Sub()
+                   Ф.GrBeholda_кн.PerformClick()
+                   Ф.GrBeholda_кн.PerformClick()
+                   Ф.TreyTrigger_кн_клк(Nothing, EventArgs.Empty)
+                   Ф.TreyTrigger_кн_клк(Nothing, EventArgs.Empty)
+                   Dim ползунок = Ф.DvizhokGrBehold
+                   Событие(ползунок, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                   Событие(ползунок, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 5, -500, 0))
+                   Событие(ползунок, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                   Assert.Equal("100", Ф.VolumeBehold_lbl.Text)
+               End Sub)
+        Thread.Sleep(300)
+        Assert.Equal(1, Тюнер.Было("1306 4294967295"))
+        Assert.Equal(1, Тюнер.Было("1306 0"))
+        Assert.Equal(2, Тюнер.Было("1314"))
+        Assert.Equal(1, Тюнер.Было("1304 65535"))
+    End Sub
+
+    <Fact>
+    Public Sub TunerIsFoundOnlyUnderItsInstance()
+        Ui.Run(Sub()
+                   Assert.Equal(1, Ф.InstBehold())
+                   Н.Inst_CB.Text = "2"
+                   Assert.Equal(0, Ф.InstBehold())
+                   Н.Inst_CB.Text = ""
+                   Ф.InstBehold()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FramesMoveSaveAndComeBackFromTheirIni()
+        Dim папка = Path.Combine(Ui.Папка, "Настройки")
+        Dim файлы = {"ФЗД.ini", "ФотоКартКан.ini", "Screens.ini", "Fn.ini", "Ст.ini", "Prosmotr.ini"}
+        Dim было = файлы.Select(Function(ф) If(File.Exists(Path.Combine(папка, ф)), File.ReadAllText(Path.Combine(папка, ф)), Nothing)).ToList()
+        Try
+            Ui.Run(Sub()
+                       Dim рамки As Form() = {Forms.ФЗД, Forms.SCREENs, Forms.Tablo_Fn, Forms.Tablo_Static, Forms.Prosmotr}
+                       For Each р In рамки
+                           Dim виден = р.Visible
+                           р.Show()
+                           Событие(р, "OnKeyDown", New KeyEventArgs(Keys.Down))
+                           Dim верх = р.Top
+                           Событие(р, "OnKeyDown", New KeyEventArgs(Keys.S))
+                           р.Top -= 7
+                           Событие(р, "OnKeyDown", New KeyEventArgs(Keys.Q))
+                           Assert.Equal(верх, р.Top)
+                           If р Is Forms.ФЗД Or р Is Forms.SCREENs Then р.Visible = виден Else р.Close()
+                       Next
+                       Dim фр = Forms.ФотоКартКан
+                       Событие(фр, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Right))
+                       Dim ширина = фр.Width
+                       Событие(фр, "OnKeyDown", New KeyEventArgs(Keys.S))
+                       фр.Width -= 7
+                       Событие(фр, "OnKeyDown", New KeyEventArgs(Keys.Q))
+                       Assert.Equal(ширина, фр.Width)
+                       Событие(фр, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Left))
+                       Forms.ФЗД.НастрРамкиЗамиранияФЗД()
+                   End Sub)
+        Finally
+            For i = 0 To файлы.Length - 1
+                If было(i) IsNot Nothing Then File.WriteAllText(Path.Combine(папка, файлы(i)), было(i))
+            Next
+            Ui.Run(Sub()
+                       Forms.ФЗД.НастрРамкиЗамиранияФЗД()
+                       Forms.SCREENs.NastrFromINI()
+                   End Sub)
+        End Try
+    End Sub
+End Class
