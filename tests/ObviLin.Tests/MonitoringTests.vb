@@ -34,7 +34,13 @@ Public Class ТюнерТестов
             If найден <> 0 Then Exit For
             Thread.Sleep(100)
         Next
-        Ui.Run(Sub() Настр().ИнтПереключКан_CB.Text = "0.3")
+        Ui.Run(Sub()
+                   Настр().ИнтПереключКан_CB.Text = "0.3"
+                   For ряд = 0 To 2
+                       Настр().СписокКаналов("V_Карт", ряд).Value = True
+                       Настр().СписокКаналов("V_Fn", ряд).Value = True
+                   Next
+               End Sub)
     End Sub
 
     ''' <summary>Rewrites the profile, which the tuner reads again: a still picture for one channel, no carrier for another.</summary>
