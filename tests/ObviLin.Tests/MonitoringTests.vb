@@ -64,6 +64,8 @@ Public Class ТюнерТестов
     Public Sub Dispose() Implements IDisposable.Dispose
         Ui.Run(Sub() Настр().ИнтПереключКан_CB.Text = "1")
         Процесс.Kill()
+        Процесс.WaitForExit()
+        File.Delete("/tmp/beholdtv-" & Процесс.Id & ".sock")
     End Sub
 
     Public Shared Function Настр() As ObviLin.Настр
