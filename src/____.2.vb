@@ -139,6 +139,7 @@ Partial Public Class Фест
             ' DvizhokGrBehold.Top on load.
             PrintLine(my_File, "Громкость Behold=" & CStr(DvizhokGrBehold.Top))
             PrintLine(my_File, "VolumeBehold_lbl.Text=" & VolumeBehold_lbl.Text)
+            PrintLine(my_File, "Звук Beholda ВКЛ=" & SoundMuteBehold.ToString)
         Catch
             Tablo1.Text = "Ошибка сохранения настроек основного окна программы." & ControlChars.NewLine & "При повторе ошибки обратитесь к разработчику."
             Tablo1.ForeColor = Color.OrangeRed

@@ -127,7 +127,7 @@ Partial Public Class Настр
         PrintLine(НомерФайла, "Поток=" + Potok_CB.Text)
         PrintLine(НомерФайла, "Порт=" + Port_CB.Text)
         PrintLine(НомерФайла, "")
-        PrintLine(НомерФайла, "Транслитерировать_USB=" + Transliter_USB_V.Checked.ToString)
+        PrintLine(НомерФайла, "Транслитерировать USB=" + Transliter_USB_V.Checked.ToString)
         PrintLine(НомерФайла, "Показывать подсказки=" + Podskazki_V.Checked.ToString)
         PrintLine(НомерФайла, "")
         PrintLine(НомерФайла, "Шлюз•=" + Шлюз_тчк.Checked.ToString)
@@ -171,8 +171,6 @@ Partial Public Class Настр
         PrintLine(НомерФайла, "Пауза для оправки СМС через внешний браузер=" + CMCpause_CB.Text)
         PrintLine(НомерФайла, "")
         PrintLine(НомерФайла, "")
-        ' This value comes from Фест rather than from a control on this window.
-        PrintLine(НомерФайла, "Звук Beholda ВКЛ=" + Фест.SoundMuteBehold.ToString)
         PrintLine(НомерФайла, "InstanceBeholda=" + Inst_CB.Text)
         PrintLine(НомерФайла, "Пикать при предв. сработках=" + ПикатьПриПредвПоЗамиранию_V.Checked.ToString)
         PrintLine(НомерФайла, "Громкость звуков=" + Громк_нсп.Text)

@@ -263,7 +263,7 @@ Partial Public Class Настр
         Шлюз_тчк_CheckedChanged(sender, e)
     End Sub
 
-    Private Sub Настр_VisibleChanged(sender As Object, e As System.EventArgs) Handles MyBase.VisibleChanged
+    Private Sub Настр_VisibleChanged(sender As Object, e As System.EventArgs) Handles MyBase.VisibleChanged, MyBase.MouseHover
         If Me.Visible = True Then : Me.BringToFront() : TopMost = True : End If
     End Sub
     Private Sub Настр_Deactivate(sender As Object, e As System.EventArgs) Handles MyBase.Deactivate

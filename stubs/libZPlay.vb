@@ -42,6 +42,8 @@ Namespace libZPlay
         Private Ошибка As String = ""
         Private ГромкЛ As Integer = 100
         Private ГромкП As Integer = 100
+        Private ГромкВыхЛ As Integer = 100
+        Private ГромкВыхП As Integer = 100
         Private Отсчёты As Short() = Nothing
         Private Каналов As Integer = 1
         Private Частота As Integer = 44100
@@ -153,8 +155,14 @@ Namespace libZPlay
         End Sub
 
         Public Sub GetMasterVolume(ByRef nLeftVolume As Integer, ByRef nRightVolume As Integer)
-            nLeftVolume = 100 : nRightVolume = 100
+            nLeftVolume = ГромкВыхЛ : nRightVolume = ГромкВыхП
         End Sub
+
+        ''' <summary>The output device's volume: what is heard, not what GetVUData measures.</summary>
+        Public Function SetMasterVolume(ByVal nLeftVolume As Integer, ByVal nRightVolume As Integer) As Boolean
+            ГромкВыхЛ = nLeftVolume : ГромкВыхП = nRightVolume
+            Return True
+        End Function
 
         Public Function SetEchoParam(ByVal pEchoEffect() As TEchoEffect, ByVal nNumberOfEffects As Integer) As Boolean
             Return True
