@@ -1,0 +1,153 @@
+Imports System.Reflection
+Imports ObviLin.My.MyProject
+
+''' <summary>Raises a control's or timer's event as the program's message loop would.</summary>
+Friend Module Событие
+    Friend Sub Поднять(ByVal к As Object, ByVal имя As String, Optional ByVal e As EventArgs = Nothing)
+        к.GetType().GetMethod("On" & имя, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(к, {If(e, EventArgs.Empty)})
+    End Sub
+
+    Friend Function Поле(ByVal к As Object, ByVal имя As String) As Object
+        Return к.GetType().GetField(имя, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(к)
+    End Function
+
+    ''' <summary>The snapshot's report line, checked together with the picture it names.</summary>
+    Friend Sub ЕстьСнимок(ByVal строка As String)
+        Assert.Contains(строка, ТекстОтчёта())
+        Assert.True(File.Exists(Path.Combine(Ui.Папка, "Отчёты", DateTime.Today.ToString("dd.MM.yyyy"), строка.Replace(":", "-") & ".png")))
+    End Sub
+End Module
+
+<Collection("UI")>
+Public Class PhotoEventsTests
+
+    <Fact>
+    Public Sub ManualSnapshotIsSavedUnderItsReportLine()
+        Dim строка = ""
+        Ui.Run(Sub()
+                   Dim н = Forms.Настр
+                   Поднять(н.ScreenShot_кн, "Click")
+                   Assert.True(н.FotoOt4et_Tmr.Enabled)
+                   Поднять(н.FotoOt4et_Tmr, "Tick")
+                   Assert.False(н.FotoOt4et_Tmr.Enabled)
+                   Assert.Equal(CStr(н.NumberPP - 10), н.KolvoSnyatuh_Lbl.Text)
+                   строка = Forms.Фест.ВремяОтчёта & "            Снимок вручную кнопкой"
+               End Sub)
+        ЕстьСнимок(строка)
+    End Sub
+
+    <Fact>
+    Public Sub DutySnapshotsRunWhileTheirBoxIsTicked()
+        Dim строка = ""
+        Ui.Run(Sub()
+                   Dim н = Forms.Настр, ф = Forms.Фест
+                   н.ДежСнимки_2мин_тчк.Checked = True
+                   н.ДелатьДежСнимки_V.Checked = True
+                   Assert.True(ф.минта.Enabled)
+                   For i = 1 To 60
+                       If н.FotoOt4et_Tmr.Enabled Then Exit For
+                       Поднять(ф.минта, "Tick")
+                   Next
+                   Assert.Equal("Периодич.фотоотчёт каждые 2 минуты", ф.ТемаОтчёта)
+                   Поднять(н.FotoOt4et_Tmr, "Tick")
+                   строка = ф.ВремяОтчёта & "            " & ф.ТемаОтчёта
+                   н.ДелатьДежСнимки_V.Checked = False
+                   н.ДежСнимки_5мин_тчк.Checked = True
+                   Assert.False(ф.минта.Enabled)
+               End Sub)
+        ЕстьСнимок(строка)
+    End Sub
+End Class
+
+<Collection("UI")>
+Public Class SettingsEventsTests
+
+    <Fact>
+    Public Sub SettingsTakeEffectWhenChanged()
+        Ui.Run(Sub()
+                   Dim ф = Forms.Фест, н = Forms.Настр
+                   ф.Show()
+                   н.FnТмрИнтервал_нсп.Text = "2"
+                   н.FnТмрИнтервал_нсп.Text = ""
+                   Assert.Equal(2000, ф.Fn_тмр.Interval)
+                   н.FnТмрИнтервал_нсп.Text = "0.2"
+                   н.YrovenNetZvyka_CB.SelectedItem = "40"
+                   Assert.Equal(60, ф.ZakrYrovnaNetZvyka_PB.Height)
+                   н.YrovenNetZvyka_CB.SelectedItem = "16"
+                   ф.ДеньНочь_кн.ForeColor = Color.WhiteSmoke
+                   н.РазДоСработкиДНЁМ_нисп.SelectedItem = "6"
+                   Assert.Equal(CByte(6), Поле(Forms.ФЗД, "RazDoSrabotki"))
+                   н.РазДоСработкиДНЁМ_нисп.SelectedItem = "2"
+                   Поднять(н.OpenNastrKanalov_кн, "Click")
+                   Assert.Same(н.Каналы, н.Tabb.SelectedTab)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub KeysAreReadUnderTheNameTheyAreSavedUnder()
+        Ui.Run(Sub()
+                   Dim ф = Forms.Фест, н = Forms.Настр
+                   For Each вкл In {True, False}
+                       н.Transliter_USB_V.Checked = вкл
+                       ф.SoundMuteBehold = вкл
+                       Поднять(ф.СохранитьНастр_кн, "Click")
+                       н.Transliter_USB_V.Checked = Not вкл
+                       ф.SoundMuteBehold = Not вкл
+                       Поднять(ф.ObnovitNastr_кн, "Click")
+                       н.NastrFromINI()
+                       Assert.Equal(вкл, н.Transliter_USB_V.Checked)
+                       Assert.Equal(вкл, ф.SoundMuteBehold)
+                   Next
+               End Sub)
+    End Sub
+End Class
+
+<Collection("UI")>
+Public Class PanelEventsTests
+
+    <Fact>
+    Public Sub VolumeSliderGivesZeroToHundred()
+        Ui.Run(Sub()
+                   Dim ф = Forms.Фест, д = ф.DvizhokGrBehold, было = д.Top
+                   Поднять(д, "MouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                   Поднять(д, "MouseMove", New MouseEventArgs(MouseButtons.Left, 0, 5, -1000, 0))
+                   Assert.Equal(ф.LynkaZapisi.Top, д.Top)
+                   Assert.Equal("100", ф.VolumeBehold_lbl.Text)
+                   Поднять(д, "MouseMove", New MouseEventArgs(MouseButtons.Left, 0, 5, 1000, 0))
+                   Assert.Equal(ф.LynkaZapisi.Bottom, д.Bottom)
+                   Assert.Equal("00", ф.VolumeBehold_lbl.Text)
+                   д.Top = было
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PanelPartsFollowTheirEvents()
+        Ui.Run(Sub()
+                   Dim ф = Forms.Фест
+                   ф.КонтрольКартВедётся = True
+                   ф.ИндТаймера_PB.Width = 0
+                   Поднять(ф.TimerInd, "Tick")
+                   Assert.Equal(2, ф.ИндТаймера_PB.Width)
+                   ф.КонтрольКартВедётся = False
+                   ф.TimerInd.Start()
+                   Поднять(ф.TimerInd, "Tick")
+                   Assert.Equal(0, ф.ИндТаймера_PB.Width)
+                   Assert.False(ф.TimerInd.Enabled)
+                   ф.Tablo1.Text = "Ошибка" : ф.Tablo1.Visible = True
+                   Поднять(ф.Tablo1, "Click")
+                   Assert.False(ф.Tablo1.Visible)
+                   ф.Width += 10
+                   Assert.Equal(ф.Width - 1, ф.age_RR.Left)
+                   Assert.Equal(ф.Width, ф.age_BB.Width)
+                   ф.Width -= 10
+                   Dim плеер As ObviLin.libZPlay.ZPlay = Поле(ф, "player"), л, п As Integer
+                   Поднять(ф.GromkProsl_Bttn, "Click")
+                   плеер.GetMasterVolume(л, п)
+                   Assert.Equal(If(ф.SoundOnOff_V.Checked, 100, 0), л)
+                   Поднять(ф.GromkProsl_Bttn, "Click")
+                   плеер.GetMasterVolume(л, п)
+                   Assert.Equal(If(ф.SoundOnOff_V.Checked, 100, 0), л)
+                   плеер.SetMasterVolume(100, 100)
+               End Sub)
+    End Sub
+End Class
