@@ -15,21 +15,6 @@ Partial Public Class Фест
     End Sub
 
     ''' <summary>
-    ''' The tuner's volume slider: the thumb is dragged along its track, which gives the volume
-    ''' 0..100 from the bottom; each move sends it to the tuner as Фест_Shown does.
-    ''' </summary>
-    Private Sub DvizhokGrBehold_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DvizhokGrBehold.MouseDown
-        DvGrTop1 = e.Y
-    End Sub
-
-    Private Sub DvizhokGrBehold_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DvizhokGrBehold.MouseMove
-        If e.Button <> MouseButtons.Left Then Exit Sub
-        DvizhokGrBehold.Top = Math.Max(LynkaZapisi.Top, Math.Min(LynkaZapisi.Bottom - DvizhokGrBehold.Height, DvizhokGrBehold.Top + e.Y - DvGrTop1))
-        VolumeBehold_lbl.Text = Format((LynkaZapisi.Bottom - DvizhokGrBehold.Bottom) * 100 \ (LynkaZapisi.Height - DvizhokGrBehold.Height), "00")
-        SendMessageA(hBhWnd, WM_BHCMD, 1304, (Byte.Parse(VolumeBehold_lbl.Text) * 65535) \ 100)
-    End Sub
-
-    ''' <summary>
     ''' Listening through the loudspeakers on or off: the output volume only, so the levels the
     ''' sound control measures stay as they are.
     ''' </summary>

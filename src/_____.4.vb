@@ -40,7 +40,7 @@ Partial Public Class Настр
                         Табло_Em.Visible = True
                         Табло_Em.Refresh()
                         If Об_email_в_отчёт_V.Checked = True Then
-                            ЗаписВотчётт(ТемаEM + "•" + Tabl_EM("ИмяПолучателя", i).Value + " E-mail НЕ отправлено, т.к. " + Tabl_EM("ЭлПочта", i).Value + " не является адресом эл.почты.")
+                            ЗаписВотчётт(ВремяЛога + "            " + ТемаEM + "•" + Tabl_EM("ИмяПолучателя", i).Value + " E-mail НЕ отправлено, т.к. " + Tabl_EM("ЭлПочта", i).Value + " не является адресом эл.почты.")
                         End If
                         ' A bad address skips only this recipient, unlike the missing settings
                         ' below, which end the loop.

@@ -106,21 +106,6 @@ End Class
 Public Class PanelEventsTests
 
     <Fact>
-    Public Sub VolumeSliderGivesZeroToHundred()
-        Ui.Run(Sub()
-                   Dim ф = Forms.Фест, д = ф.DvizhokGrBehold, было = д.Top, громк = ф.VolumeBehold_lbl.Text
-                   Поднять(д, "MouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
-                   Поднять(д, "MouseMove", New MouseEventArgs(MouseButtons.Left, 0, 5, -1000, 0))
-                   Assert.Equal(ф.LynkaZapisi.Top, д.Top)
-                   Assert.Equal("100", ф.VolumeBehold_lbl.Text)
-                   Поднять(д, "MouseMove", New MouseEventArgs(MouseButtons.Left, 0, 5, 1000, 0))
-                   Assert.Equal(ф.LynkaZapisi.Bottom, д.Bottom)
-                   Assert.Equal("00", ф.VolumeBehold_lbl.Text)
-                   д.Top = было : ф.VolumeBehold_lbl.Text = громк
-               End Sub)
-    End Sub
-
-    <Fact>
     Public Sub PanelPartsFollowTheirEvents()
         Ui.Run(Sub()
                    Dim ф = Forms.Фест

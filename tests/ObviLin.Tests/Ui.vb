@@ -49,6 +49,8 @@ Public Module Ui
                 Поток.SetApartmentState(ApartmentState.STA)
                 Поток.Start()
                 Готов.WaitOne()
+                ' The program starts with its main form, whose Load makes and loads the others.
+                Хозяин.Invoke(Sub() ObviLin.My.MyProject.Forms.Фест.Show())
             End If
         End SyncLock
         Dim ошибка As Exception = Nothing
