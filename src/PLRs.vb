@@ -5,12 +5,13 @@
 Public Class PLRs
 
     ''' <summary>
-    ''' "BG" plays SOUNDs\name.wav without waiting, "Wait" waits for its end; any other value names
-    ''' the folder under the program folder. A missing file plays nothing.
+    ''' "BG" plays name.wav from the player's own folder (SOUNDs; CHANNELs for the channel-name
+    ''' player) without waiting, "Wait" waits for its end; any other value names the folder under
+    ''' the program folder. A missing file plays nothing.
     ''' </summary>
-    Private Sub Играть(ByVal Плеер As AxWMPLib.AxWindowsMediaPlayer, ByVal SoundName As String, ByVal Sposob As String)
+    Private Sub Играть(ByVal Плеер As AxWMPLib.AxWindowsMediaPlayer, ByVal SoundName As String, ByVal Sposob As String, Optional ByVal СвояПапка As String = "SOUNDs")
         Dim Папка As String = Sposob
-        If Sposob = "BG" Or Sposob = "Wait" Then Папка = "SOUNDs"
+        If Sposob = "BG" Or Sposob = "Wait" Then Папка = СвояПапка
         Dim Путь As String = Application.StartupPath & "\" & Папка & "\" & SoundName & ".wav"
         If Not IO.File.Exists(Путь) Then Exit Sub
         Плеер.URL = Путь
@@ -39,7 +40,7 @@ Public Class PLRs
     End Sub
 
     Public Sub PlaySoundCH(ByVal SoundName As String, ByVal Sposob As String)
-        Играть(WMP_CH, SoundName, Sposob)
+        Играть(WMP_CH, SoundName, Sposob, "CHANNELs")
     End Sub
 
 End Class

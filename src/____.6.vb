@@ -65,12 +65,13 @@ Partial Public Class Фест
                 ПереключКан_тмр.Start() 'после первого отчета интервалы увеличиваются
             End If
         Else
-            ' Only one side is silent. Its counter is not reset, so the next silent tick after the
-            ' timer restarts reports that side again at once.
+            ' Only one side is silent. Its counter starts again, as both do above, so the next
+            ' channel is measured for the whole period.
             If VUDataL < Int32.Parse(Настр.YrovenNetZvyka_CB.Text) AndAlso S4radioL > ПорогОптвОтчётов Then 'левый сработал по уровню
                 LR_тмр.Stop()
                 ВремяОтчёта = Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00")
                 ПриИзмененииКолваСработок(ВремяОтчёта, ChnlRow, ChnlName, "Нет ЗВУКА L" + "  " + Настр.СписокКаналов.Item("LL", ChnlRow).Value.ToString + " раз")
+                S4radioL = 0
                 If (Pause_grey_bttn.Visible = True) Then 'переключение на след канал
                     Dim HexStr_0 As Integer = 1227 'hex 04cb команда (след канал)
                     Dim result As Integer = SendMessageA(hBhWnd, WM_BHCMD, HexStr_0, Nothing)
@@ -81,6 +82,7 @@ Partial Public Class Фест
                 LR_тмр.Stop()
                 ВремяОтчёта = Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00")
                 ПриИзмененииКолваСработок(ВремяОтчёта, ChnlRow, ChnlName, "Нет ЗВУКА R" + "  " + Настр.СписокКаналов.Item("RR", ChnlRow).Value.ToString + " раз")
+                S4radioR = 0
                 If (Pause_grey_bttn.Visible = True) Then 'переключение на след канал
                     Dim HexStr_0 As Integer = 1227 'hex 04cb команда (след канал)
                     Dim result As Integer = SendMessageA(hBhWnd, WM_BHCMD, HexStr_0, Nothing)

@@ -1,6 +1,9 @@
 ' Stand-in for libZPlay, the native audio library the program plays and listens through.
 ' Only the members the program calls. "wavein://" listens to the stand-in input device, which
-' takes its sound from the WAV file named by OBVILIN_WAVEIN, heard in real time.
+' takes its sound from the WAV file (16-bit PCM) named by OBVILIN_WAVEIN, heard in real time from
+' StartPlayback on and silent after its end; a file name plays that file. What is heard goes to the
+' sound output (System.Media.SoundPlayer) at the player's volume; GetVUData measures the samples
+' heard, before that volume.
 Namespace libZPlay
 
     Public Enum TStreamFormat
@@ -45,7 +48,9 @@ Namespace libZPlay
         Private Отсчёты As Short() = Nothing
         Private Каналов As Integer = 1
         Private Частота As Integer = 44100
-        Private Начало As DateTime
+        Private Начало As DateTime = DateTime.MaxValue
+        Private Байты As Byte()
+        Private Звук As System.Media.SoundPlayer
 
         Public Function OpenFile(ByVal FileName As String, ByVal nFormat As TStreamFormat) As Boolean
             Close()
@@ -70,7 +75,8 @@ Namespace libZPlay
         End Function
 
         Private Sub ЧитатьWav(ByVal путь As String)
-            Using r As New IO.BinaryReader(IO.File.OpenRead(путь))
+            Байты = IO.File.ReadAllBytes(путь)
+            Using r As New IO.BinaryReader(New IO.MemoryStream(Байты))
                 If New String(r.ReadChars(4)) <> "RIFF" Then Throw New IO.InvalidDataException("Not a RIFF file: " & путь)
                 r.ReadInt32()
                 If New String(r.ReadChars(4)) <> "WAVE" Then Throw New IO.InvalidDataException("Not a WAVE file: " & путь)
@@ -101,11 +107,23 @@ Namespace libZPlay
         Public Function StartPlayback() As Boolean
             If ЗвукИсточник = "" Then Return False
             Начало = DateTime.Now
+            If Байты IsNot Nothing Then
+                Dim данные As Byte() = CType(Байты.Clone(), Byte())
+                AxWMPLib.AxWindowsMediaPlayer.ГромкостьИДлина(данные, Math.Max(0, Math.Min(100, (ГромкЛ + ГромкП) \ 2)))
+                Звук = New System.Media.SoundPlayer(New IO.MemoryStream(данные))
+                Try
+                    Звук.Play()
+                Catch ex As Exception
+                    Ошибка = ex.Message
+                End Try
+            End If
             Return True
         End Function
 
         Public Function Close() As Boolean
-            ЗвукИсточник = "" : Отсчёты = Nothing
+            If Звук IsNot Nothing Then Звук.Stop()
+            ЗвукИсточник = "" : Отсчёты = Nothing : Байты = Nothing : Звук = Nothing
+            Начало = DateTime.MaxValue
             Return True
         End Function
 
@@ -113,10 +131,11 @@ Namespace libZPlay
             Return Ошибка
         End Function
 
-        ''' <summary>Peak levels 0..100 of the last 50 ms heard, left and right.</summary>
+        ''' <summary>Peak levels 0..100 of the last 50 ms heard, left and right; 0 before the start
+        ''' and past the end of the sound.</summary>
         Public Sub GetVUData(ByRef LeftChannel As Integer, ByRef RightChannel As Integer)
             LeftChannel = 0 : RightChannel = 0
-            If Отсчёты Is Nothing OrElse Отсчёты.Length = 0 Then Return
+            If Отсчёты Is Nothing OrElse Отсчёты.Length = 0 OrElse DateTime.Now < Начало Then Return
             Dim кадров As Integer = Отсчёты.Length \ Каналов
             Dim конец As Long = CLng((DateTime.Now - Начало).TotalSeconds * Частота)
             If конец > кадров Then Return
@@ -128,12 +147,12 @@ Namespace libZPlay
                 If л > пикЛ Then пикЛ = л
                 If п > пикП Then пикП = п
             Next
-            LeftChannel = пикЛ * 100 \ 32768 * ГромкЛ \ 100
-            RightChannel = пикП * 100 \ 32768 * ГромкП \ 100
+            LeftChannel = пикЛ * 100 \ 32768
+            RightChannel = пикП * 100 \ 32768
         End Sub
 
         Public Function SetWaveInDevice(ByVal nDeviceIndex As Integer) As Boolean
-            If nDeviceIndex < 0 Then Throw New ArgumentOutOfRangeException("nDeviceIndex")
+            If nDeviceIndex < 0 OrElse nDeviceIndex >= NAudio.Wave.WaveIn.DeviceCount Then Throw New ArgumentOutOfRangeException("nDeviceIndex")
             ВходУстр = nDeviceIndex
             Return True
         End Function
