@@ -230,7 +230,7 @@ Partial Class Отчёт
         Me.ElClock_lbl.ForeColor = System.Drawing.Color.Gainsboro
         Me.ElClock_lbl.Location = New System.Drawing.Point(350, 20)
         Me.ElClock_lbl.Name = "ElClock_lbl"
-        Me.ElClock_lbl.Size = New System.Drawing.Size(108, 27)
+        Me.ElClock_lbl.Size = New System.Drawing.Size(108, 30)
         Me.ElClock_lbl.TabIndex = 255
         Me.ElClock_lbl.Text = "00:00:00"
         Me.ElClock_lbl.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -324,7 +324,7 @@ Partial Class Отчёт
         Me.Sobitie_CB.Name = "Sobitie_CB"
         Me.Sobitie_CB.Size = New System.Drawing.Size(286, 24)
         Me.Sobitie_CB.TabIndex = 271
-        Me.Sobitie_CB.Text = "Все события"
+        Me.Sobitie_CB.Text = "ВСЕ события"
         Me.TT.SetToolTip(Me.Sobitie_CB, "Выборка по СОБЫТИЮ." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Показываем в таблице только выбранные в списке типы СОБЫТ" & _
                 "Ий. " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10))
         '
@@ -342,7 +342,7 @@ Partial Class Отчёт
         Me.Kanal_CB.Name = "Kanal_CB"
         Me.Kanal_CB.Size = New System.Drawing.Size(173, 24)
         Me.Kanal_CB.TabIndex = 270
-        Me.Kanal_CB.Text = "Все каналы"
+        Me.Kanal_CB.Text = "ВСЕ каналы"
         Me.TT.SetToolTip(Me.Kanal_CB, "Выборка по КАНАЛу." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Показываем в таблице данные только выбранного в списке КАНАЛа.")
         '
         'PickDate_Clndr
@@ -439,7 +439,7 @@ Partial Class Отчёт
         Me.DlitAvarii_lbl.ForeColor = System.Drawing.Color.DodgerBlue
         Me.DlitAvarii_lbl.Location = New System.Drawing.Point(350, 20)
         Me.DlitAvarii_lbl.Name = "DlitAvarii_lbl"
-        Me.DlitAvarii_lbl.Size = New System.Drawing.Size(108, 27)
+        Me.DlitAvarii_lbl.Size = New System.Drawing.Size(108, 30)
         Me.DlitAvarii_lbl.TabIndex = 399
         Me.DlitAvarii_lbl.Text = "00:00:00"
         Me.DlitAvarii_lbl.TextAlign = System.Drawing.ContentAlignment.MiddleCenter

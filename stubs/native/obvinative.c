@@ -113,14 +113,36 @@ int SendMessage(intptr_t hwnd, int msg, int wparam, unsigned int lparam) { retur
 int PostMessage(intptr_t hwnd, int msg, int wparam, int lparam) { return talk(hwnd, msg, wparam, lparam, 0); }
 int PostMessageA(intptr_t hwnd, int msg, int wparam, int lparam) { return PostMessage(hwnd, msg, wparam, lparam); }
 
-/* 6 minimises, 9 restores; the other codes show or hide. */
+/* 6 minimises, 9 restores; the other codes show or hide. A form's handle is Mono's client
+ * window: the top-level is the ancestor that carries WM_PROTOCOLS. With no window manager, the
+ * window manager's part is done here: a minimised window is unmapped and marked hidden in
+ * _NET_WM_STATE (where Mono reads WindowState), and a restored one loses that mark. */
 int ShowWindow(intptr_t hwnd, int cmd)
 {
     Display *d = display();
     if (!d || !hwnd) return 0;
-    if (cmd == 6 || cmd == 2 || cmd == 7) XIconifyWindow(d, (Window)hwnd, DefaultScreen(d));
-    else if (cmd == 0) XUnmapWindow(d, (Window)hwnd);
-    else XMapRaised(d, (Window)hwnd);
+    Window w = (Window)hwnd, root, parent, *kids;
+    Atom *p; int np; unsigned int n;
+    while (XQueryTree(d, w, &root, &parent, &kids, &n)) {
+        if (kids) XFree(kids);
+        if (XGetWMProtocols(d, w, &p, &np)) { XFree(p); break; }
+        if (parent == root) break;
+        w = parent;
+    }
+    int nowm = XGetSelectionOwner(d, XInternAtom(d, "WM_S0", False)) == None;
+    Atom state = XInternAtom(d, "_NET_WM_STATE", False), hidden = XInternAtom(d, "_NET_WM_STATE_HIDDEN", False);
+    if (cmd == 6 || cmd == 2 || cmd == 7) {
+        XIconifyWindow(d, w, DefaultScreen(d));
+        if (nowm) {
+            XChangeProperty(d, w, state, XA_ATOM, 32, PropModeReplace, (unsigned char *)&hidden, 1);
+            XUnmapWindow(d, w);
+        }
+    }
+    else if (cmd == 0) XUnmapWindow(d, w);
+    else {
+        if (nowm) XDeleteProperty(d, w, state);
+        XMapRaised(d, w);
+    }
     XFlush(d);
     return 1;
 }
