@@ -360,6 +360,8 @@ Partial Public Class Отчёт
                     ' the Catch ends reading silently. Settings read before the bad line stay
                     ' applied.
                     Me.Top = CInt(SplitedIN(1))
+                    ' Mono centres a CenterScreen form after Load: the saved place must win.
+                    Me.StartPosition = FormStartPosition.Manual
 
                 ElseIf strings.StartsWith("ТаблОтчётов Left=") Then
                     Me.Left = CInt(SplitedIN(1))
@@ -514,7 +516,8 @@ Partial Public Class Отчёт
 
 #End Region
 
-    Private Sub Kanal_CB_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Kanal_CB.MouseClick
+    ' The list is filled on MouseDown, before it opens: Mono raises no MouseClick for a ComboBox.
+    Private Sub Kanal_CB_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Kanal_CB.MouseDown
         ОбновлОтчёта_тмр.Stop()
         Dim fff As Boolean = False
         Kanal_CB.Items.Clear()
@@ -541,7 +544,7 @@ Partial Public Class Отчёт
         PLRs.PlaySound2("Vshick", "BG")
     End Sub
 
-    Private Sub Sobitie_CB_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Sobitie_CB.MouseClick
+    Private Sub Sobitie_CB_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Sobitie_CB.MouseDown
         ОбновлОтчёта_тмр.Stop()
         Dim fff As Boolean = False
         ' The event list is fixed and rebuilt on every click.
