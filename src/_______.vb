@@ -94,8 +94,11 @@ Module Ктон
             ' Closing the stream releases the file, so NewPyt may name the source file.
             OtkF.Close()
             OtkF.Dispose()
-            If ext = "png" Then Img.Save(NewPyt, Imaging.ImageFormat.Png)
-            If ext = "bmp" Then Img.Save(NewPyt, Imaging.ImageFormat.Bmp)
+            ' GDI+ takes a path as it is written: the file is opened through the mapped file IO.
+            Dim Выход As New FileStream(NewPyt, FileMode.Create)
+            If ext = "png" Then Img.Save(Выход, Imaging.ImageFormat.Png)
+            If ext = "bmp" Then Img.Save(Выход, Imaging.ImageFormat.Bmp)
+            Выход.Close()
             ' CDate parses Datta in the current culture.
             File.SetCreationTime(NewPyt, CDate(Datta))
             File.SetLastWriteTime(NewPyt, CDate(Datta))
