@@ -102,7 +102,7 @@ FotoZatvorSnd_V.CheckedChanged, ZonaProsmotra_T4k.CheckedChanged, ZonaWorking_T4
             Dim bmp As New Bitmap(Область.Width, Область.Height, PixelFormat.Format32bppArgb)
             Dim g As Graphics = Graphics.FromImage(bmp)
             g.CopyFromScreen(Область.X, Область.Y, 0, 0, Область.Size, CopyPixelOperation.SourceCopy)
-            bmp.Save(Файл)
+            bmp.Save(Replace(Файл, "\", IO.Path.DirectorySeparatorChar))
             If Раз >= Byte.Parse(СработокFnДоТревоги_CB.Text) Then
                 If Прикр_Конкр_Fn_V.Checked Then Фест.СкриныДляEmail.Add(Файл)
             ElseIf Прикр_Предв_Fn_V.Checked Then

@@ -1180,7 +1180,7 @@ Public Class ФЗД
             ' becomes 14-03-27. Any failure here, such as a channel name with characters not
             ' allowed in file names, goes to the Catch. That path logs and skips the counter and
             ' sound below.
-            ScreenImage.Save(ПутьДляТекущейДаты & "\" & Replace(ВремяОтчёта, ":", "-") & "    " & ТемаОтчёта & ".png")
+            ScreenImage.Save(Replace(ПутьДляТекущейДаты & "\" & Replace(ВремяОтчёта, ":", "-") & "    " & ТемаОтчёта & ".png", "\", IO.Path.DirectorySeparatorChar))
 
             ' Only paths with Прикреплять set are queued in Фест.СкриныДляEmail.
             If Прикреплять Then Фест.СкриныДляEmail.Add(ПутьДляТекущейДаты & "\" & Replace(ВремяОтчёта, ":", "-") & "    " & ТемаОтчёта & ".png")

@@ -446,7 +446,7 @@ ERR1:
 
             ' ':' is not allowed in Windows file names, so "14:05:09" becomes "14-05-09
             ' <тема>.png".
-            bmp.Save(ПапкаОтчётовСкриншот & "\" & Replace(ВремяОтчёта, ":", "-") & "    " & ТемаОтчёта & ".png")
+            bmp.Save(Replace(ПапкаОтчётовСкриншот & "\" & Replace(ВремяОтчёта, ":", "-") & "    " & ТемаОтчёта & ".png", "\", IO.Path.DirectorySeparatorChar))
 
             If Прикреплять = True Then Фест.СкриныДляEmail.Add(ПапкаОтчётовСкриншот & "\" & Replace(ВремяОтчёта, ":", "-") & "    " & ТемаОтчёта & ".png")
 

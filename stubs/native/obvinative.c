@@ -113,22 +113,37 @@ int SendMessage(intptr_t hwnd, int msg, int wparam, unsigned int lparam) { retur
 int PostMessage(intptr_t hwnd, int msg, int wparam, int lparam) { return talk(hwnd, msg, wparam, lparam, 0); }
 int PostMessageA(intptr_t hwnd, int msg, int wparam, int lparam) { return PostMessage(hwnd, msg, wparam, lparam); }
 
-/* A window handle from Mono is its client window; the top-level window is its ancestor below the
- * root. 6 minimises (asks the window manager to iconify it), 0 hides, the other codes show it. */
+/* 6 minimises, 9 restores; the other codes show or hide. A form's handle is Mono's client
+ * window: the top-level is the ancestor that carries WM_PROTOCOLS. With no window manager, the
+ * window manager's part is done here: a minimised window is unmapped and marked hidden in
+ * _NET_WM_STATE (where Mono reads WindowState), and a restored one loses that mark. */
 int ShowWindow(intptr_t hwnd, int cmd)
 {
     Display *d = display();
     Window w = (Window)hwnd, root, parent, *kids;
     unsigned int n;
     if (!d || !hwnd) return 0;
+    Atom *p; int np;
     while (XQueryTree(d, w, &root, &parent, &kids, &n)) {
         if (kids) XFree(kids);
-        if (!parent || parent == root) break;
+        if (XGetWMProtocols(d, w, &p, &np)) { XFree(p); break; }
+        if (parent == root) break;
         w = parent;
     }
-    if (cmd == 6 || cmd == 2 || cmd == 7) XIconifyWindow(d, w, DefaultScreen(d));
+    int nowm = XGetSelectionOwner(d, XInternAtom(d, "WM_S0", False)) == None;
+    Atom state = XInternAtom(d, "_NET_WM_STATE", False), hidden = XInternAtom(d, "_NET_WM_STATE_HIDDEN", False);
+    if (cmd == 6 || cmd == 2 || cmd == 7) {
+        XIconifyWindow(d, w, DefaultScreen(d));
+        if (nowm) {
+            XChangeProperty(d, w, state, XA_ATOM, 32, PropModeReplace, (unsigned char *)&hidden, 1);
+            XUnmapWindow(d, w);
+        }
+    }
     else if (cmd == 0) XUnmapWindow(d, w);
-    else XMapRaised(d, w);
+    else {
+        if (nowm) XDeleteProperty(d, w, state);
+        XMapRaised(d, w);
+    }
     XFlush(d);
     return 1;
 }

@@ -72,6 +72,7 @@ Public Class SoundTests
         Ui.Run(Sub()
                    н.Отчётов_CB.Text = "10" : н.YrovenNetZvyka_CB.Text = "16" : н.смсНЕТзв_V.Checked = True
                    н.СписокКаналов.Item("Звук", 0).Style.BackColor = Color.LimeGreen
+                   н.СписокКаналов.Item("Карт", 0).Value = "0"
                    Поле("Nсработок", CByte(2)) : Forms.Фест.смсНЕТзв = ""
                End Sub)
         Try
