@@ -162,7 +162,7 @@ Public NotInheritable Class About
             SiteLink.LinkVisited = True
 
             ' Запуск обозревателя для перехода по ссылке
-            System.Diagnostics.Process.Start("http://www.product-site.example")
+            Открыть("http://www.product-site.example")
         Catch ex As Exception
             ' Выведение ошибки, если что-то пошло не так
             MessageBox.Show("Невозможно открыть указанную ссылку.", Me.ProductName)

@@ -31,7 +31,7 @@ Partial Public Class Фест
     Public Sub Фест_HotKeys(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Then
             If (IO.File.Exists(Application.StartupPath + "\Elvidex_OPISANIE.chm")) Then
-                Process.Start(Application.StartupPath + "\Elvidex_OPISANIE.chm")
+                Открыть(Application.StartupPath + "\Elvidex_OPISANIE.chm")
                 PLRs.PlaySound2("Vshick", "BG")
             Else
                 MsgBox("Файла описания" & vbCrLf & Application.StartupPath + "\Elvidex_OPISANIE.chm" _

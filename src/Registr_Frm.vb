@@ -494,7 +494,7 @@ Public Class Registr_Frm
             ' The link is marked visited before the browser is started, so it stays marked even if
             ' opening fails.
             SiteLink.LinkVisited = True
-            System.Diagnostics.Process.Start("http://www.vendor.example/kakkypit.htm")
+            Открыть("http://www.vendor.example/kakkypit.htm")
         Catch ex As Exception
             MessageBox.Show("Невозможно открыть указанную ссылку.", ProductName)
         End Try

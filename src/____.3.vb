@@ -446,7 +446,7 @@ Partial Public Class Фест
         ' opened.
         If folder.FileName = "" Then
         Else
-            Process.Start(folder.FileName)
+            Открыть(folder.FileName)
         End If
 
         Focus_Out()
@@ -482,7 +482,7 @@ Partial Public Class Фест
         ' opened.
         If folder.FileName = "" Then
         Else
-            Process.Start(folder.FileName)
+            Открыть(folder.FileName)
         End If
 
         Focus_Out()

@@ -185,7 +185,7 @@ Partial Public Class Настр
 
     Private Sub Opisanie_кн_клк(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Opisanie_кн.Click
         If File.Exists(Application.StartupPath & "\" & "Elvidex_OPISANIE.chm") = True Then
-            Process.Start(Application.StartupPath & "\" & "Elvidex_OPISANIE.chm")
+            Открыть(Application.StartupPath & "\" & "Elvidex_OPISANIE.chm")
             PLRs.PlaySound2("Vshick", "BG")
         Else
             MsgBox("Файла описания" & vbCrLf & Application.StartupPath & "\" & "Elvidex_OPISANIE.chm" & vbCrLf & "не существует." & vbCrLf & "Возможно, он был удалён или перемещён пользователем.", MsgBoxStyle.OkOnly, Application.ProductName & ":  вызов файла описания/справки")
@@ -199,7 +199,7 @@ Partial Public Class Настр
     Public Sub Nastr_HotKeys(ByVal sender As System.Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Then
             If File.Exists(Application.StartupPath & "\" & "Elvidex_OPISANIE.chm") = True Then
-                Process.Start(Application.StartupPath & "\" & "Elvidex_OPISANIE.chm")
+                Открыть(Application.StartupPath & "\" & "Elvidex_OPISANIE.chm")
                 PLRs.PlaySound2("Vshick", "BG")
             Else
                 MsgBox("Файла описания" & vbCrLf & Application.StartupPath & "\" & "Elvidex_OPISANIE.chm" & vbCrLf & "не существует." & vbCrLf & "Возможно, он был удалён или перемещён пользователем.", MsgBoxStyle.OkOnly, Application.ProductName & ":  вызов файла описания/справки")

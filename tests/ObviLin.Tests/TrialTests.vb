@@ -93,21 +93,41 @@ Public Class TrialTests
     End Sub
 
     <Fact>
-    Public Sub OpenReportsButtonShowsTheReportsFolder()
+    Public Sub OpenReportsButtonShowsTheReportsFolderAndOpensTheChosenFile()
         Dim увидел As String = Nothing
-        Ui.Run(Sub()
-                   Dim т As New Timer With {.Interval = 200}
-                   AddHandler т.Tick, Sub()
-                                          For Each д In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm").ToList()
-                                              Dim о = CType(д.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(д), OpenFileDialog)
-                                              увидел = о.Title & "|" & о.InitialDirectory & "|" & о.Multiselect
-                                              д.DialogResult = DialogResult.Cancel
-                                          Next
-                                      End Sub
-                   т.Start()
-                   Выз(ObviLin.My.MyProject.Forms.Фест, "OpenOt4eti_кн_клк", Nothing, EventArgs.Empty)
-                   т.Dispose()
-               End Sub)
-        Assert.Equal("Файлы текстовых отчётов|" & Ui.Папка & "\Отчёты\|True", увидел)
+        ObviLin.ЗаписВотчёт.ЗаписВотчётт("12:00:00            открыть отчёт")
+        ' The desktop's opener, replaced by one that notes what it is given.
+        Dim папка = Path.Combine(Path.GetTempPath(), "xdg-" & Guid.NewGuid().ToString())
+        Dim открыто = Path.Combine(папка, "открыто.txt")
+        Directory.CreateDirectory(папка)
+        File.WriteAllText(Path.Combine(папка, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > '" & открыто & "'" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(папка, "xdg-open") & """").WaitForExit()
+        Dim путь = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", папка & ":" & путь)
+        Try
+            Ui.Run(Sub()
+                       Dim т As New Timer With {.Interval = 200}
+                       AddHandler т.Tick, Sub()
+                                              For Each д In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm").ToList()
+                                                  Dim о = CType(д.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(д), OpenFileDialog)
+                                                  увидел = о.Title & "|" & о.InitialDirectory & "|" & о.Multiselect
+                                                  о.FileName = Ui.ОтчётСегодня
+                                                  д.DialogResult = DialogResult.OK
+                                              Next
+                                          End Sub
+                       т.Start()
+                       Выз(ObviLin.My.MyProject.Forms.Фест, "OpenOt4eti_кн_клк", Nothing, EventArgs.Empty)
+                       т.Dispose()
+                   End Sub)
+            Assert.Equal("Файлы текстовых отчётов|" & Ui.Папка & "\Отчёты\|True", увидел)
+            For i = 1 To 50
+                If File.Exists(открыто) Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.Equal(Ui.ОтчётСегодня, File.ReadAllText(открыто).Trim())
+        Finally
+            Environment.SetEnvironmentVariable("PATH", путь)
+            Directory.Delete(папка, True)
+        End Try
     End Sub
 End Class
