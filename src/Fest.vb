@@ -1,17 +1,10 @@
-Imports System.IO
-
 Partial Public Class Фест
 
     ''' <summary>
-    ''' A missing file plays nothing. "BG" plays in the background, "Wait" blocks until the sound ends;
-    ''' any other mode plays nothing.
+    ''' The same sounds as the settings form plays: "BG" in the background, "Wait" until the end.
     ''' </summary>
     Public Sub PlaySound(ByVal SoundName As String, ByVal Sposob As String)
-        Dim StartPath As String = Application.StartupPath & "\SOUNDs\" & SoundName & ".wav"
-        If File.Exists(StartPath) Then
-            If Sposob = "BG" Then My.Computer.Audio.Play(StartPath, AudioPlayMode.Background)
-            If Sposob = "Wait" Then My.Computer.Audio.Play(StartPath, AudioPlayMode.WaitToComplete)
-        End If
+        Настр.PlaySound(SoundName, Sposob)
     End Sub
 
     ''' <summary>
