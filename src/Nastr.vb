@@ -89,33 +89,14 @@ FotoZatvorSnd_V.CheckedChanged, ZonaProsmotra_T4k.CheckedChanged, ZonaWorking_T4
     End Sub
 
     ''' <summary>
-    ''' The carrier report's snapshot of the ФотоКартКан area, named from Фест's report time and
-    ''' topic. From the alarm count on it is attached to the e-mail when Прикр_Конкр_Fn_V is ticked,
-    ''' before it when Прикр_Предв_Fn_V is.
+    ''' The carrier report's snapshot, taken as Фест takes its own: from the alarm count on it is
+    ''' attached to the e-mail when Прикр_Конкр_Fn_V is ticked, before it when Прикр_Предв_Fn_V is.
     ''' </summary>
     Public Sub ScreenShot(ByVal Канал As String, ByVal Раз As Integer)
-        Dim s As String = Application.StartupPath & "\Отчёты\" & Now.ToShortDateString
-        If Not Directory.Exists(s) Then Directory.CreateDirectory(s)
-        Dim Область As Rectangle = ФотоКартКан.Bounds
-        Dim Файл As String = s & "\" & Replace(Фест.ВремяОтчёта, ":", "-") & "    " & Фест.ТемаОтчёта & ".png"
-        Try
-            Dim bmp As New Bitmap(Область.Width, Область.Height, PixelFormat.Format32bppArgb)
-            Dim g As Graphics = Graphics.FromImage(bmp)
-            g.CopyFromScreen(Область.X, Область.Y, 0, 0, Область.Size, CopyPixelOperation.SourceCopy)
-            bmp.Save(Replace(Файл, "\", IO.Path.DirectorySeparatorChar))
-            If Раз >= Byte.Parse(СработокFnДоТревоги_CB.Text) Then
-                If Прикр_Конкр_Fn_V.Checked Then Фест.СкриныДляEmail.Add(Файл)
-            ElseIf Прикр_Предв_Fn_V.Checked Then
-                Фест.СкриныДляEmail.Add(Файл)
-            End If
-        Catch
-            ЗаписВотчёт.ЗаписВотчётт(Фест.ВремяОтчёта & "        " & Канал & "    Возможно, неверное название снимка экрана или ошибка захвата кадра фотоотчёта.")
-            Exit Sub
-        End Try
-        KolvoSnyatuh_Lbl.Text = NumberPP - 10
-        ScreenShot_кн.Image = My.Resources.Film22_16
-        If FotoZatvorSnd_V.Checked And (Фест.ДеньНочь_кн.ForeColor <> Color.DodgerBlue) Then
-            PLRs.PlaySound2("Zatvor", "BG")
+        If Раз >= Byte.Parse(СработокFnДоТревоги_CB.Text) Then
+            Фест.ScreenShot(Прикр_Конкр_Fn_V.Checked)
+        Else
+            Фест.ScreenShot(Прикр_Предв_Fn_V.Checked)
         End If
     End Sub
 

@@ -1,12 +1,8 @@
 Imports System.Reflection
 Imports ObviLin.My.MyProject
 
-''' <summary>Raises a control's or timer's event as the program's message loop would.</summary>
+''' <summary>Reads the program's private fields and checks snapshots.</summary>
 Friend Module Событие
-    Friend Sub Поднять(ByVal к As Object, ByVal имя As String, Optional ByVal e As EventArgs = Nothing)
-        к.GetType().GetMethod("On" & имя, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(к, {If(e, EventArgs.Empty)})
-    End Sub
-
     Friend Function Поле(ByVal к As Object, ByVal имя As String) As Object
         Return к.GetType().GetField(имя, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(к)
     End Function
@@ -26,9 +22,9 @@ Public Class PhotoEventsTests
         Dim строка = ""
         Ui.Run(Sub()
                    Dim н = Forms.Настр
-                   Поднять(н.ScreenShot_кн, "Click")
+                   Выз(н.ScreenShot_кн, "OnClick", EventArgs.Empty)
                    Assert.True(н.FotoOt4et_Tmr.Enabled)
-                   Поднять(н.FotoOt4et_Tmr, "Tick")
+                   Выз(н.FotoOt4et_Tmr, "OnTick", EventArgs.Empty)
                    Assert.False(н.FotoOt4et_Tmr.Enabled)
                    Assert.Equal(CStr(н.NumberPP - 10), н.KolvoSnyatuh_Lbl.Text)
                    строка = Forms.Фест.ВремяОтчёта & "            Снимок вручную кнопкой"
@@ -46,10 +42,10 @@ Public Class PhotoEventsTests
                    Assert.True(ф.минта.Enabled)
                    For i = 1 To 60
                        If н.FotoOt4et_Tmr.Enabled Then Exit For
-                       Поднять(ф.минта, "Tick")
+                       Выз(ф.минта, "OnTick", EventArgs.Empty)
                    Next
                    Assert.Equal("Периодич.фотоотчёт каждые 2 минуты", ф.ТемаОтчёта)
-                   Поднять(н.FotoOt4et_Tmr, "Tick")
+                   Выз(н.FotoOt4et_Tmr, "OnTick", EventArgs.Empty)
                    строка = ф.ВремяОтчёта & "            " & ф.ТемаОтчёта
                    н.ДелатьДежСнимки_V.Checked = False
                    н.ДежСнимки_5мин_тчк.Checked = True
@@ -78,7 +74,7 @@ Public Class SettingsEventsTests
                    н.РазДоСработкиДНЁМ_нисп.SelectedItem = "6"
                    Assert.Equal(CByte(6), Поле(Forms.ФЗД, "RazDoSrabotki"))
                    н.РазДоСработкиДНЁМ_нисп.SelectedItem = "2"
-                   Поднять(н.OpenNastrKanalov_кн, "Click")
+                   Выз(н.OpenNastrKanalov_кн, "OnClick", EventArgs.Empty)
                    Assert.Same(н.Каналы, н.Tabb.SelectedTab)
                End Sub)
     End Sub
@@ -90,10 +86,10 @@ Public Class SettingsEventsTests
                    For Each вкл In {True, False}
                        н.Transliter_USB_V.Checked = вкл
                        ф.SoundMuteBehold = вкл
-                       Поднять(ф.СохранитьНастр_кн, "Click")
+                       Выз(ф.СохранитьНастр_кн, "OnClick", EventArgs.Empty)
                        н.Transliter_USB_V.Checked = Not вкл
                        ф.SoundMuteBehold = Not вкл
-                       Поднять(ф.ObnovitNastr_кн, "Click")
+                       Выз(ф.ObnovitNastr_кн, "OnClick", EventArgs.Empty)
                        н.NastrFromINI()
                        Assert.Equal(вкл, н.Transliter_USB_V.Checked)
                        Assert.Equal(вкл, ф.SoundMuteBehold)
@@ -111,25 +107,25 @@ Public Class PanelEventsTests
                    Dim ф = Forms.Фест
                    ф.КонтрольКартВедётся = True
                    ф.ИндТаймера_PB.Width = 0
-                   Поднять(ф.TimerInd, "Tick")
+                   Выз(ф.TimerInd, "OnTick", EventArgs.Empty)
                    Assert.Equal(2, ф.ИндТаймера_PB.Width)
                    ф.КонтрольКартВедётся = False
                    ф.TimerInd.Start()
-                   Поднять(ф.TimerInd, "Tick")
+                   Выз(ф.TimerInd, "OnTick", EventArgs.Empty)
                    Assert.Equal(0, ф.ИндТаймера_PB.Width)
                    Assert.False(ф.TimerInd.Enabled)
                    ф.Tablo1.Text = "Ошибка" : ф.Tablo1.Visible = True
-                   Поднять(ф.Tablo1, "Click")
+                   Выз(ф.Tablo1, "OnClick", EventArgs.Empty)
                    Assert.False(ф.Tablo1.Visible)
                    ф.Width += 10
                    Assert.Equal(ф.Width - 1, ф.age_RR.Left)
                    Assert.Equal(ф.Width, ф.age_BB.Width)
                    ф.Width -= 10
                    Dim плеер As ObviLin.libZPlay.ZPlay = Поле(ф, "player"), л, п As Integer
-                   Поднять(ф.GromkProsl_Bttn, "Click")
+                   Выз(ф.GromkProsl_Bttn, "OnClick", EventArgs.Empty)
                    плеер.GetMasterVolume(л, п)
                    Assert.Equal(If(ф.SoundOnOff_V.Checked, 100, 0), л)
-                   Поднять(ф.GromkProsl_Bttn, "Click")
+                   Выз(ф.GromkProsl_Bttn, "OnClick", EventArgs.Empty)
                    плеер.GetMasterVolume(л, п)
                    Assert.Equal(If(ф.SoundOnOff_V.Checked, 100, 0), л)
                    плеер.SetMasterVolume(100, 100)

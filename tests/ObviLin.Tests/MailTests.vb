@@ -30,7 +30,7 @@ Public Class MailTests
                        с = Почта(порт, {"Иванов", "ivanov@example.ru", True}, {"Петров", "petrov@example.ru", False}, {"Сидоров", "sidorov@example.ru", True}, {"Без собаки", "nobody.example.ru", True})
                        Forms.Фест.СкриныДляEmail.Add(снимок)
                        н.ТемаEM_ТБ.Text = "Авария" : н.ТекстEM_ТБ.Text = "Канал 3 замёрз"
-                       Клик(н.ОтправитьEm_Кн)
+                       Выз(н.ОтправитьEm_Кн, "OnClick", EventArgs.Empty)
                        Assert.Equal(Color.Green, н.Tabl_EM.Item("ЭлПочта", 2).Style.BackColor)
                        Assert.Equal("nobody.example.ru  не является адресом эл.почты.", н.Табло_Em.Text)
                    End Sub)
@@ -57,11 +57,11 @@ Public Class MailTests
                    For Each случай In {(н.ИмяСервера, "Не указано  Имя сервера."), (н.ИмяУчЗаписи, "Не указано  Имя учётной записи."), (н.ОтКого, "Не указан  адрес эл.почты отправителя.")}
                        Dim было = случай.Item1.Text
                        случай.Item1.Text = ""
-                       Клик(н.ОтправитьEm_Кн)
+                       Выз(н.ОтправитьEm_Кн, "OnClick", EventArgs.Empty)
                        Assert.Equal(случай.Item2, н.Табло_Em.Text)
                        случай.Item1.Text = было
                    Next
-                   Клик(н.ОтправитьEm_Кн)
+                   Выз(н.ОтправитьEm_Кн, "OnClick", EventArgs.Empty)
                    Assert.StartsWith("Уведомление не отправлено.", н.Табло_Em.Text)
                    Assert.Equal(Color.OrangeRed, н.Tabl_EM.Item("ЭлПочта", 0).Style.BackColor)
                End Sub)
@@ -115,7 +115,7 @@ Public Class MailTests
                        Элемент(Of TextBox)(р, "ИмяПольз_ТБ").Text = "Иван Петров"
                        Элемент(Of TextBox)(р, "ЭлПочта_ТБ").Text = "ivan@example.ru"
                        Assert.True(кнопка.Enabled)
-                       Клик(кнопка)
+                       Выз(кнопка, "OnClick", EventArgs.Empty)
                        Assert.Equal(Color.Green, Элемент(Of Label)(р, "Табло").ForeColor)
                        р.Close()
                    End Sub)

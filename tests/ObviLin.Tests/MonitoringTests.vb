@@ -129,10 +129,6 @@ Public Class MonitoringTests
     End Function
 
     ''' <summary>A click, a key or a mouse action on a control, as the form's message loop would raise it.</summary>
-    Private Shared Sub Событие(ByVal к As Control, ByVal имя As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(имя, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(к, {e})
-    End Sub
-
     Private Shared Function Снимок(ByVal тема As String) As Boolean
         Dim папка = Path.Combine(Ui.Папка, "Отчёты", DateTime.Today.ToString("dd.MM.yyyy"))
         Return Directory.GetFiles(папка, "*" & тема & ".png").Any(Function(ф) File.GetLastWriteTime(ф) > DateTime.Now.AddMinutes(-2))
@@ -254,7 +250,7 @@ Public Class MonitoringTests
         Тюнер.Каналы("Второй", "")
         Try
             Ui.Run(Sub()
-                       Событие(Рамка("Второй").AlarmOnOff_Л, "OnClick", EventArgs.Empty)
+                       Выз(Рамка("Второй").AlarmOnOff_Л, "OnClick", EventArgs.Empty)
                        Assert.Contains("•Второй", Forms.Инспектис.AlarmOffList)
                        Forms.PLRs.WMP_1.URL = ""
                    End Sub)
@@ -263,8 +259,8 @@ Public Class MonitoringTests
             Assert.Contains("Второй    Замёрз КОНКРЕТНО", Новое())
             Ui.Run(Sub()
                        Assert.DoesNotContain("Замёрз", Forms.PLRs.WMP_1.URL)
-                       Событие(Ф.AlarmOnOff_ALL_Л, "OnClick", EventArgs.Empty)
-                       Событие(Ф.AlarmOnOff_ALL_Л, "OnClick", EventArgs.Empty)
+                       Выз(Ф.AlarmOnOff_ALL_Л, "OnClick", EventArgs.Empty)
+                       Выз(Ф.AlarmOnOff_ALL_Л, "OnClick", EventArgs.Empty)
                        Assert.DoesNotContain("Второй", Forms.Инспектис.AlarmOffList)
                    End Sub)
             Кадры(1)
@@ -295,7 +291,7 @@ Public Class MonitoringTests
                    End Sub)
             Assert.Equal(3, Канал())
             Ui.Run(Sub()
-                       Событие(Рамка("Второй").СтартМе_Л, "OnClick", EventArgs.Empty)
+                       Выз(Рамка("Второй").СтартМе_Л, "OnClick", EventArgs.Empty)
                        Рамка("Второй").Расписание_Tmr.Interval = 100
                    End Sub)
             Ui.Pump(500)
@@ -313,7 +309,7 @@ Public Class MonitoringTests
 
     <Fact>
     Public Sub TileGridMuteVolumeAndTrayDriveTheTuner()
-        Ui.Run(Sub() Событие(Плитка(Of PictureBox)("Третий"), "OnClick", EventArgs.Empty))
+        Ui.Run(Sub() Выз(Плитка(Of PictureBox)("Третий"), "OnClick", EventArgs.Empty))
         Assert.Equal(3, Канал())
         Ui.Run(Sub()
                    Н.СписокКаналов.CurrentCell = Н.СписокКаналов("Канал", 0)
@@ -326,9 +322,9 @@ Public Class MonitoringTests
                    Ф.TreyTrigger_кн_клк(Nothing, EventArgs.Empty)
                    Ф.TreyTrigger_кн_клк(Nothing, EventArgs.Empty)
                    Dim ползунок = Ф.DvizhokGrBehold
-                   Событие(ползунок, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
-                   Событие(ползунок, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 5, -500, 0))
-                   Событие(ползунок, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                   Выз(ползунок, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                   Выз(ползунок, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 5, -500, 0))
+                   Выз(ползунок, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                    Assert.Equal("100", Ф.VolumeBehold_lbl.Text)
                End Sub)
         Thread.Sleep(300)
@@ -360,22 +356,22 @@ Public Class MonitoringTests
                        For Each р In рамки
                            Dim виден = р.Visible
                            р.Show()
-                           Событие(р, "OnKeyDown", New KeyEventArgs(Keys.Down))
+                           Выз(р, "OnKeyDown", New KeyEventArgs(Keys.Down))
                            Dim верх = р.Top
-                           Событие(р, "OnKeyDown", New KeyEventArgs(Keys.S))
+                           Выз(р, "OnKeyDown", New KeyEventArgs(Keys.S))
                            р.Top -= 7
-                           Событие(р, "OnKeyDown", New KeyEventArgs(Keys.Q))
+                           Выз(р, "OnKeyDown", New KeyEventArgs(Keys.Q))
                            Assert.Equal(верх, р.Top)
                            If р Is Forms.ФЗД Or р Is Forms.SCREENs Then р.Visible = виден Else р.Close()
                        Next
                        Dim фр = Forms.ФотоКартКан
-                       Событие(фр, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Right))
+                       Выз(фр, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Right))
                        Dim ширина = фр.Width
-                       Событие(фр, "OnKeyDown", New KeyEventArgs(Keys.S))
+                       Выз(фр, "OnKeyDown", New KeyEventArgs(Keys.S))
                        фр.Width -= 7
-                       Событие(фр, "OnKeyDown", New KeyEventArgs(Keys.Q))
+                       Выз(фр, "OnKeyDown", New KeyEventArgs(Keys.Q))
                        Assert.Equal(ширина, фр.Width)
-                       Событие(фр, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Left))
+                       Выз(фр, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Left))
                        Forms.ФЗД.НастрРамкиЗамиранияФЗД()
                    End Sub)
         Finally

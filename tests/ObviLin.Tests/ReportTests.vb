@@ -8,10 +8,6 @@ Public Module Вызов
         Return м.Invoke(объект, арг)
     End Function
 
-    Public Function Кнопка(ByVal форма As Form, ByVal имя As String) As Control
-        Return форма.Controls.Find(имя, True)(0)
-    End Function
-
     Public ReadOnly Property ИниОтчёта As String
         Get
             Return Path.Combine(Ui.Папка, "Настройки", "НастрОтчёта.ini")
@@ -57,7 +53,7 @@ Public Class ReportTests
                    Assert.Equal({"09:00:10"}, Видимые(ф))
                    ф.VseStroki_кн.PerformClick()
                    Выз(ф.СкрытьНеконкретные_ЛКн, "OnClick", EventArgs.Empty)
-                   Выз(Кнопка(ф, "СкрытьДействия_ЛКн"), "OnClick", EventArgs.Empty)
+                   Выз(Элемент(Of Control)(ф, "СкрытьДействия_ЛКн"), "OnClick", EventArgs.Empty)
                    Assert.Equal({"08:10:10", "08:12:00", "09:00:10", "09:03:00"}, Видимые(ф))
 
                    ф.Tabl_Ot4et.ClearSelection()
@@ -132,11 +128,11 @@ Public Class ReportTests
                    ф.Show()
                End Sub)
         Ui.Pump(300)
-        Ui.Run(Sub() CType(Кнопка(ф, "Svernut_кн"), Button).PerformClick())
+        Ui.Run(Sub() Элемент(Of Button)(ф, "Svernut_кн").PerformClick())
         Ui.Pump(300)
         Ui.Run(Sub()
                    Assert.Equal(FormWindowState.Minimized, ф.WindowState)
-                   CType(Кнопка(ф, "ToTray_кн"), Button).PerformClick()
+                   Элемент(Of Button)(ф, "ToTray_кн").PerformClick()
                    Assert.False(ф.Visible)
                    Assert.True(ф.NotifyIconn.Visible)
                    Выз(ф, "NotifyIconn_клк", ф.NotifyIconn, EventArgs.Empty)

@@ -151,11 +151,6 @@ Public Module SmsStands
         Return CType(форма.Controls.Find(имя, True)(0), T)
     End Function
 
-    ''' <summary>A click as the button raises it, also while its form is hidden.</summary>
-    Public Sub Клик(ByVal кнопка As Button)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(кнопка, {EventArgs.Empty})
-    End Sub
-
     Public ReadOnly Property ПапкаПрограммы As String
         Get
             Return Path.GetFullPath(Path.Combine(Ui.Папка, "..", "..", "..", "..", "src", "bin", "Debug"))

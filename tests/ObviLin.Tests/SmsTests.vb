@@ -26,7 +26,7 @@ Public Class SmsTests
             н.Tabl_СМС.Rows.Add(с1)
         Next
         н.ТекстСМС_ТБ.Text = текст
-        Клик(н.ОтправитьСМС_Кн)
+        Выз(н.ОтправитьСМС_Кн, "OnClick", EventArgs.Empty)
         Return с
     End Function
 
@@ -60,10 +60,10 @@ Public Class SmsTests
                    Assert.Equal(Color.OrangeRed, н.Tabl_СМС.Item("Nтелефона", 0).Style.BackColor)
                    Assert.Equal(Color.OrangeRed, н.Tabl_СМС.Item("Nтелефона", 1).Style.BackColor)
                    н.КлючПроекта_ТБ.Text = "чужой"
-                   Клик(н.ОтправитьСМС_Кн)
+                   Выз(н.ОтправитьСМС_Кн, "OnClick", EventArgs.Empty)
                    Assert.Equal("Неверный проект или ключ", н.Табло_СМС_eeee.Text)
                    н.ТекстСМС_ТБ.Text = ""
-                   Клик(н.ОтправитьСМС_Кн)
+                   Выз(н.ОтправитьСМС_Кн, "OnClick", EventArgs.Empty)
                    Assert.Equal("Сообщение пустое", н.Табло_СМС_eeee.Text)
                End Sub)
         с.Вернуть()
@@ -112,7 +112,7 @@ Public Class SmsTests
                        н.Port_CB.Text = порт : н.Potok_CB.Text = "9600" : н.ПаузаМеждуСМС_нисп.Text = "0.2" : н.Transliter_USB_V.Checked = True
                        с = Отправить(н.Модем_тчк, "Канал 3 замёрз", {"+7 912 345-67-89", "Иванов", True})
                        Assert.Equal(Color.Green, н.Tabl_СМС.Item("Nтелефона", 0).Style.BackColor)
-                       Клик(н.ClosePort_кн)
+                       Выз(н.ClosePort_кн, "OnClick", EventArgs.Empty)
                        с2.Вернуть()
                    End Sub)
         End Using
@@ -122,7 +122,7 @@ Public Class SmsTests
         Ui.Run(Sub()
                    Dim н = Forms.Настр
                    н.Port_CB.Text = порт
-                   Клик(н.ОтправитьСМС_Кн)
+                   Выз(н.ОтправитьСМС_Кн, "OnClick", EventArgs.Empty)
                    Assert.StartsWith("Порт  " & порт & "  НЕ подключен!", н.Табло_СМС_eeee.Text)
                End Sub)
         с.Вернуть()
@@ -141,7 +141,7 @@ Public Class SmsTests
                        с = Отправить(н.http_Шлюз_тчк, "Канал 3 замёрз", {"+7 912 345-67-89", "Иванов", True})
                        Assert.Equal("СМС  Иванов  отправлено УСПЕШНО", н.Табло_СМС_http.Text)
                        н.ПВ_ТБ.Text = "чужой"
-                       Клик(н.ОтправитьСМС_Кн)
+                       Выз(н.ОтправитьСМС_Кн, "OnClick", EventArgs.Empty)
                        Assert.StartsWith("СМС  Иванов  НЕ отправлено", н.Табло_СМС_http.Text)
                        с2.Вернуть()
                    End Sub)

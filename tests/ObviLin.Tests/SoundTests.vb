@@ -43,10 +43,6 @@ Public Class SoundTests
         GetType(ObviLin.Фест).GetField(имя, Все).SetValue(Forms.Фест, значение)
     End Sub
 
-    Private Shared Sub Вызвать(ByVal форма As Object, ByVal метод As String)
-        форма.GetType().GetMethod(метод, Все).Invoke(форма, {форма, EventArgs.Empty})
-    End Sub
-
     ''' <summary>Ticks the level timer's handler n times on channel 1, as Fn_тмр hands it over,
     ''' paused (no tuner to switch channels).</summary>
     Private Shared Sub Тики(ByVal n As Integer)
@@ -54,7 +50,7 @@ Public Class SoundTests
                    Dim идёт = Forms.Фест.Pause_grey_bttn.Visible
                    Forms.Фест.Pause_grey_bttn.Visible = False
                    Поле("ChnlNB", 1) : Поле("ChnlName", "Первый")
-                   For i = 1 To n : Вызвать(Forms.Фест, "LR_тмр_Tick") : Next
+                   For i = 1 To n : Выз(Forms.Фест, "LR_тмр_Tick", Forms.Фест, EventArgs.Empty) : Next
                    Forms.Фест.Pause_grey_bttn.Visible = идёт
                End Sub)
     End Sub
@@ -143,7 +139,7 @@ Public Class SoundTests
     Public Sub DeviceListsComeFromTheNativeWinmmAndAMissingInputIsReported()
         Dim н = Настр()
         Ui.Run(Sub()
-                   Вызвать(н, "ОбновитьВХустрва_кн_Click") : Вызвать(н, "ОбновитьВЫХустрва_кн_Click")
+                   Выз(н, "ОбновитьВХустрва_кн_Click", н, EventArgs.Empty) : Выз(н, "ОбновитьВЫХустрва_кн_Click", н, EventArgs.Empty)
                    Assert.Equal({"ObviLin stand-in input"}, н.InDevice_LB.Items.Cast(Of String)().ToArray())
                    Assert.Equal({"ObviLin stand-in output"}, н.OutDevice_LB.Items.Cast(Of String)().ToArray())
                End Sub)
@@ -172,7 +168,7 @@ Public Class SoundTests
                        н.Громк_нсп.Text = "40"
                        Assert.Equal(40, Forms.PLRs.WMP_CH.settings.volume)
                        Dim t = DateTime.Now
-                       Вызвать(Forms.Фест, "SoundCheck_кн_клк")
+                       Выз(Forms.Фест, "SoundCheck_кн_клк", Forms.Фест, EventArgs.Empty)
                        Assert.True((DateTime.Now - t).TotalSeconds >= 0.55)
                        Assert.EndsWith("SOUNDs\Sonar.wav", Forms.PLRs.WMP_3.URL)
                    End Sub)
@@ -191,11 +187,11 @@ Public Class SoundTests
         SyncLock Ui.Сообщения : Ui.Сообщения.Clear() : End SyncLock
         Try
             Ui.Run(Sub()
-                       Вызвать(н, "НазвРстTest_PB_Click")
+                       Выз(н, "НазвРстTest_PB_Click", н, EventArgs.Empty)
                        Assert.Equal(Color.LimeGreen, н.СписокКаналов.Item("Канал", 0).Style.BackColor)
                        Assert.Equal(Color.Tomato, н.СписокКаналов.Item("Канал", 1).Style.BackColor)
                        н.СписокКаналов.Item("Звук", 0).Style.BackColor = Color.FromKnownColor(KnownColor.Moccasin)
-                       Вызвать(н, "SoundTest_PB_Click")
+                       Выз(н, "SoundTest_PB_Click", н, EventArgs.Empty)
                        For i = 0 To н.СписокКаналов.Rows.Count - 1
                            Assert.Equal(Color.LimeGreen, н.СписокКаналов.Item("Звук", i).Style.BackColor)
                        Next
