@@ -32,6 +32,8 @@ Public Class SCREENs
                 element = s_line.Split("=")
                 If s_line.StartsWith("Screens Top=") = True Then
                     Me.Top = element(1)
+                    ' Mono centres a CenterScreen form after Load: the saved place must win.
+                    Me.StartPosition = FormStartPosition.Manual
                 ElseIf s_line.StartsWith("Screens Left=") = True Then
                     Me.Left = element(1)
                 ElseIf s_line.StartsWith("Стиль формы") = True Then
@@ -160,6 +162,7 @@ Public Class SCREENs
     Dim MouseDownY As Integer
     'для перемещения без рамки
     Private Sub SCREENs_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+        Me.Focus() ' the frame's keys reach it after a click, also under Mono
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Moving = True
             MouseDownX = e.X

@@ -19,6 +19,7 @@ Public Class Tablo_Fn
 #Region " Перемещение без рамки "
   Public BarX, BarY
   Private Sub Tablo_lbl_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Tablo_lbl.MouseDown
+    Me.Focus() ' the frame's keys reach it after a click, also under Mono
     If e.Button = MouseButtons.Left Then
       BarX = e.X
       BarY = e.Y

@@ -12,6 +12,7 @@ Public Class Tablo_Static
         End If
     End Sub
     Private Sub Tablo_lbl_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Tablo_lbl.MouseDown
+        Me.Focus() ' the frame's keys reach it after a click, also under Mono
         If e.Button = Windows.Forms.MouseButtons.Left Then
             BarX = e.X 'при нажатии левой кнопки запоминаем координаты  
             BarY = e.Y

@@ -48,6 +48,8 @@ Module ТС
         Настр.Tabl_EM.ClearSelection()
     End Sub
 
+    Private ОповещениеОбалансе As Boolean = False
+
     Private Sub Баланс()
         If Not IO.File.Exists(Application.StartupPath & "\MainSms.dll") Then
             InformDLLnotFound("Нет условий для работы с СМС-сервисом")
@@ -60,25 +62,27 @@ Module ТС
 
         If hhh.status = "success" Then
             Настр.Баланс_Л.Text = hhh.balance.ToString
-            ' The alert is sent only while the balance is above 16 and below 20, and only when
-            ' СМСбаланс_V is ticked. СМСвручную is set around the call, so ОтправитьСМС uses the
-            ' text of ТекстСМС_ТБ in place of the balance text passed here, and logs the sends as
-            ' manual. It is reset right after.
-            If Настр.СМСбаланс_V.Checked = True AndAlso Double.Parse(Настр.Баланс_Л.Text) > 16 And Double.Parse(Настр.Баланс_Л.Text) < 20 Then
-                Настр.Баланс_Л.ForeColor = Color.Orange
-                Настр.СМСвручную = True
-                ОтправитьСМС("Ваш баланс на СМС-сервисе " & Настр.Баланс_Л.Text & " руб.")
-                Настр.СМСвручную = False
-            End If
-
-            ' Zero or less marks the balance red and asks for a top-up. Any positive value ends up
-            ' green.
+            ' Zero or less marks the balance red and asks for a top-up. Any other value is green,
+            ' unless the alert below marks it orange.
             If Double.Parse(Настр.Баланс_Л.Text) <= 0 Then
                 Настр.Табло_СМС_eeee.Text = "Необходимо пополнить баланс"
                 Настр.Табло_СМС_eeee.ForeColor = Color.OrangeRed
                 Настр.Баланс_Л.ForeColor = Color.OrangeRed
             Else
                 Настр.Баланс_Л.ForeColor = Color.LimeGreen
+            End If
+
+            ' The alert is sent only while the balance is above 16 and below 20, and only when
+            ' СМСбаланс_V is ticked. It goes with its own text, as an automatic send, and the
+            ' balance checks of its own sends send no second alert.
+            If Настр.СМСбаланс_V.Checked = True AndAlso Double.Parse(Настр.Баланс_Л.Text) > 16 And Double.Parse(Настр.Баланс_Л.Text) < 20 Then
+                Настр.Баланс_Л.ForeColor = Color.Orange
+                If Not ОповещениеОбалансе Then
+                    Dim Вручную As Boolean = Настр.СМСвручную
+                    Настр.СМСвручную = False : ОповещениеОбалансе = True
+                    ОтправитьСМС("Ваш баланс на СМС-сервисе " & Настр.Баланс_Л.Text & " руб.")
+                    Настр.СМСвручную = Вручную : ОповещениеОбалансе = False
+                End If
             End If
         Else
             Настр.Табло_СМС_eeee.Text = hhh.message

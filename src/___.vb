@@ -72,6 +72,7 @@ Public Class ФЗД
     ''' </summary>
     Private Sub Me_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) _
         Handles MyBase.MouseDown, ChanalName_lbl.MouseDown
+        Me.Focus() ' the frame's keys reach it after a click, also under Mono
         If e.Button = MouseButtons.Left Then
             BarX = e.X : BarY = e.Y
         End If

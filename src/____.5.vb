@@ -7,12 +7,12 @@ Partial Public Class Фест
         Dim СчётFn As Short
 
         ChnlNumActive = 1311
-        ' The reply is used as a 1-based row number: every grid lookup below uses ChnlNB - 1, so
-        ' it must be between 1 and the row count.
+        ' The reply is used as a 1-based row number: every grid lookup below uses ChnlNB - 1. A
+        ' number outside the rows is caught by the channel-name check below.
         ChnlNB = SendMessageA(hBhWnd, WM_BHCMD, ChnlNumActive, 0)
         ' A channel whose "Вкл" cell is OrangeRed is not checked. The tick only resets the wait
         ' counter, stops itself, sends 1227 and resumes switching unless paused.
-        If Настр.СписокКаналов.Item("Вкл", ChnlNB - 1).Style.ForeColor = System.Drawing.Color.OrangeRed Then
+        If ChnlNB >= 1 AndAlso ChnlNB <= Настр.СписокКаналов.Rows.Count AndAlso Настр.СписокКаналов.Item("Вкл", ChnlNB - 1).Style.ForeColor = System.Drawing.Color.OrangeRed Then
             НетFn = 0
             Fn_тмр.Stop()
             WPARAM = 1227

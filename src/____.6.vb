@@ -65,13 +65,13 @@ Partial Public Class Фест
                 ПереключКан_тмр.Start() 'после первого отчета интервалы увеличиваются
             End If
         Else
-            ' Only one side is silent. Its counter starts again, as both do above, so the next
-            ' channel is measured for the whole period.
+            ' Only one side is silent. Both counters start again, as above, so the next channel is
+            ' measured from zero and a silence of both sides gives the combined report.
             If VUDataL < Int32.Parse(Настр.YrovenNetZvyka_CB.Text) AndAlso S4radioL > ПорогОптвОтчётов Then 'левый сработал по уровню
                 LR_тмр.Stop()
                 ВремяОтчёта = Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00")
                 ПриИзмененииКолваСработок(ВремяОтчёта, ChnlRow, ChnlName, "Нет ЗВУКА L" + "  " + Настр.СписокКаналов.Item("LL", ChnlRow).Value.ToString + " раз")
-                S4radioL = 0
+                S4radioL = 0 : S4radioR = 0
                 If (Pause_grey_bttn.Visible = True) Then 'переключение на след канал
                     Dim HexStr_0 As Integer = 1227 'hex 04cb команда (след канал)
                     Dim result As Integer = SendMessageA(hBhWnd, WM_BHCMD, HexStr_0, Nothing)
@@ -82,7 +82,7 @@ Partial Public Class Фест
                 LR_тмр.Stop()
                 ВремяОтчёта = Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00")
                 ПриИзмененииКолваСработок(ВремяОтчёта, ChnlRow, ChnlName, "Нет ЗВУКА R" + "  " + Настр.СписокКаналов.Item("RR", ChnlRow).Value.ToString + " раз")
-                S4radioR = 0
+                S4radioL = 0 : S4radioR = 0
                 If (Pause_grey_bttn.Visible = True) Then 'переключение на след канал
                     Dim HexStr_0 As Integer = 1227 'hex 04cb команда (след канал)
                     Dim result As Integer = SendMessageA(hBhWnd, WM_BHCMD, HexStr_0, Nothing)

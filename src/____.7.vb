@@ -187,7 +187,7 @@ Partial Public Class Фест
                 For i As Integer = 1 To Int16.Parse(Настр.KadrovOt4eta_CB.Text)
                     ТемаОтчёта = i.ToString & "    " & Каналл & "    " & Сообщ
                     ЗаписВотчёт.ЗаписВотчётт(ВремяОтчёта & "    " & ТемаОтчёта)
-                    If Настр.Прикр_Предв_звук_V.Checked Then
+                    If Настр.Прикр_Конкр_звук_V.Checked Then
                         ScreenShot(True)
                     Else
                         ScreenShot(False)

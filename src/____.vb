@@ -243,7 +243,10 @@ Partial Public Class Фест
         Next
 
 
+        ' Mono brings back only Left of the place Load set while the form was minimised.
+        Location = RestoreBounds.Location
         WindowState = FormWindowState.Normal '--  чтобы при запуске не сворачивалась 
+        BringToFront()
 
         Настр.Icon = My.Resources.Nastr
         Настр.ShowIcon = True

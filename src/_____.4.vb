@@ -134,11 +134,8 @@ Partial Public Class Настр
                             Else ЗаписВотчётт(ВремяЛога + "            " + Тема + "•" + "E-mail отправлено вручную " + Tabl_EM("ИмяПолучателя", i).Value)
                             End If
                         End If
-                        ' Disposing the attachments releases the screenshot files. The list is
-                        ' cleared after the first send attempt, whether it succeeded or failed, so
-                        ' only the first checked recipient receives the screenshots.
+                        ' Disposing the attachments releases the screenshot files.
                         Mail.Attachments.Dispose()
-                        Фест.СкриныДляEmail.Clear()
                     Catch ex As Exception
                         ' Error details are shown only for a manual send; automatic sends only
                         ' colour the row and write to the report.
@@ -170,7 +167,6 @@ Partial Public Class Настр
                             End If
                         End If
                         Mail.Attachments.Dispose()
-                        Фест.СкриныДляEmail.Clear()
 
                     End Try
 
@@ -181,6 +177,8 @@ Partial Public Class Настр
                 End If
             End Try
         Next
+        ' Every checked recipient has had the screenshots; the list is cleared once.
+        Фест.СкриныДляEmail.Clear()
         ' Repaints the rows' result colours, which Mono's grid does not do by itself.
         Tabl_EM.Refresh()
     End Sub
@@ -345,7 +343,8 @@ Partial Public Class Настр
                 If IO.File.Exists(RC) = True Then
                     IO.File.Delete(RC)
                 End If
-                cTestLog = SMSport.ReadExisting()
+                ' Only what has arrived: under Mono ReadExisting waits while nothing has.
+                If SMSport.BytesToRead > 0 Then cTestLog = SMSport.ReadExisting()
 
             Catch ex As Exception
                 Tablo_USB.Text = ex.Message + "  " + port + "."

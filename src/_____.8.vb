@@ -292,10 +292,9 @@ Partial Public Class Отчёт
         ' changes to them are lost.
         FromFormINI()            'ПЕРЕЧИТЫВАНИЕ НАСТРОЕК ДЛЯ ОБНОВЛЕНИЯ ТАБЛИЦЫ ОТЧЁТА
 
-        ' Resetting LastN and clearing the rows makes the append below reread the whole file. It
-        ' always uses today's file, whatever date the calendar had chosen.
+        ' Resetting LastN and clearing the rows makes the append below reread the whole file of
+        ' the date on show.
         LastN = 0
-        Datta = Now.Date.ToShortDateString       'Дата отчёта, по которой выбираем текстовик
         Tabl_Ot4et.Rows.Clear()
         ДополнитьТаблицуОтчёта(Datta)
 
@@ -365,6 +364,9 @@ Partial Public Class Отчёт
 
                 ElseIf strings.StartsWith("ТаблОтчётов Left=") Then
                     Me.Left = CInt(SplitedIN(1))
+
+                ElseIf strings.StartsWith("ТаблОтчётов Width=") Then
+                    Me.Width = CInt(SplitedIN(1))
 
                 ElseIf strings.StartsWith("ТаблОтчётов Height=") Then
                     Me.Height = CInt(SplitedIN(1))

@@ -178,7 +178,7 @@ Partial Public Class Отчёт
                     End If
                 Next
             End With
-        ElseIf Sobitie_CB.Text.Contains("Замёрз КОНКРЕТНО") Then
+        ElseIf Sobitie_CB.Text = "Замёрз КОНКРЕТНО" Then
             With Tabl_Ot4et
                 For I = 0 To .Rows.Count - 1
                     If .Item("Событие", I).Value.ToString.Contains("Замёрз КОНКРЕТНО") = False Then
@@ -205,9 +205,8 @@ Partial Public Class Отчёт
         ElseIf Sobitie_CB.Text = "нет Fn" Then
             With Tabl_Ot4et
                 For I = 0 To .Rows.Count - 1
-                    ' Exact match, unlike the Contains tests around it, so rows reading "нет Fn
-                    ' предв" are hidden under this option.
-                    If Not .Item("Событие", I).Value = "нет Fn" Then
+                    ' Rows reading "нет Fn предв" are hidden under this option.
+                    If .Item("Событие", I).Value.ToString.Contains("нет Fn") = False Or .Item("Событие", I).Value.ToString.Contains("нет Fn предв") Then
                         .Rows(I).Visible = False
                     End If
                 Next

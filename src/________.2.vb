@@ -57,9 +57,11 @@ Partial Public Class Настр
                 ElseIf Nastroika.StartsWith("Настройки Left=") Then
                     Me.Left = Stroka_as_array(1)
                 ElseIf Nastroika.StartsWith("Настройки Width=") Then
-                    Me.Width = Stroka_as_array(1)
+                    ' The saved size is the window's own. Mono still counts a border here that
+                    ' it drops when the form is shown, so that border is added back.
+                    Me.Width = Stroka_as_array(1) + Width - ClientSize.Width
                 ElseIf Nastroika.StartsWith("Настройки Height=") Then
-                    Me.Height = Stroka_as_array(1)
+                    Me.Height = Stroka_as_array(1) + Height - ClientSize.Height
                 ElseIf Nastroika.StartsWith("Хранить отчёты=") Then
                     HranitOt4eti_CB.Text = Stroka_as_array(1)
                 ElseIf Nastroika.StartsWith("Интервал опроса Fn=") Then

@@ -54,6 +54,7 @@ Public Class ФотоКартКан
     ''' difference.
     ''' </summary>
     Private Sub Me_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, ChanalName_lbl.MouseDown
+        Me.Focus() ' the frame's keys reach it after a click, also under Mono
         If e.Button = MouseButtons.Left Then
             BarX = e.X
             BarY = e.Y

@@ -19,31 +19,13 @@ End Namespace
 
 Namespace AxWMPLib
 
-    Public Class Controls
-        Private ReadOnly Плеер As AxWindowsMediaPlayer
-        Friend Sub New(ByVal п As AxWindowsMediaPlayer)
-            Плеер = п
-        End Sub
-        Public Sub play()
-            Плеер.Играть()
-        End Sub
-        Public Sub [stop]()
-            Плеер.Стоп()
-        End Sub
-    End Class
-
     Public Class AxWindowsMediaPlayer
         Inherits System.Windows.Forms.Control
 
         Public ReadOnly Property settings As New WMPLib.Settings
-        Public ReadOnly Property Ctlcontrols As Controls
         Private Файл As String = ""
         Private Звук As System.Media.SoundPlayer
         Private Конец As DateTime = DateTime.MinValue
-
-        Public Sub New()
-            Ctlcontrols = New Controls(Me)
-        End Sub
 
         Public Property URL As String
             Get

@@ -2,8 +2,9 @@
 ' Only the members the program calls. "wavein://" listens to the stand-in input device, which
 ' takes its sound from the WAV file (16-bit PCM) named by OBVILIN_WAVEIN, heard in real time from
 ' StartPlayback on and silent after its end; a file name plays that file. What is heard goes to the
-' sound output (System.Media.SoundPlayer) at the player's volume; GetVUData measures the samples
-' heard, before that volume.
+' sound output (System.Media.SoundPlayer) at the player's volume times the master volume, which
+' also applies to the rest of a sound already playing; GetVUData measures the samples heard,
+' before those volumes.
 Namespace libZPlay
 
     Public Enum TStreamFormat
@@ -41,7 +42,6 @@ Namespace libZPlay
     Public Class ZPlay
         Private ЗвукИсточник As String = ""
         Private ВходУстр As Integer = -1
-        Private ВыходУстр As Integer = -1
         Private Ошибка As String = ""
         Private ГромкЛ As Integer = 100
         Private ГромкП As Integer = 100
@@ -109,18 +109,34 @@ Namespace libZPlay
         Public Function StartPlayback() As Boolean
             If ЗвукИсточник = "" Then Return False
             Начало = DateTime.Now
-            If Байты IsNot Nothing Then
-                Dim данные As Byte() = CType(Байты.Clone(), Byte())
-                AxWMPLib.AxWindowsMediaPlayer.ГромкостьИДлина(данные, Math.Max(0, Math.Min(100, (ГромкЛ + ГромкП) \ 2)))
-                Звук = New System.Media.SoundPlayer(New IO.MemoryStream(данные))
-                Try
-                    Звук.Play()
-                Catch ex As Exception
-                    Ошибка = ex.Message
-                End Try
-            End If
+            Звучать()
             Return True
         End Function
+
+        ''' <summary>Sends the rest of the sound, from now on, to the output at the player's volume
+        ''' times the master volume; nothing at a volume of 0.</summary>
+        Private Sub Звучать()
+            If Звук IsNot Nothing Then Звук.Stop()
+            Звук = Nothing
+            If Байты Is Nothing OrElse DateTime.Now < Начало Then Return
+            Dim громк As Integer = Math.Max(0, Math.Min(100, (ГромкЛ + ГромкП) \ 2)) * Math.Max(0, Math.Min(100, (ГромкВыхЛ + ГромкВыхП) \ 2)) \ 100
+            Dim с As Integer = CInt(Math.Min(Отсчёты.Length \ Каналов, (DateTime.Now - Начало).TotalSeconds * Частота)) * Каналов
+            If громк = 0 OrElse с >= Отсчёты.Length Then Return
+            Dim поток As New IO.MemoryStream, w As New IO.BinaryWriter(поток)
+            w.Write("RIFF".ToCharArray()) : w.Write(36 + (Отсчёты.Length - с) * 2) : w.Write("WAVEfmt ".ToCharArray())
+            w.Write(16) : w.Write(1S) : w.Write(CShort(Каналов)) : w.Write(Частота) : w.Write(Частота * Каналов * 2) : w.Write(CShort(Каналов * 2)) : w.Write(16S)
+            w.Write("data".ToCharArray()) : w.Write((Отсчёты.Length - с) * 2)
+            For i As Integer = с To Отсчёты.Length - 1
+                w.Write(CShort(Отсчёты(i) * громк \ 100))
+            Next
+            поток.Position = 0
+            Звук = New System.Media.SoundPlayer(поток)
+            Try
+                Звук.Play()
+            Catch ex As Exception
+                Ошибка = ex.Message
+            End Try
+        End Sub
 
         Public Function Close() As Boolean
             If Звук IsNot Nothing Then Звук.Stop()
@@ -160,7 +176,6 @@ Namespace libZPlay
         End Function
 
         Public Function SetWaveOutDevice(ByVal nDeviceIndex As Integer) As Boolean
-            ВыходУстр = nDeviceIndex
             Return True
         End Function
 
@@ -180,6 +195,7 @@ Namespace libZPlay
         ''' <summary>The output device's volume: what is heard, not what GetVUData measures.</summary>
         Public Function SetMasterVolume(ByVal nLeftVolume As Integer, ByVal nRightVolume As Integer) As Boolean
             ГромкВыхЛ = nLeftVolume : ГромкВыхП = nRightVolume
+            Звучать()
             Return True
         End Function
 

@@ -1,5 +1,6 @@
 /* Stand-in for the Windows DLLs the program calls (user32, gdi32, winmm), built as
- * libuser32.so beside the program; App.config maps gdi32 and winmm to it.
+ * libuser32.so beside the program (and copied as libwinmm.so, where Mono looks for winmm);
+ * App.config maps user32 and gdi32 to it.
  *  - Windows are X windows. FindWindow looks for a top-level window by WM_CLASS class and title.
  *  - SendMessageA/PostMessage reach the stand-in tuner through the Unix socket named in its
  *    window's _OBVILIN_SOCKET property: the line "msg wParam lParam\n" goes out, the reply line

@@ -121,14 +121,41 @@ Public Class PanelEventsTests
                    Assert.Equal(ф.Width - 1, ф.age_RR.Left)
                    Assert.Equal(ф.Width, ф.age_BB.Width)
                    ф.Width -= 10
-                   Dim плеер As ObviLin.libZPlay.ZPlay = Поле(ф, "player"), л, п As Integer
-                   Выз(ф.GromkProsl_Bttn, "OnClick", EventArgs.Empty)
-                   плеер.GetMasterVolume(л, п)
-                   Assert.Equal(If(ф.SoundOnOff_V.Checked, 100, 0), л)
-                   Выз(ф.GromkProsl_Bttn, "OnClick", EventArgs.Empty)
-                   плеер.GetMasterVolume(л, п)
-                   Assert.Equal(If(ф.SoundOnOff_V.Checked, 100, 0), л)
-                   плеер.SetMasterVolume(100, 100)
                End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' What is heard, written by the sound output to a file: with listening switched off the
+    ''' input is not heard; switched on, the rest of what is playing is.
+    ''' </summary>
+    <Fact>
+    Public Sub ListeningThroughTheSpeakersFollowsItsButton()
+        Dim конф = Path.Combine(Ui.Папка, "alsa-file.conf"), слышно = Path.Combine(Ui.Папка, "heard.raw")
+        File.WriteAllText(конф, "pcm.!default { type file; slave.pcm { type null }; file ""|cat >> '" & слышно & "'""; format ""raw"" }" & vbLf)
+        File.Delete(слышно)
+        Dim прежний = Environment.GetEnvironmentVariable("ALSA_CONFIG_PATH")
+        Dim Звук = Function() File.Exists(слышно) AndAlso File.ReadAllBytes(слышно).Any(Function(б) б <> 0)
+        Environment.SetEnvironmentVariable("ALSA_CONFIG_PATH", конф)
+        Try
+            Ui.Run(Sub()
+                       Dim ф = Forms.Фест
+                       ' Switched off by the button, from whichever state it is in.
+                       If Not ф.SoundOnOff_V.Checked Then Выз(ф.GromkProsl_Bttn, "OnClick", EventArgs.Empty)
+                       Выз(ф.GromkProsl_Bttn, "OnClick", EventArgs.Empty)
+                   End Sub)
+            SoundTests.Слушать(SoundTests.Wav({1, 1, 3}))
+            Ui.Pump(600)
+            Assert.False(Звук())
+            Ui.Run(Sub() Выз(Forms.Фест.GromkProsl_Bttn, "OnClick", EventArgs.Empty))
+            For i = 1 To 30
+                If Звук() Then Exit For
+                Ui.Pump(100)
+            Next
+            Assert.True(Звук())
+        Finally
+            Environment.SetEnvironmentVariable("ALSA_CONFIG_PATH", прежний)
+            Ui.Run(Sub() If Not Forms.Фест.SoundOnOff_V.Checked Then Выз(Forms.Фест.GromkProsl_Bttn, "OnClick", EventArgs.Empty))
+            Environment.SetEnvironmentVariable("OBVILIN_WAVEIN", Nothing)
+        End Try
     End Sub
 End Class

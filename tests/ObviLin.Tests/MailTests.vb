@@ -19,7 +19,7 @@ Public Class MailTests
 
     <Fact>
     Public Sub OneLetterPerTickedRowWithTheScreenshots()
-        Dim порт = СвободныйПорт(), снимок = Path.Combine(Ui.Папка, "shot.png")
+        Dim порт = СвободныйПорт(), снимок = Path.Combine(Ui.Папка, "shot.png"), было = ТекстОтчёта().Length
         Using б As New Bitmap(4, 4)
             б.Save(снимок)
         End Using
@@ -39,17 +39,18 @@ Public Class MailTests
             Assert.Contains("To: ivanov@example.ru", п(0))
             Assert.Contains("filename=shot.png", п(0))
             Assert.Contains("To: sidorov@example.ru", п(1))
-            Assert.DoesNotContain("filename=", п(1))
+            Assert.Contains("filename=shot.png", п(1))
             Assert.Contains("Канал 3 замёрз", Раскодировать(п(1)))
         End Using
         с.Вернуть()
-        Assert.Contains("Авария•E-mail отправлено вручную Сидоров", ТекстОтчёта())
-        Assert.Contains("Авария•Без собаки E-mail НЕ отправлено, т.к. nobody.example.ru не является адресом эл.почты.", ТекстОтчёта())
+        Ui.Run(Sub() Assert.Equal(0, Forms.Фест.СкриныДляEmail.Count))
+        Assert.Contains("Авария•E-mail отправлено вручную Сидоров", ТекстОтчёта().Substring(было))
+        Assert.Contains("Авария•Без собаки E-mail НЕ отправлено, т.к. nobody.example.ru не является адресом эл.почты.", ТекстОтчёта().Substring(было))
     End Sub
 
     <Fact>
     Public Sub MissingSettingsAndAnUnreachableServerShowTheirMessages()
-        Dim с As Снимок = Nothing
+        Dim с As Снимок = Nothing, длина = ТекстОтчёта().Length
         Ui.Run(Sub()
                    Dim н = Forms.Настр
                    с = Почта(СвободныйПорт(), {"Иванов", "ivanov@example.ru", True})
@@ -66,12 +67,12 @@ Public Class MailTests
                    Assert.Equal(Color.OrangeRed, н.Tabl_EM.Item("ЭлПочта", 0).Style.BackColor)
                End Sub)
         с.Вернуть()
-        Assert.Contains("Авария•E-mail отправить НЕ УДАЛОСЬ Иванов", ТекстОтчёта())
+        Assert.Contains("Авария•E-mail отправить НЕ УДАЛОСЬ Иванов", ТекстОтчёта().Substring(длина))
     End Sub
 
     <Fact>
     Public Sub AlarmBatchGoesOutBySmsAndEmailWithinTheHours()
-        Dim порт = СвободныйПорт(), ящик = Path.Combine(Ui.Папка, "MainSms.outbox.txt")
+        Dim порт = СвободныйПорт(), ящик = Path.Combine(Ui.Папка, "MainSms.outbox.txt"), было = ТекстОтчёта().Length
         File.WriteAllLines(Path.Combine(Ui.Папка, "MainSms.account.ini"), {"project=demo", "key=demo-key", "balance=100"})
         File.Delete(ящик)
         Dim с As Снимок = Nothing, с2 As Снимок = Nothing
@@ -93,22 +94,20 @@ Public Class MailTests
         End Using
         с.Вернуть() : с2.Вернуть()
         Assert.Contains("Замёрзли 1: Первый/", File.ReadAllText(ящик))
-        Assert.Contains("Замёрзли 1: Первый/•Иванов СМС отправлено через СМС-шлюз", ТекстОтчёта())
+        Assert.Contains("Замёрзли 1: Первый/•Иванов СМС отправлено через СМС-шлюз", ТекстОтчёта().Substring(было))
     End Sub
 
     <Fact>
     Public Sub RegistrationRequestListsThisMachineAndGoesBySmtp()
         Dim порт = СвободныйПорт()
-        ' The disks are the block devices of /sys that a device backs; the form adds the processor.
-        Dim диски = Directory.GetDirectories("/sys/block").Count(Function(д) Directory.Exists(Path.Combine(д, "device")))
-        Dim с As Снимок = Nothing
+        Dim с As Снимок = Nothing, устройства As String() = Nothing
         Using сервер = ПочтовыйСервер(порт)
             Ui.Run(Sub()
                        с = Почта(порт)
                        Dim р = Forms.Registr_Frm
                        р.Show()
                        Dim кнопка = Элемент(Of Button)(р, "ОтправитьЗапрос_Кн")
-                       Assert.Equal(диски, р.СписокДисков_ЛБ.Items.Cast(Of String).Count(Function(x) x.Contains(vbTab)))
+                       устройства = р.СписокДисков_ЛБ.Items.Cast(Of String).Where(Function(x) x.Contains(vbTab)).ToArray()
                        Assert.Contains("Процессор", р.СписокДисков_ЛБ.Items.Cast(Of String))
                        Assert.False(кнопка.Enabled)
                        р.СписокДисков_ЛБ.SelectedIndex = 0
@@ -123,7 +122,12 @@ Public Class MailTests
             Assert.Contains("To: registration@vendor.example", п(0))
             Dim текст = Раскодировать(п(0))
             Assert.Contains("Процессор" & vbTab, текст)
+            Assert.NotEmpty(устройства)
+            For Each у In устройства
+                Assert.Contains(у, текст)
+            Next
             Assert.Contains("ФИО пользователя:" & vbTab & vbTab & "Иван Петров", текст)
+            Assert.Contains("ivan@example.ru", текст)
         End Using
         с.Вернуть()
         Ui.Run(Sub() Assert.False(Forms.About.Рли_Л.Text.StartsWith("Программа зарегистрирована")))

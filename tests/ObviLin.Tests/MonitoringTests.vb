@@ -334,6 +334,31 @@ Public Class MonitoringTests
         Assert.Equal(1, Тюнер.Было("1304 65535"))
     End Sub
 
+    ''' <summary>A channel the settings list lacks: carrier control stops with its message and
+    ''' report line, and the program goes on.</summary>
+    <Fact>
+    Public Sub ChannelTheListLacksStopsCarrierControl()
+        File.WriteAllLines(Тюнер.Профиль, {"Name=Первый", "Name=Второй", "Name=Третий", "Name=Четвёртый"})
+        Thread.Sleep(300)
+        SyncLock Ui.Сообщения : Ui.Сообщения.Clear() : End SyncLock
+        Try
+            Выбрать(4)
+            Ui.Run(Sub()
+                       Ф.Fn_тмр.Start()
+                       Выз(Ф, "Fn_тмр_Tick", Ф, EventArgs.Empty)
+                       Assert.False(Ф.Fn_тмр.Enabled)
+                   End Sub)
+            Ui.Pump(400)
+            Assert.Contains("Контроль Fn  ВЫКЛючен программно из-за неправильного номера канала", Новое())
+            SyncLock Ui.Сообщения
+                Assert.Contains(Ui.Сообщения, Function(т) т.Contains("Номер канала  4  неправильный"))
+            End SyncLock
+        Finally
+            Тюнер.Каналы("", "")
+            Выбрать(1)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub TunerIsFoundOnlyUnderItsInstance()
         Ui.Run(Sub()
@@ -345,43 +370,124 @@ Public Class MonitoringTests
                End Sub)
     End Sub
 
+    ''' <summary>A real click at a point of the screen, then real keys, as the user gives them.</summary>
+    Private Shared Sub Нажать(ByVal точка As Point, ParamArray ByVal клавиши() As String)
+        Process.Start("xdotool", "mousemove " & точка.X & " " & точка.Y & " click 1").WaitForExit()
+        Ui.Pump(300)
+        For Each к In клавиши
+            Process.Start("xdotool", "key " & к).WaitForExit()
+            Ui.Pump(300)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Keys stay with a control of another form until a click on a frame gives them to it: then
+    ''' arrows move (Ctrl+arrows size) the frame, S saves its ini and Q reads it back; SCREENs
+    ''' comes back to its saved place when it is made again.
+    ''' </summary>
     <Fact>
-    Public Sub FramesMoveSaveAndComeBackFromTheirIni()
+    Public Sub FramesTakeTheKeysAfterAClickAndComeBackFromTheirIni()
         Dim папка = Path.Combine(Ui.Папка, "Настройки")
         Dim файлы = {"ФЗД.ini", "ФотоКартКан.ini", "Screens.ini", "Fn.ini", "Ст.ini", "Prosmotr.ini"}
         Dim было = файлы.Select(Function(ф) If(File.Exists(Path.Combine(папка, ф)), File.ReadAllText(Path.Combine(папка, ф)), Nothing)).ToList()
+        Dim чужая As New Form With {.StartPosition = FormStartPosition.Manual, .Location = New Point(1300, 900), .Size = New Size(200, 60)}
+        Dim поле As New TextBox
+        Dim места As New Dictionary(Of Form, Rectangle)
+        Ui.Run(Sub()
+                   чужая.Controls.Add(поле)
+                   чужая.Show()
+                   For Each р As Form In {Forms.ФЗД, Forms.ФотоКартКан, Forms.SCREENs}
+                       места(р) = р.Bounds
+                   Next
+               End Sub)
         Try
-            Ui.Run(Sub()
-                       Dim рамки As Form() = {Forms.ФЗД, Forms.SCREENs, Forms.Tablo_Fn, Forms.Tablo_Static, Forms.Prosmotr}
-                       For Each р In рамки
-                           Dim виден = р.Visible
+            For Each имяРамки In {"ФЗД", "ФотоКартКан", "Tablo_Fn", "Tablo_Static"}
+                Dim р As Form = Nothing, метка As Control = Nothing, верх, ширина As Integer
+                Dim Середина = Function() метка.PointToScreen(New Point(метка.Width \ 2, метка.Height \ 2))
+                Ui.Run(Sub()
+                           р = CType(Forms.GetType().GetProperty(имяРамки).GetValue(Forms), Form)
                            р.Show()
-                           Выз(р, "OnKeyDown", New KeyEventArgs(Keys.Down))
-                           Dim верх = р.Top
-                           Выз(р, "OnKeyDown", New KeyEventArgs(Keys.S))
-                           р.Top -= 7
-                           Выз(р, "OnKeyDown", New KeyEventArgs(Keys.Q))
-                           Assert.Equal(верх, р.Top)
-                           If р Is Forms.ФЗД Or р Is Forms.SCREENs Then р.Visible = виден Else р.Close()
+                           ' A place on the right where no other window is.
+                           Dim окна = Application.OpenForms.Cast(Of Form)().Where(Function(ф) ф IsNot р AndAlso ф.Visible).Select(Function(ф) ф.Bounds).ToList()
+                           р.Location = Enumerable.Range(0, 40).Select(Function(i) New Point(1590 - р.Width, i * 20)).
+                               First(Function(т) Not окна.Any(Function(о) о.IntersectsWith(New Rectangle(т, р.Size))))
+                           метка = р.Controls.Find(If(имяРамки.StartsWith("Tablo"), "Tablo_lbl", "ChanalName_lbl"), False)(0)
+                           верх = р.Top : ширина = р.Width
+                           поле.Focus()
+                       End Sub)
+                Dim точка As Point
+                Ui.Run(Sub() точка = Середина())
+                Нажать(точка, "Down", "ctrl+Right", "s")
+                ' ФотоКартКан's ini keeps its size, the others' their place.
+                Dim Мера = Function() If(имяРамки = "ФотоКартКан", р.Width - ширина, р.Top - верх)
+                Ui.Run(Sub()
+                           Assert.True(Мера() = 1, имяРамки)
+                           If имяРамки = "ФотоКартКан" Then р.Width -= 7 Else р.Top -= 7
+                           точка = Середина()
+                       End Sub)
+                Нажать(точка, "q")
+                Ui.Run(Sub()
+                           Assert.True(Мера() = 1, имяРамки)
+                           If имяРамки.StartsWith("Tablo") Then р.Close()
+                       End Sub)
+            Next
+
+            ' SCREENs: a point of its own, under no tile and no other window.
+            Dim ск As ObviLin.SCREENs = Nothing, место, свободная As Point
+            Ui.Run(Sub()
+                       ск = Forms.SCREENs
+                       ск.Location = New Point(ск.Left + 5, ск.Top + 3)
+                       место = ск.Location
+                       Dim окна = Application.OpenForms.Cast(Of Form)().Where(Function(ф) ф IsNot ск AndAlso ф.Visible).Select(Function(ф) ф.Bounds).ToList()
+                       For y = 5 To ск.Height - 5 Step 7
+                           For x = 5 To ск.Width - 5 Step 7
+                               Dim т = ск.PointToScreen(New Point(x, y))
+                               If ск.GetChildAtPoint(New Point(x, y)) Is Nothing AndAlso Not окна.Any(Function(о) о.Contains(т)) Then свободная = т : Exit For
+                           Next
+                           If Not свободная.IsEmpty Then Exit For
                        Next
-                       Dim фр = Forms.ФотоКартКан
-                       Выз(фр, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Right))
-                       Dim ширина = фр.Width
-                       Выз(фр, "OnKeyDown", New KeyEventArgs(Keys.S))
-                       фр.Width -= 7
-                       Выз(фр, "OnKeyDown", New KeyEventArgs(Keys.Q))
-                       Assert.Equal(ширина, фр.Width)
-                       Выз(фр, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Left))
-                       Forms.ФЗД.НастрРамкиЗамиранияФЗД()
+                       поле.Focus()
+                   End Sub)
+            Assert.False(свободная.IsEmpty)
+            Нажать(свободная, "s")
+            Assert.Contains("Screens Top=" & место.Y, File.ReadAllText(Path.Combine(папка, "Screens.ini")))
+            Dim новый As ObviLin.SCREENs = Nothing
+            Ui.Run(Sub()
+                       новый = New ObviLin.SCREENs()
+                       новый.Show()
+                   End Sub)
+            Ui.Pump(300)
+            Ui.Run(Sub()
+                       Assert.Equal(место, новый.Location)
+                       новый.Dispose()
+                   End Sub)
+
+            ' Prosmotr's keys, as its form raises them.
+            Ui.Run(Sub()
+                       Dim п = Forms.Prosmotr
+                       п.Show()
+                       Выз(п, "OnKeyDown", New KeyEventArgs(Keys.Down))
+                       Dim верх = п.Top
+                       Выз(п, "OnKeyDown", New KeyEventArgs(Keys.S))
+                       п.Top -= 7
+                       Выз(п, "OnKeyDown", New KeyEventArgs(Keys.Q))
+                       Assert.Equal(верх, п.Top)
+                       п.Close()
                    End Sub)
         Finally
             For i = 0 To файлы.Length - 1
-                If было(i) IsNot Nothing Then File.WriteAllText(Path.Combine(папка, файлы(i)), было(i))
+                If было(i) IsNot Nothing Then File.WriteAllText(Path.Combine(папка, файлы(i)), было(i)) Else File.Delete(Path.Combine(папка, файлы(i)))
             Next
             Ui.Run(Sub()
+                       чужая.Dispose()
+                       For Each м In места
+                           м.Key.Bounds = м.Value
+                       Next
                        Forms.ФЗД.НастрРамкиЗамиранияФЗД()
                        Forms.SCREENs.NastrFromINI()
                    End Sub)
+            ' A click raises the frame it gives the keys to: the tuner's picture goes back on top.
+            Process.Start("xdotool", "search --class TMain windowraise").WaitForExit()
         End Try
     End Sub
 End Class

@@ -34,7 +34,7 @@ Public Class ReportTests
         Directory.CreateDirectory(Path.Combine(папка, "02.01.2001"))
         File.WriteAllLines(Path.Combine(папка, "02.01.2001.txt"), {"08:00:00            Программа ОТКРЫТА",
             "08:10:00    пр    Первый    Замёрз 1 раз", "08:10:10    1    Первый    Замёрз КОНКРЕТНО 1 раз",
-            "08:12:00    О    Первый    ОТТАЯЛ", "09:00:10    1    Второй    нет Fn 1 раз", "09:03:00    В    Второй    Fn восстановлена"})
+            "08:12:00    О    Первый    ОТТАЯЛ", "09:00:05    пр    Второй    нет Fn предв", "09:00:10    1    Второй    нет Fn 1 раз", "09:03:00    В    Второй    Fn восстановлена"})
         Using б As New Bitmap(8, 8) : б.Save(Снимок.Replace("\", "/")) : End Using
         File.Delete(ИниОтчёта)
         Dim ф As ObviLin.Отчёт = Nothing
@@ -43,22 +43,28 @@ Public Class ReportTests
                    ф.Show()
                    ф.PickDate_Clndr.SetDate(New Date(2001, 1, 2))
                    Assert.Equal("02.01.2001", ф.AnotherDate_Lbl.Text)
-                   Assert.Equal(6, Видимые(ф).Length)
+                   ' The refresh button reloads the date on show.
+                   ф.ОбновитьТаблицу_кн.PerformClick()
+                   Assert.Equal("08:00:00", Видимые(ф)(0))
+                   Assert.Equal(7, Видимые(ф).Length)
                    Assert.Equal(Color.OrangeRed, ф.Tabl_Ot4et("Событие", 2).Style.BackColor)
                    Assert.Equal(Color.Aquamarine, ф.Tabl_Ot4et("Событие", 3).Style.BackColor)
 
                    Нажать(ф.Kanal_CB, "Второй")
-                   Assert.Equal({"09:00:10", "09:03:00"}, Видимые(ф))
-                   Нажать(ф.Sobitie_CB, "Все нет Fn")
+                   Assert.Equal({"09:00:05", "09:00:10", "09:03:00"}, Видимые(ф))
+                   Нажать(ф.Sobitie_CB, "нет Fn")
                    Assert.Equal({"09:00:10"}, Видимые(ф))
+                   Нажать(ф.Kanal_CB, "ВСЕ каналы")
+                   Нажать(ф.Sobitie_CB, "Замёрз КОНКРЕТНО  &  нет Fn")
+                   Assert.Equal({"08:10:10", "09:00:05", "09:00:10"}, Видимые(ф))
                    ф.VseStroki_кн.PerformClick()
                    Выз(ф.СкрытьНеконкретные_ЛКн, "OnClick", EventArgs.Empty)
                    Выз(Элемент(Of Control)(ф, "СкрытьДействия_ЛКн"), "OnClick", EventArgs.Empty)
                    Assert.Equal({"08:10:10", "08:12:00", "09:00:10", "09:03:00"}, Видимые(ф))
 
                    ф.Tabl_Ot4et.ClearSelection()
-                   ф.Tabl_Ot4et("Событие", 4).Selected = True
                    ф.Tabl_Ot4et("Событие", 5).Selected = True
+                   ф.Tabl_Ot4et("Событие", 6).Selected = True
                    Выз(ф.DlitAvarii_lbl, "OnClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                    Assert.Equal("00:02:50", ф.DlitAvarii_lbl.Text)
 

@@ -12,10 +12,6 @@ Public Class SmsTests
         File.Delete(Исходящие)
     End Sub
 
-    Private Shared Function Ящик() As String
-        Return If(File.Exists(Исходящие), File.ReadAllText(Исходящие), "")
-    End Function
-
     ''' <summary>Chooses a route, fills the phone table and the text, and sends as the button does.</summary>
     Private Shared Function Отправить(ByVal путь As RadioButton, ByVal текст As String, ParamArray ByVal строки()() As Object) As Снимок
         Dim н = Forms.Настр
@@ -31,34 +27,17 @@ Public Class SmsTests
     End Function
 
     <Fact>
-    Public Sub GatewaySendsTheTickedRowsAndChargesTheAccount()
+    Public Sub GatewaySendsTheTickedRowsChargesTheAccountAndShowsRefusals()
         Счёт("100")
-        Dim с As Снимок = Nothing
+        Dim с As Снимок = Nothing, было = ТекстОтчёта().Length
         Ui.Run(Sub()
                    Dim н = Forms.Настр
                    н.Проект_ТБ.Text = "demo" : н.КлючПроекта_ТБ.Text = "demo-key"
-                   с = Отправить(н.Шлюз_тчк, "Канал 3 замёрз", {"+7 912 345-67-89", "Иванов", True}, {"8 912 000-00-00", "Петров", False}, {"8-912-1x", "Сидоров", True}, {"12", "Краткий", True})
+                   с = Отправить(н.Шлюз_тчк, "Канал 3 замёрз", {"+7 912 345-67-89", "Иванов", True}, {"8 912 000-00-00", "Петров", False}, {"8-912-1x", "Сидоров", True}, {"12", "Краткий", True}, {"123-45", "Кривой", True})
                    Assert.Equal(Color.Green, н.Tabl_СМС.Item("Nтелефона", 0).Style.BackColor)
+                   ' A number the service does not take.
+                   Assert.Equal(Color.OrangeRed, н.Tabl_СМС.Item("Nтелефона", 4).Style.BackColor)
                    Assert.Equal("98,5", н.Баланс_Л.Text)
-               End Sub)
-        с.Вернуть()
-        Assert.Equal({"79123456789" & vbTab & "Канал 3 замёрз"}, File.ReadAllLines(Исходящие).Select(Function(л) л.Substring(20)))
-        Assert.Contains("Канал 3 замёрз•Иванов СМС отправлено вручную через СМС-шлюз", ТекстОтчёта())
-        Assert.Contains("Канал 3 замёрз•Сидоров СМС НЕ отправлено, т.к. номер телефона не является числом.", ТекстОтчёта())
-        Assert.Contains("Канал 3 замёрз•Краткий СМС НЕ отправлено, т.к. номер телефона лишком короткий.", ТекстОтчёта())
-    End Sub
-
-    <Fact>
-    Public Sub GatewayRefusalsShowAsTheCodeWritesThem()
-        Счёт("1")
-        Dim с As Снимок = Nothing
-        Ui.Run(Sub()
-                   Dim н = Forms.Настр
-                   н.Проект_ТБ.Text = "demo" : н.КлючПроекта_ТБ.Text = "demo-key"
-                   ' Too little money for the first, a number the service does not take for the second.
-                   с = Отправить(н.Шлюз_тчк, "Отказ", {"+7 912 345-67-89", "Иванов", True}, {"123-45", "Кривой", True})
-                   Assert.Equal(Color.OrangeRed, н.Tabl_СМС.Item("Nтелефона", 0).Style.BackColor)
-                   Assert.Equal(Color.OrangeRed, н.Tabl_СМС.Item("Nтелефона", 1).Style.BackColor)
                    н.КлючПроекта_ТБ.Text = "чужой"
                    Выз(н.ОтправитьСМС_Кн, "OnClick", EventArgs.Empty)
                    Assert.Equal("Неверный проект или ключ", н.Табло_СМС_eeee.Text)
@@ -67,15 +46,21 @@ Public Class SmsTests
                    Assert.Equal("Сообщение пустое", н.Табло_СМС_eeee.Text)
                End Sub)
         с.Вернуть()
-        Assert.Equal("", Ящик())
-        Assert.Contains("Отказ•Кривой СМС через СМС-шлюз отправить НЕ УДАЛОСЬ", ТекстОтчёта())
+        Assert.Equal({"79123456789" & vbTab & "Канал 3 замёрз"}, File.ReadAllLines(Исходящие).Select(Function(л) л.Substring(20)))
+        Dim отчёт = ТекстОтчёта().Substring(было)
+        Assert.Contains("Канал 3 замёрз•Иванов СМС отправлено вручную через СМС-шлюз", отчёт)
+        Assert.Contains("Канал 3 замёрз•Сидоров СМС НЕ отправлено, т.к. номер телефона не является числом.", отчёт)
+        Assert.Contains("Канал 3 замёрз•Краткий СМС НЕ отправлено, т.к. номер телефона лишком короткий.", отчёт)
+        Assert.Contains("Канал 3 замёрз•Кривой СМС через СМС-шлюз отправить НЕ УДАЛОСЬ", отчёт)
     End Sub
 
+    ''' <summary>One refresh at a balance between 16 and 20 sends one alert, with its own text, to
+    ''' each ticked recipient; the balance stays orange.</summary>
     <Fact>
     Public Sub TableQueriesAndTheLowBalanceAlert()
-        Счёт("19")
-        Dim ини = Path.Combine(Ui.Папка, "Настройки", "НастрСМС.ini"), было = File.ReadAllBytes(ини)
-        File.WriteAllLines(ини, {"Проект=demo", "Ключ проекта=demo-key", "", "+7 912 345-67-89•Иванов•True", "12345•Короткий•True"})
+        Счёт("19.9")
+        Dim ини = Path.Combine(Ui.Папка, "Настройки", "НастрСМС.ini"), было = File.ReadAllBytes(ини), отчёт = ТекстОтчёта().Length
+        File.WriteAllLines(ини, {"Проект=demo", "Ключ проекта=demo-key", "", "+7 912 345-67-89•Иванов•True", "12345•Короткий•True", "8 912 000-00-01•Петров•True"})
         Dim с As Снимок = Nothing
         Try
             Ui.Run(Sub()
@@ -88,17 +73,22 @@ Public Class SmsTests
                        Assert.Equal("Мобильный оператор 7912", н.Tabl_СМС.Item("ОператорСС", 0).Value)
                        Assert.Equal("??", н.Tabl_СМС.Item("Стоимость", 1).Value)
                        Assert.Equal("НЕ ОПРЕДЕЛЁН", н.Tabl_СМС.Item("Регион", 1).Value)
+                       Assert.Equal("16,9", н.Баланс_Л.Text)
+                       Assert.Equal(Color.Orange, н.Баланс_Л.ForeColor)
                    End Sub)
         Finally
             File.WriteAllBytes(ини, было)
             с?.Вернуть()
         End Try
-        Assert.Contains("79123456789" & vbTab & "Пополните баланс", Ящик())
+        Assert.Equal({"79123456789" & vbTab & "Ваш баланс на СМС-сервисе 19,9 руб.", "79120000001" & vbTab & "Ваш баланс на СМС-сервисе 19,9 руб."},
+                     File.ReadAllLines(Исходящие).Select(Function(л) л.Substring(20)))
+        Assert.Contains("Ваш баланс на СМС-сервисе 19,9 руб.•Петров СМС отправлено через СМС-шлюз", ТекстОтчёта().Substring(отчёт))
     End Sub
 
     <Fact>
     Public Sub ModemSendsThroughTheStandInOnASerialPort()
         Dim порт = Path.Combine(Ui.Папка, "ttyUSB-test"), ящик = Path.Combine(Ui.Папка, "GsmModem.outbox.txt")
+        Dim было = ТекстОтчёта().Length
         File.Delete(ящик)
         Dim с As Снимок = Nothing
         Using модем As New Программа(Path.Combine(ПапкаПрограммы, "gsmmodem"), порт & " " & ящик)
@@ -117,7 +107,7 @@ Public Class SmsTests
                    End Sub)
         End Using
         Assert.EndsWith(vbTab & "89123456789" & vbTab & "Kanal 3 zamerz", File.ReadAllText(ящик).TrimEnd())
-        Assert.Contains("Kanal 3 zamerz•Иванов СМС отправлено вручную через модем", ТекстОтчёта())
+        Assert.Contains("Kanal 3 zamerz•Иванов СМС отправлено вручную через модем", ТекстОтчёта().Substring(было))
         ' With the modem gone the port cannot be opened.
         Ui.Run(Sub()
                    Dim н = Forms.Настр
@@ -128,9 +118,45 @@ Public Class SmsTests
         с.Вернуть()
     End Sub
 
+    ''' <summary>
+    ''' The port list names the modem with its model and a port that answers nothing by its name
+    ''' alone. The refresh runs without waiting for it: were it to hang on the silent port, closing
+    ''' that port frees it.
+    ''' </summary>
+    <Fact>
+    Public Sub PortRefreshListsTheModemAndASilentPort()
+        Dim модемный = "/dev/ttyUSB7", тихий = "/dev/ttyUSB8", вовремя = False
+        Dim список As String() = Nothing
+        Try
+            Using модем As New Программа(Path.Combine(ПапкаПрограммы, "gsmmodem"), модемный & " " & Path.Combine(Ui.Папка, "GsmModem.outbox.txt")),
+                  молчун As New Программа("/usr/bin/python3", "-c ""import os,pty,sys,time; m,s=pty.openpty(); os.symlink(os.ttyname(s),sys.argv[1]); print('on',flush=True); time.sleep(120)"" " & тихий)
+                For i = 1 To 100
+                    If модем.Вывод.Contains("GSM modem on") AndAlso молчун.Вывод.Contains("on") Then Exit For
+                    Threading.Thread.Sleep(50)
+                Next
+                Dim с As Снимок = Nothing
+                Dim обновление = Task.Run(Sub() Ui.Run(Sub()
+                                                           Dim н = Forms.Настр
+                                                           с = New Снимок(н.Potok_CB, н.Port_CB)
+                                                           н.Potok_CB.Text = "9600"
+                                                           Выз(н.RefreshPorts_bttn, "OnClick", EventArgs.Empty)
+                                                           список = н.Port_CB.Items.Cast(Of String)().ToArray()
+                                                       End Sub))
+                вовремя = обновление.Wait(30000)
+                If Not вовремя Then молчун.Dispose() : обновление.Wait()
+                с.Вернуть()
+            End Using
+        Finally
+            File.Delete(модемный) : File.Delete(тихий)
+        End Try
+        Assert.True(вовремя)
+        Assert.Contains(модемный & " • GSM-MODEM-STANDIN", список)
+        Assert.Contains(тихий, список)
+    End Sub
+
     <Fact>
     Public Sub HttpGatewayGetsTheUrlThroughTheBuiltInBrowser()
-        Dim порт = СвободныйПорт()
+        Dim порт = СвободныйПорт(), было = ТекстОтчёта().Length
         Dim с As Снимок = Nothing
         Using сервер As New ВебСервер(порт) With {.Ответ = Function(з) If(з.RawUrl.EndsWith("key=k123"), "Сообщение принято", "error: неверный ключ")}
             Ui.Run(Sub()
@@ -147,8 +173,8 @@ Public Class SmsTests
                    End Sub)
             Assert.Equal("/send/mts.php?text=Канал_3_замёрз&phone=89123456789&key=k123", сервер.Запросы(0))
         End Using
-        Assert.Contains("Канал 3 замёрз•Иванов СМС отправлено вручную через http-шлюз", ТекстОтчёта())
-        Assert.Contains("Канал 3 замёрз•Иванов СМС вручную через http-шлюз отправить НЕ УДАЛОСЬ", ТекстОтчёта())
+        Assert.Contains("Канал 3 замёрз•Иванов СМС отправлено вручную через http-шлюз", ТекстОтчёта().Substring(было))
+        Assert.Contains("Канал 3 замёрз•Иванов СМС вручную через http-шлюз отправить НЕ УДАЛОСЬ", ТекстОтчёта().Substring(было))
         с.Вернуть()
     End Sub
 

@@ -10,7 +10,7 @@ Public Class SoundTests
     Private Const Все As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
 
     ''' <summary>Stereo 16-bit WAV: per part the left and right amplitude (0..1) and its seconds.</summary>
-    Private Shared Function Wav(ParamArray части As Double()()) As String
+    Friend Shared Function Wav(ParamArray части As Double()()) As String
         Dim путь = Path.Combine(Path.GetTempPath(), "obvilin-" & Guid.NewGuid().ToString("N") & ".wav")
         Dim отсчёты As New List(Of Short)
         For Each ч In части
@@ -29,7 +29,7 @@ Public Class SoundTests
     End Function
 
     ''' <summary>Points the input at the file and restarts the player as the device lists do.</summary>
-    Private Shared Sub Слушать(ByVal wav As String)
+    Friend Shared Sub Слушать(ByVal wav As String)
         Environment.SetEnvironmentVariable("OBVILIN_WAVEIN", wav)
         Ui.Run(Sub()
                    Forms.Фест.Show()
@@ -59,6 +59,11 @@ Public Class SoundTests
         Threading.Thread.Sleep(Math.Max(0, CInt((начало.AddSeconds(с) - DateTime.Now).TotalMilliseconds)))
     End Sub
 
+    ''' <summary>
+    ''' After any report both sides are measured from zero, so a silence of both sides that
+    ''' follows one side's gives the combined report; the alarm stage's snapshots follow its own
+    ''' box (attach), the warning stage's its own (do not).
+    ''' </summary>
     <Fact>
     Public Sub SilenceLeftThenBothThenSoundGivesReportsAlarmsAndRestore()
         Dim канал = Path.Combine(Ui.Папка, "CHANNELs", "Первый.wav")
@@ -67,6 +72,9 @@ Public Class SoundTests
         Dim н = Настр()
         Ui.Run(Sub()
                    н.Отчётов_CB.Text = "10" : н.YrovenNetZvyka_CB.Text = "16" : н.смсНЕТзв_V.Checked = True
+                   н.FotoOt4et_V.Checked = True : н.KadrovOt4eta_CB.Text = "1"
+                   н.Прикр_Предв_звук_V.Checked = False : н.Прикр_Конкр_звук_V.Checked = True
+                   Forms.Фест.СкриныДляEmail.Clear()
                    н.СписокКаналов.Item("Звук", 0).Style.BackColor = Color.LimeGreen
                    н.СписокКаналов.Item("Карт", 0).Value = "0"
                    Поле("Nсработок", CByte(2)) : Forms.Фест.смсНЕТзв = ""
@@ -76,19 +84,22 @@ Public Class SoundTests
             Слушать(Wav({1, 1, 2}, {0, 1, 2}, {0, 0, 2}, {1, 1, 2}))
             Dim начало = DateTime.Now
             ДоСекунды(начало, 0.5) : Тики(2)
-            ДоСекунды(начало, 2.5) : Тики(22)
+            ' The left side reports at its 11th silent tick and counts 4 more.
+            ДоСекунды(начало, 2.5) : Тики(15)
+            Assert.Contains("Первый    Нет ЗВУКА L  1 раз", ТекстОтчёта().Substring(было))
+            ' Both silent: the left reports again after 7 ticks, then both together.
+            ДоСекунды(начало, 4.5) : Тики(18)
             Dim отчёт = ТекстОтчёта().Substring(было)
-            Assert.Contains("Первый    Нет ЗВУКА L  1 раз", отчёт)
             Assert.Contains("Первый    Нет ЗВУКА L  2 раз", отчёт)
+            Assert.Contains("Первый    Нет ЗВУКА  3 раз", отчёт)
+            Assert.DoesNotContain("Нет ЗВУКА R", отчёт)
             Ui.Run(Sub()
-                       Assert.Contains("Нет ЗВУКА L  2 раз", Forms.Tablo_Static.Tablo_lbl.Text)
+                       Assert.Contains("Нет ЗВУКА  3 раз", Forms.Tablo_Static.Tablo_lbl.Text)
                        Assert.Equal(Color.Tomato, Forms.Tablo_Static.Tablo_lbl.BackColor)
                        Assert.Equal(Color.Tomato, Forms.SCREENs.Controls.OfType(Of Label)().First(Function(л) л.Text = "Первый").BackColor)
                        Assert.EndsWith("CHANNELs\Первый.wav", Forms.PLRs.WMP_F.URL)
-                   End Sub)
-            ДоСекунды(начало, 4.5) : Тики(11)
-            Assert.Contains("Первый    Нет ЗВУКА  3 раз", ТекстОтчёта().Substring(было))
-            Ui.Run(Sub()
+                       Assert.Contains(Forms.Фест.СкриныДляEmail.Cast(Of String)(), Function(с) с.EndsWith("Первый    Нет ЗВУКА L  2 раз.png"))
+                       Assert.DoesNotContain(Forms.Фест.СкриныДляEmail.Cast(Of String)(), Function(с) с.Contains("L  1 раз"))
                        Assert.Contains("Первый/", Forms.Фест.смсНЕТзв)
                        н.СписокКаналов.Item("Звук", 0).Style.BackColor = Color.FromKnownColor(KnownColor.Info)
                    End Sub)
@@ -105,6 +116,7 @@ Public Class SoundTests
         Finally
             Ui.Run(Sub()
                        н.Отчётов_CB.Text = "200" : н.смсНЕТзв_V.Checked = False : Forms.Фест.смсНЕТзв = ""
+                       н.FotoOt4et_V.Checked = False : Forms.Фест.СкриныДляEmail.Clear()
                        н.СписокКаналов.Item("Звук", 0).Style.BackColor = Color.Empty
                    End Sub)
             File.Delete(канал)

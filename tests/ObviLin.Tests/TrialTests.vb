@@ -19,31 +19,44 @@ Public Class TrialTests
         Assert.True(ObviLin.Ктон.MM00 >= стало)
     End Sub
 
+    ''' <summary>A build copies the counters only where they are missing: those that have counted stay.</summary>
+    <Fact>
+    Public Sub BuildLeavesCountersThatHaveCounted()
+        Ui.Run(Sub() ObviLin.My.MyProject.Forms.ТСтмр.Пикетон_тик(Nothing, EventArgs.Empty))
+        Dim выход = Path.Combine(Path.GetTempPath(), "obvilin-build-" & Guid.NewGuid().ToString("N")) & "/"
+        Directory.CreateDirectory(Path.Combine(выход, "Images"))
+        For Each ф In Directory.GetFiles(Path.Combine(Ui.Папка, "Images"))
+            Dim к = Path.Combine(выход, "Images", Path.GetFileName(ф))
+            File.Copy(ф, к)
+            File.SetLastWriteTime(к, File.GetLastWriteTime(ф))
+        Next
+        Dim было = File.ReadAllBytes(Path.Combine(выход, "Images", "Night.png"))
+        Dim проект = Path.Combine(ПапкаПрограммы, "..", "..", "ObviLin.vbproj")
+        Dim пуск As New ProcessStartInfo("dotnet", "build """ & проект & """ --no-restore -nologo -v q ""-p:OutDir=" & выход & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim код As Integer
+        Using п = Process.Start(пуск)
+            п.StandardOutput.ReadToEnd()
+            п.WaitForExit()
+            код = п.ExitCode
+        End Using
+        Dim стало = File.ReadAllBytes(Path.Combine(выход, "Images", "Night.png"))
+        Directory.Delete(выход, True)
+        Assert.Equal(0, код)
+        Assert.Equal(было, стало)
+    End Sub
+
     ''' <summary>
     ''' The program runs on its own display from a copy of this folder whose report for today holds
     ''' the expiry line; its start-up boxes are answered and then a key is pressed on Фест.
     ''' </summary>
     <Fact>
     Public Sub KeyPressWithExpiryLineEndsTheProgram()
-        Dim копия = Path.Combine(Path.GetTempPath(), "obvilin-trial-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Path.Combine(копия, "Отчёты"))
-        For Each ф In Directory.GetFiles(Ui.Папка) : File.Copy(ф, Path.Combine(копия, Path.GetFileName(ф))) : Next
-        For Each п In {"Настройки", "Images", "SOUNDs"}
-            Directory.CreateDirectory(Path.Combine(копия, п))
-            For Each ф In Directory.GetFiles(Path.Combine(Ui.Папка, п)) : File.Copy(ф, Path.Combine(копия, п, Path.GetFileName(ф))) : Next
-        Next
+        Dim копия = StartTests.КопияПрограммы()
         Dim отчёт = Path.Combine(копия, "Отчёты", DateTime.Today.ToString("dd.MM.yyyy") & ".txt")
         File.WriteAllText(отчёт, "00:00:01            Пpoбный пeриoд paбoты пpoгpaммы зaкoнчился" & vbLf)
-        Dim скрипт = "mono ObviLin.exe & p=$!; for i in $(seq 90); do sleep 1; kill -0 $p 2>/dev/null || exit 0; " &
+        Dim вывод = StartTests.Запуск(копия, "mono ObviLin.exe & p=$!; for i in $(seq 90); do sleep 1; kill -0 $p 2>/dev/null || exit 0; " &
             "xdotool mousemove 800 490 key Return; w=$(xdotool search --name '^Elvidex$' | head -1); " &
-            "[ -n ""$w"" ] && xdotool mousemove --window $w 5 5 key a; done; kill $p"
-        Dim пуск As New ProcessStartInfo("xvfb-run", "-a -s ""-screen 0 1600x1000x24"" bash -c """ & скрипт.Replace("""", "\""") & """") With {
-            .WorkingDirectory = копия, .UseShellExecute = False, .RedirectStandardOutput = True}
-        Dim вывод As String
-        Using п = Process.Start(пуск)
-            вывод = п.StandardOutput.ReadToEnd()
-            п.WaitForExit()
-        End Using
+            "[ -n ""$w"" ] && xdotool mousemove --window $w 5 5 key a; done; kill $p")
         Dim текст = File.ReadAllText(отчёт)
         Directory.Delete(копия, True)
         Assert.Contains("Контроль Fn  ВЫКЛючен  /иcтёк пpoбный пeриoд/", текст)
