@@ -107,7 +107,8 @@ Public Class ReportTests
         Ui.Run(Sub()
                    Dim ф As New ObviLin.Отчёт()
                    ф.Show()
-                   ф.Location = New Point(234, 123) : ф.Height = 500
+                   ф.Location = New Point(234, 123) : ф.Height = 500 : ф.Width += 4
+                   Dim ширина = ф.Width
                    ф.Kanal_CB.Text = "Первый" : ф.Sobitie_CB.Text = "ОТТАЯЛ"
                    ф.ИспБыстрПросмотр_V.Checked = False : ф.АвтоОбновлТаблОтчёта_V.Checked = False
                    ф.SaveNastrOt4eta_кн.PerformClick()
@@ -115,7 +116,7 @@ Public Class ReportTests
                    Dim н As New ObviLin.Отчёт()
                    н.Show()
                    Assert.Equal(New Point(234, 123), н.Location)
-                   Assert.Equal(500, н.Height)
+                   Assert.Equal({ширина, 500}, {н.Width, н.Height})
                    Assert.Equal("Первый", н.Kanal_CB.Text)
                    Assert.Equal("ОТТАЯЛ", н.Sobitie_CB.Text)
                    Assert.False(н.ИспБыстрПросмотр_V.Checked)

@@ -120,13 +120,18 @@ Public Class SmsTests
 
     ''' <summary>
     ''' The port list names the modem with its model and a port that answers nothing by its name
-    ''' alone. The refresh runs without waiting for it: were it to hang on the silent port, closing
-    ''' that port frees it.
+    ''' alone; the machine's own ports are marked not to be polled. The refresh runs without
+    ''' waiting for it: were it to hang on the silent port, closing that port frees it.
     ''' </summary>
     <Fact>
     Public Sub PortRefreshListsTheModemAndASilentPort()
         Dim модемный = "/dev/ttyUSB7", тихий = "/dev/ttyUSB8", вовремя = False
         Dim список As String() = Nothing
+        Dim метки = IO.Ports.SerialPort.GetPortNames().Where(Function(п) п <> модемный And п <> тихий).Select(Function(п) Path.Combine(Ui.Папка, "НеопрашиваемыеПорты", Path.GetFileName(п))).ToList()
+        Directory.CreateDirectory(Path.Combine(Ui.Папка, "НеопрашиваемыеПорты"))
+        метки.ForEach(Sub(м) File.WriteAllText(м, ""))
+        ' A marker left by an earlier hang on the test's own ports would leave them out.
+        File.Delete(Path.Combine(Ui.Папка, "НеопрашиваемыеПорты", "ttyUSB7")) : File.Delete(Path.Combine(Ui.Папка, "НеопрашиваемыеПорты", "ttyUSB8"))
         Try
             Using модем As New Программа(Path.Combine(ПапкаПрограммы, "gsmmodem"), модемный & " " & Path.Combine(Ui.Папка, "GsmModem.outbox.txt")),
                   молчун As New Программа("/usr/bin/python3", "-c ""import os,pty,sys,time; m,s=pty.openpty(); os.symlink(os.ttyname(s),sys.argv[1]); print('on',flush=True); time.sleep(120)"" " & тихий)
@@ -148,6 +153,7 @@ Public Class SmsTests
             End Using
         Finally
             File.Delete(модемный) : File.Delete(тихий)
+            метки.ForEach(Sub(м) File.Delete(м))
         End Try
         Assert.True(вовремя)
         Assert.Contains(модемный & " • GSM-MODEM-STANDIN", список)
