@@ -243,7 +243,8 @@ Partial Public Class Фест
         Next
 
 
-        ' Mono brings back only Left of the place Load set while the form was minimised.
+        ' Mono brings back only Left of the place Load set while the form was minimised, and
+        ' leaves the form under the windows shown since.
         Location = RestoreBounds.Location
         WindowState = FormWindowState.Normal '--  чтобы при запуске не сворачивалась 
         BringToFront()
