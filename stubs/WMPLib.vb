@@ -63,7 +63,7 @@ Namespace AxWMPLib
         End Sub
 
         ''' <summary>Scales 16-bit PCM samples in place; returns the sound's length in seconds.</summary>
-        Friend Shared Function ГромкостьИДлина(ByVal wav As Byte(), ByVal громк As Integer) As Double
+        Private Shared Function ГромкостьИДлина(ByVal wav As Byte(), ByVal громк As Integer) As Double
             If wav.Length < 12 OrElse System.Text.Encoding.ASCII.GetString(wav, 0, 4) <> "RIFF" Then Return 0
             Dim поз As Integer = 12, байтВсек As Integer = 0, бит As Integer = 16
             Do While поз + 8 <= wav.Length

@@ -51,7 +51,6 @@ Namespace libZPlay
         Private Каналов As Integer = 1
         Private Частота As Integer = 44100
         Private Начало As DateTime = DateTime.MaxValue
-        Private Байты As Byte()
         Private Звук As System.Media.SoundPlayer
 
         Public Function OpenFile(ByVal FileName As String, ByVal nFormat As TStreamFormat) As Boolean
@@ -77,8 +76,7 @@ Namespace libZPlay
         End Function
 
         Private Sub ЧитатьWav(ByVal путь As String)
-            Байты = IO.File.ReadAllBytes(путь)
-            Using r As New IO.BinaryReader(New IO.MemoryStream(Байты))
+            Using r As New IO.BinaryReader(IO.File.OpenRead(путь))
                 If New String(r.ReadChars(4)) <> "RIFF" Then Throw New IO.InvalidDataException("Not a RIFF file: " & путь)
                 r.ReadInt32()
                 If New String(r.ReadChars(4)) <> "WAVE" Then Throw New IO.InvalidDataException("Not a WAVE file: " & путь)
@@ -118,7 +116,7 @@ Namespace libZPlay
         Private Sub Звучать()
             If Звук IsNot Nothing Then Звук.Stop()
             Звук = Nothing
-            If Байты Is Nothing OrElse DateTime.Now < Начало Then Return
+            If Отсчёты Is Nothing OrElse DateTime.Now < Начало Then Return
             Dim громк As Integer = Math.Max(0, Math.Min(100, (ГромкЛ + ГромкП) \ 2)) * Math.Max(0, Math.Min(100, (ГромкВыхЛ + ГромкВыхП) \ 2)) \ 100
             Dim с As Integer = CInt(Math.Min(Отсчёты.Length \ Каналов, (DateTime.Now - Начало).TotalSeconds * Частота)) * Каналов
             If громк = 0 OrElse с >= Отсчёты.Length Then Return
@@ -140,7 +138,7 @@ Namespace libZPlay
 
         Public Function Close() As Boolean
             If Звук IsNot Nothing Then Звук.Stop()
-            ЗвукИсточник = "" : Отсчёты = Nothing : Байты = Nothing : Звук = Nothing
+            ЗвукИсточник = "" : Отсчёты = Nothing : Звук = Nothing
             Начало = DateTime.MaxValue
             Return True
         End Function
