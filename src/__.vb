@@ -593,9 +593,9 @@ Module ТС
                             ' matching line keep their values, and no rows are added.
                             If Настр.СписокКаналов.Item("Канал", i).Value = СтрКан Then
                                 Настр.СписокКаналов.Item("СработокДоАварии", i).Value = arr(1)
-                                Настр.СписокКаналов.Item("V_Карт", i).Value = arr(2)
-                                Настр.СписокКаналов.Item("V_Fn", i).Value = arr(3)
-                                Настр.СписокКаналов.Item("V_LR", i).Value = arr(4)
+                                Настр.СписокКаналов.Item("V_Карт", i).Value = (arr(2) = "True")
+                                Настр.СписокКаналов.Item("V_Fn", i).Value = (arr(3) = "True")
+                                Настр.СписокКаналов.Item("V_LR", i).Value = (arr(4) = "True")
                                 Настр.СписокКаналов.Item("Откл", i).Value = arr(6).ToString
                                 Настр.СписокКаналов.Item("Вкл", i).Value = arr(7).ToString
                                 ' Only the literal "True" sets the green sound colour. A saved

@@ -407,10 +407,15 @@ Public Class MonitoringTests
                 Ui.Run(Sub()
                            р = CType(Forms.GetType().GetProperty(имяРамки).GetValue(Forms), Form)
                            р.Show()
-                           ' A place on the right where no other window is.
+                           ' A place where no other window is, the tuner's picture at the top left
+                           ' among them: the whole screen is looked over, from the right.
                            Dim окна = Application.OpenForms.Cast(Of Form)().Where(Function(ф) ф IsNot р AndAlso ф.Visible).Select(Function(ф) ф.Bounds).ToList()
-                           р.Location = Enumerable.Range(0, 40).Select(Function(i) New Point(1590 - р.Width, i * 20)).
-                               First(Function(т) Not окна.Any(Function(о) о.IntersectsWith(New Rectangle(т, р.Size))))
+                           окна.Add(New Rectangle(0, 0, 320, 300))
+                           Dim экран = Screen.PrimaryScreen.Bounds
+                           экран.Inflate(-10, -10) ' room for the keys' moves
+                           р.Location = (From x In Enumerable.Range(0, экран.Width \ 10) From y In Enumerable.Range(0, экран.Height \ 10)
+                                         Select New Point(экран.Right - р.Width - x * 10, экран.Top + y * 10)).
+                               First(Function(т) экран.Contains(New Rectangle(т, р.Size)) AndAlso Not окна.Any(Function(о) о.IntersectsWith(New Rectangle(т, р.Size))))
                            метка = р.Controls.Find(If(имяРамки.StartsWith("Tablo"), "Tablo_lbl", "ChanalName_lbl"), False)(0)
                            верх = р.Top : ширина = р.Width
                            поле.Focus()

@@ -47,7 +47,7 @@ Public Class SettingsTests
                        н.NastrFromINI()
                        Выз(н, "RefreshChnlsFromBehold_INI_кн_клк", н, EventArgs.Empty)
                        Assert.Equal({"Первый", "Второй", "Третий"}, список.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Канал").Value)).ToArray())
-                       список("V_Карт", 1).Value = True : список("V_Fn", 1).Value = False : список("СработокДоАварии", 1).Value = "3"
+                       список("V_Карт", 1).Value = True : список("V_Fn", 1).Value = False : список("V_LR", 1).Value = True : список("СработокДоАварии", 1).Value = "3"
                        список("Откл", 1).Value = "01:00" : список("Вкл", 1).Value = "02:00"
                        список.CurrentCell = список("Звук", 1)
                        For раз = 1 To 2
@@ -55,13 +55,17 @@ Public Class SettingsTests
                        Next
                        Assert.Equal(Color.LimeGreen, список("Звук", 1).Style.BackColor)
                        ObviLin.ТС.СохрСписокКаналов()
-                       Assert.Contains("Второй•3•True•False•False•True•01:00•02:00", File.ReadAllText(Ини("СписокКаналов.ini")))
+                       Dim записано = File.ReadAllText(Ини("СписокКаналов.ini"))
+                       Assert.Contains("Второй•3•True•False•True•True•01:00•02:00", записано)
                        Выз(н, "RefreshChnlsFromBehold_INI_кн_клк", н, EventArgs.Empty)
                        ObviLin.ТС.ОбновитьСписокКаналов()
-                       Assert.Equal(True, CBool(список("V_Карт", 1).Value))
+                       ' The check box cells hold Booleans, the only values Mono draws as ticked.
+                       Assert.Equal(New Object() {True, False, True}, {список("V_Карт", 1).Value, список("V_Fn", 1).Value, список("V_LR", 1).Value})
                        Assert.Equal("3", список("СработокДоАварии", 1).Value)
                        Assert.Equal("02:00", список("Вкл", 1).Value)
                        Assert.Equal(Color.LimeGreen, список("Звук", 1).Style.BackColor)
+                       ObviLin.ТС.СохрСписокКаналов()
+                       Assert.Equal(записано, File.ReadAllText(Ини("СписокКаналов.ini")))
                    End Sub)
     End Sub
 
