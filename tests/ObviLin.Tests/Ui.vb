@@ -92,6 +92,14 @@ Public Module Ui
 
     Public Function ТекстОтчёта() As String
         If Not File.Exists(ОтчётСегодня) Then Return ""
-        Return File.ReadAllText(ОтчётСегодня)
+        ' The program's timers hold the file alone while they add a line: then it is read again.
+        For раз = 1 To 20
+            Try
+                Return File.ReadAllText(ОтчётСегодня)
+            Catch ex As IOException When раз < 20
+                Thread.Sleep(50)
+            End Try
+        Next
+        Return ""
     End Function
 End Module
