@@ -316,6 +316,9 @@ Public Class MonitoringTests
                    Н.СписокКаналов.CurrentCell = Н.СписокКаналов("Канал", 1)
                End Sub)
         Assert.Equal(2, Канал())
+        ' Counted from here: a start with the tuner's sound saved off has muted it already.
+        Dim команды = {"1306 4294967295", "1306 0", "1314", "1304 65535"}
+        Dim было = команды.Select(AddressOf Тюнер.Было).ToArray()
         Ui.Run(Sub()
                    Ф.GrBeholda_кн.PerformClick()
                    Ф.GrBeholda_кн.PerformClick()
@@ -328,10 +331,7 @@ Public Class MonitoringTests
                    Assert.Equal("100", Ф.VolumeBehold_lbl.Text)
                End Sub)
         Thread.Sleep(300)
-        Assert.Equal(1, Тюнер.Было("1306 4294967295"))
-        Assert.Equal(1, Тюнер.Было("1306 0"))
-        Assert.Equal(2, Тюнер.Было("1314"))
-        Assert.Equal(1, Тюнер.Было("1304 65535"))
+        Assert.Equal({1, 1, 2, 1}, команды.Select(Function(к, i) Тюнер.Было(к) - было(i)).ToArray())
     End Sub
 
     ''' <summary>A channel the settings list lacks: carrier control stops with its message and
