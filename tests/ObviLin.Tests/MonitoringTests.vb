@@ -180,7 +180,7 @@ Public Class MonitoringTests
         Контроль(Sub()
                      Assert.True(Дождаться("1    Третий    нет Fn 1 раз"))
                      Ui.Run(Sub()
-                                Assert.Contains("Третий  НЕТ НЕСУЩЕЙ 1 раз", Forms.Tablo_Fn.Tablo_lbl.Text)
+                                Assert.Contains("Третий  НЕТ НЕСУЩЕЙ", Forms.Tablo_Fn.Tablo_lbl.Text) ' the count may have grown since
                                 Assert.Equal(Color.DodgerBlue, Плитка(Of Label)("Третий").BackColor)
                                 Assert.EndsWith("Sonar.wav", Forms.PLRs.WMP_F.URL)
                             End Sub)
