@@ -274,6 +274,8 @@ Public Class MonitoringTests
 
     <Fact>
     Public Sub ChannelOffScheduleIsSkippedAndFrameFollowsSchedule()
+        ' The schedule matches the minute exactly: the test takes one that has time left.
+        If DateTime.Now.Second > 50 Then Thread.Sleep((61 - DateTime.Now.Second) * 1000)
         Dim сейчас = DateTime.Now.ToString("HH:mm")
         Ui.Run(Sub()
                    Н.СписокКаналов("Откл", 1).Value = сейчас
