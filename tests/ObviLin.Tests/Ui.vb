@@ -93,13 +93,13 @@ Public Module Ui
     Public Function ТекстОтчёта() As String
         If Not File.Exists(ОтчётСегодня) Then Return ""
         ' The program's timers hold the file alone while they add a line: then it is read again.
-        For раз = 1 To 20
+        For раз = 1 To 19
             Try
                 Return File.ReadAllText(ОтчётСегодня)
-            Catch ex As IOException When раз < 20
+            Catch ex As IOException
                 Thread.Sleep(50)
             End Try
         Next
-        Return ""
+        Return File.ReadAllText(ОтчётСегодня)
     End Function
 End Module
