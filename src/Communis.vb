@@ -145,6 +145,7 @@ Partial Public Class Фест
         Me.WindowState = FormWindowState.Minimized
     End Sub
     Private Sub CloseProg_кн_клк(ByVal sender As Object, ByVal e As EventArgs) Handles CloseProg_кн.Click
+        Me.Close()
         End
     End Sub
     Private Sub Фест_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
@@ -162,13 +163,14 @@ Partial Public Class Фест
         Dim Recur_Doub As UShort
         If ДеньНочь_кн.ForeColor = Color.WhiteSmoke Then Recur_Doub = Byte.Parse(Настр.РазПоЗвукуДНЁМ_нисп.Text)
         If ДеньНочь_кн.ForeColor = Color.DodgerBlue Then Recur_Doub = Byte.Parse(Настр.РазПоЗвукуНОЧЬЮ_нисп.Text)
-        ' An empty cell is set to "" so that Replace and IsNumeric work on a string.
+        ' An empty cell is set to "" so that Replace and TryParse work on a string.
         If Настр.СписокКаналов("СработокДоАварии", CurRowNo).Value = Nothing Then Настр.СписокКаналов("СработокДоАварии", CurRowNo).Value = ""
         Настр.СписокКаналов("СработокДоАварии", CurRowNo).Value = Replace(Настр.СписокКаналов("СработокДоАварии", CurRowNo).Value, " ", "")
-        If IsNumeric(Настр.СписокКаналов("СработокДоАварии", CurRowNo).Value) Then
-            ' Byte.Parse throws if the cleaned cell holds a number outside 0 to 255 or with a
-            ' fraction.
-            Recur_Doub = Byte.Parse(Настр.СписокКаналов("СработокДоАварии", CurRowNo).Value)
+        Dim CellValue As Byte
+        If Byte.TryParse(Настр.СписокКаналов("СработокДоАварии", CurRowNo).Value, CellValue) Then
+            ' A cleaned cell that holds a number outside 0 to 255 or with a fraction keeps the
+            ' mode default.
+            Recur_Doub = CellValue
             If ДеньНочь_кн.ForeColor = Color.DodgerBlue Then Recur_Doub += 1
         End If
         Return Recur_Doub
