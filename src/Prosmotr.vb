@@ -326,14 +326,14 @@ Public Class Prosmotr
     End Sub
 
     Private Sub Prosmotr_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
-        e.Effect = DragDropEffects.Copy
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then e.Effect = DragDropEffects.Copy Else e.Effect = DragDropEffects.None
     End Sub
     Private Sub Prosmotr_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
         Dim MyFiles() As String
         MyFiles = e.Data.GetData(DataFormats.FileDrop, True)
         Dim File1 As String = ""
         For Each Str As String In MyFiles
-            File1 = File1 & " " & Str
+            File1 = Str : Exit For
         Next
         PictBox_PB.ImageLocation = File1
         ' Every drop resets the display to Stretch.
@@ -383,7 +383,7 @@ Public Class Prosmotr
         If e.KeyCode = Keys.Space Or e.KeyCode = Keys.F1 Then PictBox_PB.Visible = Not (PictBox_PB.Visible) : Vshick() : Exit Sub
         If e.KeyCode = Keys.Q Then NastrFromINI() : Pic() : Exit Sub
         If e.KeyCode = Keys.S Then SaveNastr() : Pic()
-        If e.KeyCode = Keys.X Then Pic() : Dispose()
+        If e.KeyCode = Keys.X Then Pic() : Close()
     End Sub
 
     Private Sub Pic()
