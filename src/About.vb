@@ -27,10 +27,11 @@ Public NotInheritable Class About
         ' The window is kept on screen only when the mouse is released, not while dragging. With
         ' Width 598 on a 1920 px wide working area, Left is capped at 1322.
         If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked = True Then
-            If Me.Left < 0 Then Me.Left = 0
-            If Me.Top < 0 Then Me.Top = 0
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then Me.Left = wa.Left
+            If Me.Top < wa.Top Then Me.Top = wa.Top
+            If Me.Top > wa.Bottom - Me.Height Then Me.Top = wa.Bottom - Me.Height
+            If Me.Left > wa.Right - Me.Width Then Me.Left = wa.Right - Me.Width
         End If
     End Sub
 

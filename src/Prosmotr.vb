@@ -27,22 +27,23 @@ Public Class Prosmotr
 
         'Защита от выхода за границы экрана
         If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked = True Then
-            ' Clamps to the primary screen's working area. This check runs on every button
+            ' Clamps to its screen's working area. This check runs on every button
             ' release, not only on a left-button drag.
-            If Me.Left < 0 Then
-                Me.Left = 0
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then
+                Me.Left = wa.Left
                 Vshick()
             End If
-            If Me.Top < 0 Then
-                Me.Top = 0
+            If Me.Top < wa.Top Then
+                Me.Top = wa.Top
                 Vshick()
             End If
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then
-                Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height
+            If Me.Top > wa.Bottom - Me.Height Then
+                Me.Top = wa.Bottom - Me.Height
                 Vshick()
             End If
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then
-                Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width
+            If Me.Left > wa.Right - Me.Width Then
+                Me.Left = wa.Right - Me.Width
                 Vshick()
             End If
         End If
@@ -361,20 +362,21 @@ Public Class Prosmotr
         If e.KeyCode = Keys.Down Then Top += 1 : Pic()
         If e.KeyCode = Keys.Up Then Top -= 1 : Pic()
         If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked = True Then
-            If Me.Left < 0 Then
-                Me.Left = 0
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then
+                Me.Left = wa.Left
                 Pock()
             End If
-            If Me.Top < 0 Then
-                Me.Top = 0
+            If Me.Top < wa.Top Then
+                Me.Top = wa.Top
                 Pock()
             End If
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then
-                Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height
+            If Me.Top > wa.Bottom - Me.Height Then
+                Me.Top = wa.Bottom - Me.Height
                 Pock()
             End If
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then
-                Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width
+            If Me.Left > wa.Right - Me.Width Then
+                Me.Left = wa.Right - Me.Width
                 Pock()
             End If
         End If

@@ -118,20 +118,21 @@ Partial Public Class Отчёт
         If My.Forms.Настр.ЗащитаОтВыходаЗаЭкран_V.Checked = True Then
             ' Left and top are clamped first. If the form is taller or wider than the working
             ' area, the later far-edge clamps win and Top or Left ends up negative.
-            If Left < 0 Then
-                Left = 0
+            Dim wa As Rectangle = System.Windows.Forms.Screen.FromControl(Me).WorkingArea
+            If Left < wa.Left Then
+                Left = wa.Left
             End If
-            If Top < 0 Then
-                Top = 0
-            End If
-
-            ' Only the working area's size is used, so its origin is taken as 0,0.
-            If Top > My.Computer.Screen.WorkingArea.Height - Height Then
-                Top = My.Computer.Screen.WorkingArea.Height - Height
+            If Top < wa.Top Then
+                Top = wa.Top
             End If
 
-            If Left > My.Computer.Screen.WorkingArea.Width - Width Then
-                Left = My.Computer.Screen.WorkingArea.Width - Width
+            ' The working area of the screen holding the form is used, origin included.
+            If Top > wa.Bottom - Height Then
+                Top = wa.Bottom - Height
+            End If
+
+            If Left > wa.Right - Width Then
+                Left = wa.Right - Width
             End If
         End If
     End Sub

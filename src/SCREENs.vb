@@ -184,13 +184,14 @@ Public Class SCREENs
     Private Sub SCREENs_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Left Then Moving = False
         If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked Then
-            If Me.Left < 0 Then Me.Left = 0
-            If Me.Top < 0 Then Me.Top = 0
-            ' Clamps to the primary screen's working area; e.g. height 1040 and window 700 gives a
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then Me.Left = wa.Left
+            If Me.Top < wa.Top Then Me.Top = wa.Top
+            ' Clamps to its screen's working area; e.g. height 1040 and window 700 gives a
             ' maximum Top of 340. The bottom and right checks come last and win over the zero
             ' checks.
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width
+            If Me.Top > wa.Bottom - Me.Height Then Me.Top = wa.Bottom - Me.Height
+            If Me.Left > wa.Right - Me.Width Then Me.Left = wa.Right - Me.Width
         End If
     End Sub
 
@@ -212,10 +213,11 @@ Public Class SCREENs
     Private Sub PictBox_PB_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         If e.Button = Windows.Forms.MouseButtons.Left Then Moving = False
         If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked Then
-            If Me.Left < 0 Then Me.Left = 0
-            If Me.Top < 0 Then Me.Top = 0
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then Me.Left = wa.Left
+            If Me.Top < wa.Top Then Me.Top = wa.Top
+            If Me.Top > wa.Bottom - Me.Height Then Me.Top = wa.Bottom - Me.Height
+            If Me.Left > wa.Right - Me.Width Then Me.Left = wa.Right - Me.Width
         End If
     End Sub
     Private Sub SCREENs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click

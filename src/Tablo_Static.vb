@@ -31,12 +31,13 @@ Public Class Tablo_Static
     Private Sub Me_MouseUp(ByVal sender As Object, _
         ByVal e As System.Windows.Forms.MouseEventArgs) Handles Tablo_lbl.MouseUp, MyBase.MouseUp
         If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked = True Then
-            If Me.Left < 0 Then Me.Left = 0 : Vshick()
-            If Me.Top < 0 Then Me.Top = 0 : Vshick()
-            ' Clamps to the primary screen's working area: with a height of 1040 and a banner of
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then Me.Left = wa.Left : Vshick()
+            If Me.Top < wa.Top Then Me.Top = wa.Top : Vshick()
+            ' Clamps to its screen's working area: with a height of 1040 and a banner of
             ' 41, Top stays at 999 or less.
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height : Vshick()
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width : Vshick()
+            If Me.Top > wa.Bottom - Me.Height Then Me.Top = wa.Bottom - Me.Height : Vshick()
+            If Me.Left > wa.Right - Me.Width Then Me.Left = wa.Right - Me.Width : Vshick()
         End If
     End Sub
     Private Sub Vshick()

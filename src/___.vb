@@ -87,23 +87,24 @@ Public Class ФЗД
     End Sub
 
     Private Sub FZ_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ChanalName_lbl.MouseUp
-        ' The limits come from the primary screen's working area, with Height and Width taken as
-        ' bounds measured from 0. Each correction plays Vshick.
+        ' The limits come from the working area of the screen holding the frame. Each correction
+        ' plays Vshick.
         If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked Then
-            If Me.Left < 0 Then
-                Me.Left = 0
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then
+                Me.Left = wa.Left
                 Vshick()
             End If
-            If Me.Top < 0 Then
-                Me.Top = 0
+            If Me.Top < wa.Top Then
+                Me.Top = wa.Top
                 Vshick()
             End If
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then
-                Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height
+            If Me.Top > wa.Bottom - Me.Height Then
+                Me.Top = wa.Bottom - Me.Height
                 Vshick()
             End If
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then
-                Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width
+            If Me.Left > wa.Right - Me.Width Then
+                Me.Left = wa.Right - Me.Width
                 Vshick()
             End If
         End If
@@ -111,20 +112,21 @@ Public Class ФЗД
 
     Private Sub Me_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseUp
         If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked Then
-            If Me.Left < 0 Then
-                Me.Left = 0
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then
+                Me.Left = wa.Left
                 Vshick()
             End If
-            If Me.Top < 0 Then
-                Me.Top = 0
+            If Me.Top < wa.Top Then
+                Me.Top = wa.Top
                 Vshick()
             End If
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then
-                Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height
+            If Me.Top > wa.Bottom - Me.Height Then
+                Me.Top = wa.Bottom - Me.Height
                 Vshick()
             End If
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then
-                Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width
+            If Me.Left > wa.Right - Me.Width Then
+                Me.Left = wa.Right - Me.Width
                 Vshick()
             End If
         End If

@@ -77,13 +77,14 @@ Partial Public Class Фест
 
     Private Sub lbl_MouseUp(ByVal Sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) _
                             Handles ЭлКлк_Л.MouseUp, НазвКанала_Л.MouseUp
-        ' Each side is pushed back inside the primary screen's working area. Every correction
+        ' Each side is pushed back inside its screen's working area. Every correction
         ' plays the sound, so a corner plays it twice.
         If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked = True Then
-            If Me.Left < 0 Then Me.Left = 0 : Vshick()
-            If Me.Top < 0 Then Me.Top = 0 : Vshick()
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height : Vshick()
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width : Vshick()
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then Me.Left = wa.Left : Vshick()
+            If Me.Top < wa.Top Then Me.Top = wa.Top : Vshick()
+            If Me.Top > wa.Bottom - Me.Height Then Me.Top = wa.Bottom - Me.Height : Vshick()
+            If Me.Left > wa.Right - Me.Width Then Me.Left = wa.Right - Me.Width : Vshick()
         End If
     End Sub
 
@@ -94,10 +95,11 @@ Partial Public Class Фест
         End If
         ' This is the same clamp as for the labels, applied after a drag on the form itself.
         If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked = True Then
-            If Me.Left < 0 Then Me.Left = 0 : Vshick()
-            If Me.Top < 0 Then Me.Top = 0 : Vshick()
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height : Vshick()
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width : Vshick()
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then Me.Left = wa.Left : Vshick()
+            If Me.Top < wa.Top Then Me.Top = wa.Top : Vshick()
+            If Me.Top > wa.Bottom - Me.Height Then Me.Top = wa.Bottom - Me.Height : Vshick()
+            If Me.Left > wa.Right - Me.Width Then Me.Left = wa.Right - Me.Width : Vshick()
         End If
     End Sub
 

@@ -14,28 +14,29 @@ Partial Public Class Отчёт
         '======================ЗАЩИТА ОТ ВЫХОДА ЗА ЭКРАН
         If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked Then
             'ЗАЩИТА ОТ ВЫХОДА ЗА ЭКРАН СЛЕВА
-            If Me.Left < 0 Then
-                Me.Left = 0
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then
+                Me.Left = wa.Left
 
                 Vshick()
             End If
 
 
             'ЗАЩИТА ОТ ВЫХОДА ЗА ЭКРАН НАВЕРХУ
-            If Me.Top < 0 Then
-                Me.Top = 0
+            If Me.Top < wa.Top Then
+                Me.Top = wa.Top
                 Vshick()
             End If
 
             'ЗАЩИТА ОТ ВЫХОДА ЗА ЭКРАН вниз
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then
-                Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height
+            If Me.Top > wa.Bottom - Me.Height Then
+                Me.Top = wa.Bottom - Me.Height
                 Vshick()
             End If
 
             'ЗАЩИТА ОТ ВЫХОДА ЗА ЭКРАН СПРАВА
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then
-                Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width
+            If Me.Left > wa.Right - Me.Width Then
+                Me.Left = wa.Right - Me.Width
                 Vshick()
             End If
         End If

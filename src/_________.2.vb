@@ -58,12 +58,13 @@ Partial Public Class Настр
         ' The window is clamped only when the mouse is released, not while dragging, and each edge
         ' correction plays a sound.
         If ЗащитаОтВыходаЗаЭкран_V.Checked = True Then
-            If Me.Left < 0 Then : Me.Left = 0 : Vshick() : End If
-            If Me.Top < 0 Then : Me.Top = 0 : Vshick() : End If
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then : Me.Left = wa.Left : Vshick() : End If
+            If Me.Top < wa.Top Then : Me.Top = wa.Top : Vshick() : End If
             ' The limits are the working-area size minus the form size. For example, with a width
             ' of 1920 and a form 800 wide, Left can be at most 1120.
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then : Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height : Vshick() : End If
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then : Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width : Vshick() : End If
+            If Me.Top > wa.Bottom - Me.Height Then : Me.Top = wa.Bottom - Me.Height : Vshick() : End If
+            If Me.Left > wa.Right - Me.Width Then : Me.Left = wa.Right - Me.Width : Vshick() : End If
         End If
     End Sub
     Private Sub Vshick()

@@ -78,19 +78,21 @@ Public Class ФотоКартКан
     ''' </summary>
     Private Sub FZ_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ChanalName_lbl.MouseUp
         If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked = True Then
-            If Me.Left < 0 Then Me.Left = 0 : Vshick()
-            If Me.Top < 0 Then Me.Top = 0 : Vshick()
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height : Vshick()
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width : Vshick()
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then Me.Left = wa.Left : Vshick()
+            If Me.Top < wa.Top Then Me.Top = wa.Top : Vshick()
+            If Me.Top > wa.Bottom - Me.Height Then Me.Top = wa.Bottom - Me.Height : Vshick()
+            If Me.Left > wa.Right - Me.Width Then Me.Left = wa.Right - Me.Width : Vshick()
         End If
     End Sub
 
     Private Sub Me_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked = True Then
-            If Me.Left < 0 Then Me.Left = 0 : Vshick()
-            If Me.Top < 0 Then Me.Top = 0 : Vshick()
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height : Vshick()
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width : Vshick()
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then Me.Left = wa.Left : Vshick()
+            If Me.Top < wa.Top Then Me.Top = wa.Top : Vshick()
+            If Me.Top > wa.Bottom - Me.Height Then Me.Top = wa.Bottom - Me.Height : Vshick()
+            If Me.Left > wa.Right - Me.Width Then Me.Left = wa.Right - Me.Width : Vshick()
         End If
     End Sub
 
@@ -181,13 +183,14 @@ Public Class ФотоКартКан
     ''' protection option, and even then S must be pressed again to save.
     ''' </summary>
     Public Sub СохранитьНастройкиРамки()
-        If Me.Top < 0 Or Me.Left < 0 Or Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Or Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then
+        Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+        If Me.Top < wa.Top Or Me.Left < wa.Left Or Me.Top > wa.Bottom - Me.Height Or Me.Left > wa.Right - Me.Width Then
             MsgBox("Рамка ЗАХВАТА не должна выходить за пределы рабочего стола.", , Me.ProductName)
             If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked = True Then ' 10.01.2017
-                If Me.Left < 0 Then Me.Left = 0
-                If Me.Top < 0 Then Me.Top = 0
-                If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height
-                If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width
+                If Me.Left < wa.Left Then Me.Left = wa.Left
+                If Me.Top < wa.Top Then Me.Top = wa.Top
+                If Me.Top > wa.Bottom - Me.Height Then Me.Top = wa.Bottom - Me.Height
+                If Me.Left > wa.Right - Me.Width Then Me.Left = wa.Right - Me.Width
             End If
         Else
             On Error GoTo ERR1

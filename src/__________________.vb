@@ -72,18 +72,19 @@ Public Class ФЗ
     End Sub
 
     Private Sub FZ_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ChanalName_lbl.MouseUp
-        ' Clamps the form to the primary screen's working area when ЗащитаОтВыходаЗаЭкран_V is on.
+        ' Clamps the form to its screen's working area when ЗащитаОтВыходаЗаЭкран_V is on.
         ' In a single-line If, the colon-joined Vshick() belongs to Then, so the sound plays only
         ' when the form was moved back.
         If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked = True Then
-            If Me.Left < 0 Then Me.Left = 0 : Vshick()
-            If Me.Top < 0 Then Me.Top = 0 : Vshick()
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then
-                Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then Me.Left = wa.Left : Vshick()
+            If Me.Top < wa.Top Then Me.Top = wa.Top : Vshick()
+            If Me.Top > wa.Bottom - Me.Height Then
+                Me.Top = wa.Bottom - Me.Height
                 Vshick()
             End If
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then
-                Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width
+            If Me.Left > wa.Right - Me.Width Then
+                Me.Left = wa.Right - Me.Width
                 Vshick()
             End If
         End If
@@ -94,14 +95,15 @@ Public Class ФЗ
     ''' </summary>
     Private Sub Me_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked = True Then
-            If Me.Left < 0 Then Me.Left = 0 : Vshick()
-            If Me.Top < 0 Then Me.Top = 0 : Vshick()
-            If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then
-                Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+            If Me.Left < wa.Left Then Me.Left = wa.Left : Vshick()
+            If Me.Top < wa.Top Then Me.Top = wa.Top : Vshick()
+            If Me.Top > wa.Bottom - Me.Height Then
+                Me.Top = wa.Bottom - Me.Height
                 Vshick()
             End If
-            If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then
-                Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width
+            If Me.Left > wa.Right - Me.Width Then
+                Me.Left = wa.Right - Me.Width
                 Vshick()
             End If
         End If
