@@ -36,12 +36,13 @@ Public Class Tablo_Fn
   End Sub
   Private Sub Me_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp, Tablo_lbl.MouseUp
     If Настр.ЗащитаОтВыходаЗаЭкран_V.Checked Then
-      If Me.Left < 0 Then Me.Left = 0 : Vshick()
-      If Me.Top < 0 Then Me.Top = 0 : Vshick()
-      ' Clamping uses the working area's size as the right and bottom limits, and runs only when
-      ' off-screen protection is checked.
-      If Me.Top > My.Computer.Screen.WorkingArea.Height - Me.Height Then Me.Top = My.Computer.Screen.WorkingArea.Height - Me.Height : Vshick()
-      If Me.Left > My.Computer.Screen.WorkingArea.Width - Me.Width Then Me.Left = My.Computer.Screen.WorkingArea.Width - Me.Width : Vshick()
+      ' Clamping uses the edges of the working area of the screen holding the banner as limits,
+      ' and runs only when off-screen protection is checked.
+      Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
+      If Me.Left < wa.Left Then Me.Left = wa.Left : Vshick()
+      If Me.Top < wa.Top Then Me.Top = wa.Top : Vshick()
+      If Me.Top > wa.Bottom - Me.Height Then Me.Top = wa.Bottom - Me.Height : Vshick()
+      If Me.Left > wa.Right - Me.Width Then Me.Left = wa.Right - Me.Width : Vshick()
     End If
   End Sub
   Private Sub Vshick()
@@ -136,8 +137,8 @@ Public Class Tablo_Fn
 
   Private Sub Tablo_Fn_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
     If Настр.УбиратьБаннеры_V.Checked = True Then
-      If IsNumeric(Настр.УбиратьБаннерыЧерез_CB.Text) = True Then
-        СкрытьБаннерЧерез4с_тмр.Interval = Short.Parse(Настр.УбиратьБаннерыЧерез_CB.Text) * 1000
+      If IsNumeric(Настр.УбиратьБаннерыЧерез_CB.Text) = True AndAlso CDbl(Настр.УбиратьБаннерыЧерез_CB.Text) * 1000 >= 1 Then
+        СкрытьБаннерЧерез4с_тмр.Interval = CInt(CDbl(Настр.УбиратьБаннерыЧерез_CB.Text) * 1000)
         СкрытьБаннерЧерез4с_тмр.Start()
       Else
         СкрытьБаннерЧерез4с_тмр.Stop()

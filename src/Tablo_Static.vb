@@ -133,8 +133,8 @@ Public Class Tablo_Static
 
     Private Sub Tablo_Fn_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         If Настр.УбиратьБаннеры_V.Checked Then
-            If IsNumeric(Настр.УбиратьБаннерыЧерез_CB.Text) Then
-                СкрытьБаннерЧерез4с_тмр.Interval = (Short.Parse(Настр.УбиратьБаннерыЧерез_CB.Text)) * 1000
+            If IsNumeric(Настр.УбиратьБаннерыЧерез_CB.Text) AndAlso CDbl(Настр.УбиратьБаннерыЧерез_CB.Text) * 1000 >= 1 Then
+                СкрытьБаннерЧерез4с_тмр.Interval = CInt(CDbl(Настр.УбиратьБаннерыЧерез_CB.Text) * 1000)
                 СкрытьБаннерЧерез4с_тмр.Start()
             Else : СкрытьБаннерЧерез4с_тмр.Stop()
             End If

@@ -113,11 +113,11 @@ Partial Public Class Настр
 
     Private Sub УбиратьБаннеры_V_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles УбиратьБаннеры_V.CheckedChanged
         If УбиратьБаннеры_V.Checked = True Then
-            If IsNumeric(УбиратьБаннерыЧерез_CB.Text) = True Then
-                ' Short times 1000 is computed as Integer. For example, "4" gives 4000 ms. Both
-                ' banner timers always get the same interval.
-                Tablo_Fn.СкрытьБаннерЧерез4с_тмр.Interval = Short.Parse(УбиратьБаннерыЧерез_CB.Text) * 1000
-                Tablo_Static.СкрытьБаннерЧерез4с_тмр.Interval = Short.Parse(УбиратьБаннерыЧерез_CB.Text) * 1000
+            If IsNumeric(УбиратьБаннерыЧерез_CB.Text) = True AndAlso CDbl(УбиратьБаннерыЧерез_CB.Text) * 1000 >= 1 Then
+                ' The seconds become milliseconds. For example, "4" gives 4000 ms. Both banner
+                ' timers always get the same interval.
+                Tablo_Fn.СкрытьБаннерЧерез4с_тмр.Interval = CInt(CDbl(УбиратьБаннерыЧерез_CB.Text) * 1000)
+                Tablo_Static.СкрытьБаннерЧерез4с_тмр.Interval = CInt(CDbl(УбиратьБаннерыЧерез_CB.Text) * 1000)
                 Tablo_Fn.СкрытьБаннерЧерез4с_тмр.Start()
                 Tablo_Static.СкрытьБаннерЧерез4с_тмр.Start()
             Else : Tablo_Fn.СкрытьБаннерЧерез4с_тмр.Stop()
