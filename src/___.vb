@@ -769,7 +769,7 @@ Public Class ФЗД
                 ' AlarmOffList.
                 If Настр.ПикатьПриПредвПоЗамиранию_V.Checked _
                    And Фест.ДеньНочь_кн.ForeColor <> Color.DodgerBlue _
-                   AndAlso Инспектис.AlarmOffList.Contains(ChanalName_lbl.Text) = False _
+                   AndAlso (Инспектис.AlarmOffList & "•").Contains("•" & ChanalName_lbl.Text & "•") = False _
                    Then
                     PLRs.PlaySound2("Pic", "BG")
                 End If
@@ -859,7 +859,7 @@ Public Class ФЗД
 
                 ' A channel-specific .wav is played when it exists, and Sonar otherwise. Muted
                 ' channels get no sound, but the banner and report still run.
-                If Инспектис.AlarmOffList.Contains(ChanalName_lbl.Text) = False Then
+                If (Инспектис.AlarmOffList & "•").Contains("•" & ChanalName_lbl.Text & "•") = False Then
                     If System.IO.File.Exists(Application.StartupPath & "\CHANNELs\" & ChanalName_lbl.Text & ".wav") Then
                         PLRs.PlaySoundCH(ChanalName_lbl.Text, "CHANNELs")
                     Else
@@ -1102,13 +1102,13 @@ Public Class ФЗД
             AlarmOnOff_Л.Text = "    Off"
             AlarmOnOff_Л.Image() = My.Resources.AlarmOff
             ' AlarmOffList is a string of names, each preceded by •. A name is added only if it is
-            ' not already contained.
-            If Инспектис.AlarmOffList.Contains(ChanalName_lbl.Text) = False Then Инспектис.AlarmOffList = Инспектис.AlarmOffList & "•" & ChanalName_lbl.Text
+            ' not already listed.
+            If (Инспектис.AlarmOffList & "•").Contains("•" & ChanalName_lbl.Text & "•") = False Then Инспектис.AlarmOffList = Инспектис.AlarmOffList & "•" & ChanalName_lbl.Text
             ЗаписВотчётт(Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00") & "        " & ChanalName_lbl.Text & "    Звуковое оповещение об аварии ВЫКЛючено")
         Else
             AlarmOnOff_Л.Text = "    On"
             AlarmOnOff_Л.Image() = My.Resources.AlarmOn
-            Инспектис.AlarmOffList = Replace(Инспектис.AlarmOffList, "•" & ChanalName_lbl.Text, "")
+            Инспектис.AlarmOffList = Replace(Инспектис.AlarmOffList & "•", "•" & ChanalName_lbl.Text & "•", "•").TrimEnd("•"c)
             ЗаписВотчётт(Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00") & "        " & ChanalName_lbl.Text & "    Звуковое оповещение об аварии ВКЛючено")
         End If
         PLRs.PlaySound2("Vshick", "BG")
@@ -1168,8 +1168,8 @@ Public Class ФЗД
         If Not (System.IO.Directory.Exists(ПутьДляТекущейДаты)) Then System.IO.Directory.CreateDirectory(ПутьДляТекущейДаты)
 
         Dim frmRect As Rectangle = Me.Bounds
-        Dim ScreenImage As Bitmap
-        Dim grImage As Graphics
+        Dim ScreenImage As Bitmap = Nothing
+        Dim grImage As Graphics = Nothing
 
         Try
             ScreenImage = New Bitmap(frmRect.Width, frmRect.Height, Imaging.PixelFormat.Format32bppArgb)
@@ -1190,6 +1190,9 @@ Public Class ФЗД
         Catch
             ЗаписВотчётт(ВремяОтчёта & "        " & ChanalName_lbl.Text & "    Возможно, неверное название снимка экрана или ошибка захвата кадра фотоотчёта.")
             Exit Sub
+        Finally
+            If grImage IsNot Nothing Then grImage.Dispose()
+            If ScreenImage IsNot Nothing Then ScreenImage.Dispose()
         End Try
 
         Настр.KolvoSnyatuh_Lbl.Text = Настр.NumberPP - 10

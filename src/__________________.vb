@@ -573,7 +573,7 @@ Public Class ФЗ
                 ' The warning beep needs the option on, day mode (DodgerBlue marks night), and the
                 ' channel absent from AlarmOffList.
                 If Настр.ПикатьПриПредвПоЗамиранию_V.Checked = True And Фест.ДеньНочь_кн.ForeColor <> Color.DodgerBlue Then
-                    If Not Инспектис.AlarmOffList.Contains(Me.ChanalName_lbl.Text) Then PLRs.PlaySound2("Pic", "BG")
+                    If Not (Инспектис.AlarmOffList & "•").Contains("•" + Me.ChanalName_lbl.Text + "•") Then PLRs.PlaySound2("Pic", "BG")
                 End If
                 ФЗД.Opacity = Double.Parse(Настр.ПрозрФЗ_CB.Text) / 100
                 Настр.СписокКаналов("Карт", ChnlNB - 1).Value = StaticFrameRaz.ToString

@@ -259,12 +259,17 @@ Public Class MonitoringTests
             Assert.Contains("Второй    Замёрз КОНКРЕТНО", Новое())
             Ui.Run(Sub()
                        Assert.DoesNotContain("Замёрз", Forms.PLRs.WMP_1.URL)
+                       ' A muted channel whose name begins with this one's stays muted alone.
+                       Forms.Инспектис.AlarmOffList &= "•Второй канал"
                        Выз(Ф.AlarmOnOff_ALL_Л, "OnClick", EventArgs.Empty)
                        Выз(Ф.AlarmOnOff_ALL_Л, "OnClick", EventArgs.Empty)
-                       Assert.DoesNotContain("Второй", Forms.Инспектис.AlarmOffList)
+                       Assert.Equal("•Второй канал", Forms.Инспектис.AlarmOffList)
                    End Sub)
             Кадры(1)
-            Ui.Run(Sub() Assert.EndsWith("Замёрз.wav", Forms.PLRs.WMP_1.URL))
+            Ui.Run(Sub()
+                       Assert.EndsWith("Замёрз.wav", Forms.PLRs.WMP_1.URL)
+                       Forms.Инспектис.AlarmOffList = ""
+                   End Sub)
             Assert.Contains("Второй    Звуковое оповещение об аварии ВЫКЛючено", Новое())
             Assert.Contains("Звуковое оповещение ВСЕХ каналов ВКЛючено", Новое())
         Finally
