@@ -449,6 +449,7 @@ Partial Public Class Фест
             Открыть(folder.FileName)
         End If
 
+        folder.Dispose()
         Focus_Out()
     End Sub
 
@@ -485,6 +486,7 @@ Partial Public Class Фест
             Открыть(folder.FileName)
         End If
 
+        folder.Dispose()
         Focus_Out()
     End Sub
 
