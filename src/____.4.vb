@@ -132,9 +132,9 @@ Partial Public Class Фест
                     DirectCast(frm, ФЗ).AlarmOnOff_Л.Text = "    Off"
                     DirectCast(frm, ФЗ).AlarmOnOff_Л.Image = My.Resources.AlarmOff
                     ' AlarmOffList holds channel names, each prefixed with "•". A name is added
-                    ' only if that text is not already found anywhere in the list.
+                    ' only if it is not already listed.
                     If Инспектис.AlarmOffList = Nothing Then Инспектис.AlarmOffList = ""
-                    If Инспектис.AlarmOffList.ToString.Contains(DirectCast(frm, ФЗ).ChanalName_lbl.Text) = False Then
+                    If (Инспектис.AlarmOffList.ToString & "•").Contains("•" & DirectCast(frm, ФЗ).ChanalName_lbl.Text & "•") = False Then
                         Инспектис.AlarmOffList = Инспектис.AlarmOffList & "•" & DirectCast(frm, ФЗ).ChanalName_lbl.Text
                     End If
                 End If
@@ -149,7 +149,8 @@ Partial Public Class Фест
                 If frm.Name = "ФЗ" Then
                     DirectCast(frm, ФЗ).AlarmOnOff_Л.Text = "    On"
                     DirectCast(frm, ФЗ).AlarmOnOff_Л.Image = My.Resources.AlarmOn
-                    Инспектис.AlarmOffList = Replace(Инспектис.AlarmOffList, "•" & DirectCast(frm, ФЗ).ChanalName_lbl.Text, "")
+                    Инспектис.AlarmOffList = Replace(Инспектис.AlarmOffList & "•", "•" & DirectCast(frm, ФЗ).ChanalName_lbl.Text & "•", "•")
+                    Инспектис.AlarmOffList = Инспектис.AlarmOffList.Substring(0, Инспектис.AlarmOffList.Length - 1)
                 End If
             Next frm
 
@@ -401,6 +402,8 @@ Partial Public Class Фест
             g = Graphics.FromImage(bmp)
             g.CopyFromScreen(area.X, area.Y, 0, 0, area.Size, CopyPixelOperation.SourceCopy)
         Catch : Exit Sub
+        Finally
+            If g IsNot Nothing Then g.Dispose()
         End Try
 
         ' The reply is read as a 1-based channel number. Values below 1 are taken to mean the
