@@ -248,8 +248,8 @@ Partial Public Class Фест
         Dim s As String = Application.StartupPath & "\Отчёты\" & Now.ToShortDateString
         If Not Directory.Exists(s) Then Directory.CreateDirectory(s)
         Dim Область As Rectangle = ФотоКартКан.Bounds
-        Dim g As Graphics
-        Dim bmp As Bitmap
+        Dim g As Graphics = Nothing
+        Dim bmp As Bitmap = Nothing
         Try
             ' A zero width or height makes this throw, and the Catch below logs it.
             bmp = New Bitmap(Область.Width, Область.Height, PixelFormat.Format32bppArgb)
@@ -263,6 +263,9 @@ Partial Public Class Фест
             ЗаписВотчёт.ЗаписВотчётт(ВремяОтчёта & "        " & НазвКанала_Л.Text & "    Возможно, неверное название снимка экрана или ошибка захвата кадра фотоотчёта.")
             ' On failure, the counter label, icon reset and shutter sound below are all skipped.
             Exit Sub
+        Finally
+            If g IsNot Nothing Then g.Dispose()
+            If bmp IsNot Nothing Then bmp.Dispose()
         End Try
         Настр.KolvoSnyatuh_Lbl.Text = Настр.NumberPP - 10
         Настр.ScreenShot_кн.Image = Global.ObviLin.My.Resources.Resources.Film22_16
