@@ -44,10 +44,10 @@ Partial Public Class Фест
                 Else
                     смс_время_дальше = DateTime.Parse(Настр.СМС_По_Нисп.Text + ":00:00")
                 End If
-                ' The window is hour-based, on today's date, and allows 8 seconds past the end
-                ' hour. Outside it no SMS goes out, but the alert still goes into the log text
-                ' below.
-                If Date.Now >= смс_время And Date.Now <= DateAdd(DateInterval.Second, 8, смс_время_дальше) Then ТС.ОтправитьСМС(s_to_SMS)
+                ' An SMS goes out only when the category's SMS option is ticked. The window is
+                ' hour-based, on today's date, and allows 8 seconds past the end hour. Outside it
+                ' no SMS goes out, but the alert still goes into the log text below.
+                If Настр.СМСконкретно_V.Checked And Date.Now >= смс_время And Date.Now <= DateAdd(DateInterval.Second, 8, смс_время_дальше) Then ТС.ОтправитьСМС(s_to_SMS)
                 ДатаВрем_На_СМС = s_to_SMS
                 s_to_SMS_лог_файл = СМСзам
             End If
@@ -72,7 +72,7 @@ Partial Public Class Фест
                 Else
                     смс_время_дальше = DateTime.Parse(Настр.СМС_По_Нисп.Text + ":00:00")
                 End If
-                If Date.Now >= смс_время And Date.Now <= DateAdd(DateInterval.Second, 8, смс_время_дальше) Then ТС.ОтправитьСМС(s_to_SMS)
+                If Настр.СМСоттаял_V.Checked And Date.Now >= смс_время And Date.Now <= DateAdd(DateInterval.Second, 8, смс_время_дальше) Then ТС.ОтправитьСМС(s_to_SMS)
                 ' Texts already sent are joined with "•", in the fixed category order.
                 If ДатаВрем_На_СМС = "" Then
                     ДатаВрем_На_СМС = s_to_SMS
@@ -112,7 +112,7 @@ Partial Public Class Фест
                 Else
                     смс_время_дальше = DateTime.Parse(Настр.СМС_По_Нисп.Text + ":00:00")
                 End If
-                If Date.Now >= смс_время And Date.Now <= DateAdd(DateInterval.Second, 8, смс_время_дальше) Then ТС.ОтправитьСМС(s_to_SMS)
+                If Настр.смсНЕТзв_V.Checked And Date.Now >= смс_время And Date.Now <= DateAdd(DateInterval.Second, 8, смс_время_дальше) Then ТС.ОтправитьСМС(s_to_SMS)
                 If ДатаВрем_На_СМС = "" Then
                     ДатаВрем_На_СМС = s_to_SMS
                 Else
@@ -145,7 +145,7 @@ Partial Public Class Фест
                 Else
                     смс_время_дальше = DateTime.Parse(Настр.СМС_По_Нисп.Text + ":00:00")
                 End If
-                If Date.Now >= смс_время And Date.Now <= DateAdd(DateInterval.Second, 8, смс_время_дальше) Then ТС.ОтправитьСМС(s_to_SMS)
+                If Настр.смсВОССТзв_V.Checked And Date.Now >= смс_время And Date.Now <= DateAdd(DateInterval.Second, 8, смс_время_дальше) Then ТС.ОтправитьСМС(s_to_SMS)
                 If ДатаВрем_На_СМС = "" Then
                     ДатаВрем_На_СМС = s_to_SMS
                 Else
@@ -190,7 +190,7 @@ Partial Public Class Фест
                 Else
                     смс_время_дальше = DateTime.Parse(Настр.СМС_По_Нисп.Text + ":00:00")
                 End If
-                If Date.Now >= смс_время And Date.Now <= DateAdd(DateInterval.Second, 8, смс_время_дальше) Then ТС.ОтправитьСМС(s_to_SMS)
+                If Настр.СМСFnProp_V.Checked And Date.Now >= смс_время And Date.Now <= DateAdd(DateInterval.Second, 8, смс_время_дальше) Then ТС.ОтправитьСМС(s_to_SMS)
                 If ДатаВрем_На_СМС = "" Then
                     ДатаВрем_На_СМС = s_to_SMS
                 Else
@@ -223,7 +223,7 @@ Partial Public Class Фест
                 Else
                     смс_время_дальше = DateTime.Parse(Настр.СМС_По_Нисп.Text + ":00:00")
                 End If
-                If Date.Now >= смс_время And Date.Now <= DateAdd(DateInterval.Second, 8, смс_время_дальше) Then ТС.ОтправитьСМС(s_to_SMS)
+                If Настр.СМСFnVosst_V.Checked And Date.Now >= смс_время And Date.Now <= DateAdd(DateInterval.Second, 8, смс_время_дальше) Then ТС.ОтправитьСМС(s_to_SMS)
                 If ДатаВрем_На_СМС = "" Then
                     ДатаВрем_На_СМС = s_to_SMS
                 Else

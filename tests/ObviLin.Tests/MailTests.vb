@@ -80,20 +80,28 @@ Public Class MailTests
             Ui.Run(Sub()
                        Dim н = Forms.Настр, ф = Forms.Фест
                        с = Почта(порт, {"Иванов", "ivanov@example.ru", True})
-                       с2 = New Снимок(н.Шлюз_тчк, н.http_Шлюз_тчк, н.Модем_тчк, н.Проект_ТБ, н.КлючПроекта_ТБ, н.СМС_С_Нисп, н.СМС_По_Нисп, н.EM_С_Нисп, н.EM_По_Нисп, н.Tabl_СМС)
+                       с2 = New Снимок(н.Шлюз_тчк, н.http_Шлюз_тчк, н.Модем_тчк, н.Проект_ТБ, н.КлючПроекта_ТБ, н.СМС_С_Нисп, н.СМС_По_Нисп, н.EM_С_Нисп, н.EM_По_Нисп, н.Tabl_СМС, н.СМСконкретно_V)
                        н.Шлюз_тчк.Checked = True : н.Проект_ТБ.Text = "demo" : н.КлючПроекта_ТБ.Text = "demo-key"
                        н.Tabl_СМС.Rows.Clear()
                        н.Tabl_СМС.Rows.Add("+7 912 345-67-89", "Иванов", True)
                        н.СМС_С_Нисп.Text = "0" : н.СМС_По_Нисп.Text = "24" : н.EM_С_Нисп.Text = "0" : н.EM_По_Нисп.Text = "24"
+                       Dim СМСув = GetType(ObviLin.Фест).GetMethod("СМСув", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                       н.СМСконкретно_V.Checked = True
                        ф.СМСзам = "Первый/" : ф.СМСзамN = 1
-                       GetType(ObviLin.Фест).GetMethod("СМСув", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ф, Nothing)
+                       СМСув.Invoke(ф, Nothing)
+                       ' With the category's SMS option off only the e-mail goes out.
+                       н.СМСконкретно_V.Checked = False
+                       ф.СМСзам = "Второй/" : ф.СМСзамN = 1
+                       СМСув.Invoke(ф, Nothing)
                    End Sub)
-            Dim п = Письма(сервер, 1)
+            Dim п = Письма(сервер, 2)
             Assert.Contains("To: ivanov@example.ru", п(0))
             Assert.Contains("Замёрзли 1: Первый/", Раскодировать(п(0)))
+            Assert.Contains("Замёрзли 1: Второй/", Раскодировать(п(1)))
         End Using
         с.Вернуть() : с2.Вернуть()
         Assert.Contains("Замёрзли 1: Первый/", File.ReadAllText(ящик))
+        Assert.DoesNotContain("Второй", File.ReadAllText(ящик))
         Assert.Contains("Замёрзли 1: Первый/•Иванов СМС отправлено через СМС-шлюз", ТекстОтчёта().Substring(было))
     End Sub
 
