@@ -20,14 +20,19 @@ Partial Public Class Фест
 
     ''' <summary>
     ''' Reporting every hit as the caption lets the system drag the frameless window from anywhere
-    ''' on its surface. All other messages go to the base handler.
+    ''' on its surface. When such a drag ends, the off-screen clamp is applied. All other messages
+    ''' go to the base handler.
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As Message)
         Const HTCAPTION As Integer = &H2
+        Const WM_EXITSIZEMOVE As Integer = &H232
 
         Select Case m.Msg
             Case WM_NCHITTEST
                 m.Result = HTCAPTION
+            Case WM_EXITSIZEMOVE
+                MyBase.WndProc(m)
+                Form_MouseUp(Me, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
             Case Else
                 MyBase.WndProc(m)
         End Select
@@ -345,10 +350,10 @@ Partial Public Class Фест
         Dim iVariableGoDown As Int16 = 0
 
         Dim FN As String = ""
-        ' Disposing a control removes it from the collection being walked, so one pass can skip
-        ' some controls. Seven passes clear what the earlier passes left.
+        ' Disposing a control removes it from the collection, so each pass walks a copy of the
+        ' collection and no control is skipped.
         For count As Integer = 0 To 6
-            For Each ctrl In SCREENs.Controls
+            For Each ctrl In New System.Collections.ArrayList(SCREENs.Controls)
 
                 ' Duty_PB, the "age_" controls and НазвКанала_lbl are kept. New tiles copy their
                 ' border and label font and colour from them.
@@ -359,7 +364,7 @@ Partial Public Class Фест
             Next
 
 
-            For Each ctrl In SCREENs.Controls
+            For Each ctrl In New System.Collections.ArrayList(SCREENs.Controls)
                 If ctrl.GetType.ToString = "System.Windows.Forms.Label" And ctrl.Name <> "НазвКанала_lbl" Then
                     ctrl.dispose()
 
