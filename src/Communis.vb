@@ -48,9 +48,10 @@ Partial Public Class Фест
         PLRs.PlaySound2("Vshick", "BG")
     End Sub
     Private Sub ЭлКлк_Тмр_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles ЭлКлк_Тмр.Tick
-        ЭлКлк_Л.Text = Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00")
-        ЭлКлкSS_Л.Text = "." & Format(Now.Second, "00")
-        ЭлКлкHH_Л.Text = Format(Now.Hour, "00")
+        Dim t As Date = Now
+        ЭлКлк_Л.Text = Format(t.Hour, "00") & ":" & Format(t.Minute, "00")
+        ЭлКлкSS_Л.Text = "." & Format(t.Second, "00")
+        ЭлКлкHH_Л.Text = Format(t.Hour, "00")
     End Sub
 
     Private Sub УдалениеОтчётов_тмр_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles УдалениеОтчётов_тмр.Tick

@@ -212,19 +212,21 @@ s54, xa2, h2021, zzv, zzn3, za22, n00, n20, xx, xa2v As Integer
         ' If row StrN no longer exists or its cell cannot become current, selection falls back to
         ' the last row.
         Try : Tabl_Ot4et.CurrentCell = Tabl_Ot4et.Item("Событие", StrN) : Catch
-            Tabl_Ot4et.CurrentCell = Tabl_Ot4et.Item("Событие", Tabl_Ot4et.Rows.Count - 1) : End Try
+            If Tabl_Ot4et.Rows.Count > 0 Then Tabl_Ot4et.CurrentCell = Tabl_Ot4et.Item("Событие", Tabl_Ot4et.Rows.Count - 1)
+        End Try
         ' Colours are reapplied after the rows are made visible again.
         PodkrasitStroki()
     End Sub
     Private Sub Tabl_Ot4et_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tabl_Ot4et.SizeChanged
     End Sub
     Private Sub ElClock_Tmr_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElClock_Tmr.Tick
-        ' "00" pads each part to two digits, so 9 h 5 min 3 s shows as "09:05:03". Each part reads
-        ' Now separately.
-        ElClock_lbl.Text = Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00")
+        ' "00" pads each part to two digits, so 9 h 5 min 3 s shows as "09:05:03". All parts come
+        ' from one reading of Now.
+        Dim t As Date = Now
+        ElClock_lbl.Text = Format(t.Hour, "00") & ":" & Format(t.Minute, "00") & ":" & Format(t.Second, "00")
         ' The date is shown as day.month.year, with day 7 and month 3 giving "07.03." before the
         ' four-digit year.
-        TodayDate_Lbl.Text = Format(Now.Day, "00") & "." & Format(Now.Month, "00") & "." & Format(Now.Year, "0000")
+        TodayDate_Lbl.Text = Format(t.Day, "00") & "." & Format(t.Month, "00") & "." & Format(t.Year, "0000")
     End Sub
     Private Sub TreyTrigger_кн_клк(ByVal sender As Object, ByVal e As System.EventArgs) Handles TreyTrigger_кн.Click
         Фест.TreyTrigger_кн_клк(sender, e)
