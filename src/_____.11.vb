@@ -30,7 +30,7 @@ Partial Public Class Отчёт
                         ' This toggles the matching SCREENs label between an enlarged style using
                         ' the row's colours and the default style of НазвКанала_lbl.
                         If eHazBand.Font.Size <= 10 Then
-                            eHazBand.Font = New Font(SCREENs.НазвКанала_lbl.Text, 18)
+                            eHazBand.Font = New Font(SCREENs.НазвКанала_lbl.Font.FontFamily, 18)
                             eHazBand.BackColor = Tabl_Ot4et("Канал", Tabl_Ot4et.CurrentRow.Index).Style.BackColor
                             eHazBand.ForeColor = Tabl_Ot4et("Канал", Tabl_Ot4et.CurrentRow.Index).Style.ForeColor
                             '       ,СMeCТИМ Hадпиcь
