@@ -309,10 +309,10 @@ Module ТС
                         ТекстСообщ = result
 
                         Dim full_http As String
-                        ' The text and key go into the query string as they are. Every space in
-                        ' the whole URL, server part included, becomes "_", e.g. "Канал 3" becomes
-                        ' "text=Канал_3".
-                        full_http = (Настр.http_сервер_ТБ.Text & "?text=" & ТекстСообщ & "&phone=" & Nтелефона & "&key=" & Настр.ПВ_ТБ.Text)
+                        ' The text's spaces become "_", e.g. "Канал 3" is sent as "Канал_3", and
+                        ' the text is then escaped for the query string; the key goes in as it is.
+                        ' Every other space in the URL, server part included, also becomes "_".
+                        full_http = (Настр.http_сервер_ТБ.Text & "?text=" & Uri.EscapeDataString(Replace(ТекстСообщ, " ", "_")) & "&phone=" & Nтелефона & "&key=" & Настр.ПВ_ТБ.Text)
                         full_http = Replace(full_http, " ", "_")
                         str = ""
                         Настр.Full_http_ТБ.Text = full_http

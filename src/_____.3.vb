@@ -420,7 +420,7 @@ Partial Public Class Настр
         ' For example, server "<server>", text "Privet", phone "123" and key "k" give
         ' "<server>?text=Privet&phone=123&key=k".
         Dim Full_http As String = (http_сервер_ТБ.Text & "?text=" & _
-                                                           ТекстСМС & _
+                                                           Uri.EscapeDataString(ТекстСМС) & _
                                                            "&phone=" & NтелефонаКОМУ & _
                                                            "&key=" & ПВ_ТБ.Text)
 
