@@ -479,7 +479,7 @@ Partial Class Настр
         ПВ_ТБ.PasswordChar = "•"c
         ПВ_ТБ.Size = New System.Drawing.Size(234, 21)
         ПВ_ТБ.TabIndex = 489
-        ПВ_ТБ.Text = "topsecretpassword"
+        ПВ_ТБ.Text = ""
         ПВ_ТБ.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         ' 
         ' Browser_lbl
