@@ -4,13 +4,13 @@ Imports System.Drawing.Imaging
 Partial Public Class Настр
 
     ''' <summary>
-    ''' FnТмрИнтервал_нсп holds seconds ("0.2" to "20"); the point becomes the comma of the Russian
+    ''' FnТмрИнтервал_нсп holds seconds ("0.2" to "20"); a comma becomes a point for the invariant
     ''' culture, as ИнтПереключКан_CB does for ПереключКан_тмр. A new value applies at once; text
     ''' typed on the way to one ("", "0") leaves the interval as it was.
     ''' </summary>
     Public Sub НазначитьFnTimerInterval() Handles FnТмрИнтервал_нсп.TextChanged
         Dim Сек As Double
-        If Double.TryParse(Replace(FnТмрИнтервал_нсп.Text, ".", ","), Сек) AndAlso Сек > 0 Then Фест.Fn_тмр.Interval = Сек * 1000
+        If Double.TryParse(Replace(FnТмрИнтервал_нсп.Text, ",", "."), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, Сек) AndAlso Сек > 0 Then Фест.Fn_тмр.Interval = Сек * 1000
     End Sub
 
     ''' <summary>

@@ -364,7 +364,7 @@ Module ТС
                                 ' The pause is given in seconds, e.g. "5" gives 5000 ms and "0.2"
                                 ' 200 ms. "0" skips it and the browser is killed at once.
                                 If Настр.CMCpause_CB.Text <> "0" Then
-                                    Dim Пауза As Short = Double.Parse(Replace(Настр.CMCpause_CB.Text, ".", ",")) * 1000
+                                    Dim Пауза As Short = Double.Parse(Replace(Настр.CMCpause_CB.Text, ",", "."), Globalization.CultureInfo.InvariantCulture) * 1000
                                     Thread.Sleep(Пауза)
                                 End If
                                 ' The process name is the browser path with ".exe" removed, e.g.

@@ -149,11 +149,11 @@ Partial Public Class Настр
                     Else
                         ЗаписВотчёт.ЗаписВотчётт(ВремяРучн & "            " & ТекстСообщ & "•" & Получатель & " СМС отправлено вручную через модем")
                     End If
-                    ' The pause after a sent message turns "." into "," so the box text parses
-                    ' under a culture with a decimal comma. Example: "1.5" becomes "1,5", giving
+                    ' The pause after a sent message turns "," into "." so the box text parses
+                    ' under the invariant culture. Example: "1,5" becomes "1.5", giving
                     ' 1.5 s and Sleep(1500). The pause runs only after a success and blocks the
                     ' form for its length.
-                    Threading.Thread.Sleep(CInt(Double.Parse(Replace(ПаузаМеждуСМС_нисп.Text, ".", ",")) * 1000))
+                    Threading.Thread.Sleep(CInt(Double.Parse(Replace(ПаузаМеждуСМС_нисп.Text, ",", "."), Globalization.CultureInfo.InvariantCulture) * 1000))
                 Else
                     Табло_СМС_eeee.Text = "Сообщение" & vbCrLf & Получатель & vbCrLf & "НЕ отправлено    (ERROR)"
                     Табло_СМС_eeee.ForeColor = Color.Tomato : Табло_СМС_eeee.Refresh()
@@ -284,13 +284,15 @@ Partial Public Class Настр
     End Sub
 
     Private Sub Громк_нсп_TextChanged(sender As Object, e As EventArgs) Handles Громк_нсп.TextChanged
-        ' The box text must parse as a Short. The same value goes to all five players, whose
-        ' volume runs from 0 to 100.
-        My.Forms.PLRs.WMP_1.settings.volume = Short.Parse(Громк_нсп.Text)
-        My.Forms.PLRs.WMP_2.settings.volume = Short.Parse(Громк_нсп.Text)
-        My.Forms.PLRs.WMP_3.settings.volume = Short.Parse(Громк_нсп.Text)
-        My.Forms.PLRs.WMP_F.settings.volume = Short.Parse(Громк_нсп.Text)
-        My.Forms.PLRs.WMP_CH.settings.volume = Short.Parse(Громк_нсп.Text)
+        ' Box text that does not parse as a Short is skipped. The same value goes to all five
+        ' players, whose volume runs from 0 to 100.
+        Dim ГромкЗнач As Short
+        If Not Short.TryParse(Громк_нсп.Text, ГромкЗнач) Then Exit Sub
+        My.Forms.PLRs.WMP_1.settings.volume = ГромкЗнач
+        My.Forms.PLRs.WMP_2.settings.volume = ГромкЗнач
+        My.Forms.PLRs.WMP_3.settings.volume = ГромкЗнач
+        My.Forms.PLRs.WMP_F.settings.volume = ГромкЗнач
+        My.Forms.PLRs.WMP_CH.settings.volume = ГромкЗнач
     End Sub
 
     Private Sub MyEvents_MouseHover(sender As Object, e As EventArgs) Handles MyEvents.MouseHover

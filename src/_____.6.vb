@@ -172,11 +172,11 @@ Partial Public Class Настр
     End Sub
 
     ''' <summary>
-    ''' Replacing the point with a comma lets "1.5" parse where the comma is the decimal separator.
+    ''' Replacing a comma with a point lets "1,5" and "1.5" both parse under the invariant culture.
     ''' That value gives 1500 ms. The Double result is rounded into the Integer interval.
     ''' </summary>
     Private Sub ИнтПереключКан_CB_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ИнтПереключКан_CB.TextChanged
-        Фест.ПереключКан_тмр.Interval = Double.Parse(Replace(ИнтПереключКан_CB.Text, ".", ",")) * 1000
+        Фест.ПереключКан_тмр.Interval = Double.Parse(Replace(ИнтПереключКан_CB.Text, ",", "."), Globalization.CultureInfo.InvariantCulture) * 1000
     End Sub
 
 #Region "====== Мерелка кнопки экранов в начальный размер"
@@ -318,7 +318,7 @@ Partial Public Class Настр
 #End Region
 
     Private Sub Int_LR_CB_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Int_LR_CB.SelectedIndexChanged
-        Фест.LR_тмр.Interval = Double.Parse(Replace(Int_LR_CB.Text, ".", ",")) * 1000
+        Фест.LR_тмр.Interval = Double.Parse(Replace(Int_LR_CB.Text, ",", "."), Globalization.CultureInfo.InvariantCulture) * 1000
         ПодсчётИнтервалаИзмерУровнейLR()
     End Sub
 
@@ -329,7 +329,7 @@ Partial Public Class Настр
     Private Sub ПодсчётИнтервалаИзмерУровнейLR()
         ' The total measurement time is the interval times the number of reports. For example, 0.5
         ' × 10 gives "5 с". Any text that fails to parse shows "????" and does not throw.
-        Try : ИнтИзмерУр_ТБ.Text = (Double.Parse(Replace(Int_LR_CB.Text, ".", ",")) * Double.Parse(Отчётов_CB.Text)).ToString & " с"
+        Try : ИнтИзмерУр_ТБ.Text = (Double.Parse(Replace(Int_LR_CB.Text, ",", "."), Globalization.CultureInfo.InvariantCulture) * Double.Parse(Отчётов_CB.Text)).ToString & " с"
         Catch ex As Exception : ИнтИзмерУр_ТБ.Text = "????"
         End Try
     End Sub
