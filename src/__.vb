@@ -766,8 +766,8 @@ Module ТС
             While Not EOF(45)
                 стринг = LineInput(45) ' Считать строку текста.
                 ' arr(1) is read only after a StartsWith match, so lines without "=" cause no
-                ' index error. A value that itself contains "=" is cut at that sign.
-                arr = стринг.Split(New Char() {"="c})
+                ' index error. A value that itself contains "=" is kept whole.
+                arr = стринг.Split(New Char() {"="c}, 2)
                 If стринг.StartsWith("Проект="
                 ) Then
                     Настр.Проект_ТБ.Text = arr(1)
@@ -801,8 +801,8 @@ Module ТС
             FileOpen(45, ИмяПерем, OpenMode.Input) 'открыть файл на чтение
             While Not EOF(45)
                 стринг = LineInput(45) ' Считать строку текста.
-                ' Same rule as in ФромИНИ_СМС: a value containing "=" is cut at it.
-                arr = стринг.Split(New Char() {"="c})
+                ' Same rule as in ФромИНИ_СМС: a value containing "=" is kept whole.
+                arr = стринг.Split(New Char() {"="c}, 2)
                 If стринг.StartsWith("Порт="
                 ) Then
                     Настр.Порт.Text = arr(1)

@@ -351,10 +351,9 @@ Partial Public Class Отчёт
             FileOpen(31, ПУТЬ_ФАЙЛА_INI, OpenMode.Input)
             While Not EOF(31)
                 strings = LineInput(31)
-                ' Splitting on every "=" means a value containing "=" keeps only the text before
-                ' its second "=". Keys not listed below are ignored, including the blank separator
-                ' line.
-                SplitedIN = strings.Split(New [Char]() {"="c})
+                ' Splitting at the first "=" only keeps a value containing "=" whole. Keys not
+                ' listed below are ignored, including the blank separator line.
+                SplitedIN = strings.Split(New [Char]() {"="c}, 2)
                 If strings.StartsWith("ТаблОтчётов Top=") Then
                     ' If CInt, or the Boolean conversion of a value other than True/False, fails,
                     ' the Catch ends reading silently. Settings read before the bad line stay

@@ -43,10 +43,10 @@ Partial Public Class Настр
                 Nastroika = LineInput(FileNumberLoss)
                 Nastroika = Trim(Nastroika)
 
-                ' Only the text between the first and second "=" becomes the value. For "Порт=3"
+                ' All the text after the first "=" becomes the value. For "Порт=3"
                 ' the value is "3". Every key tested below ends in "=", so element 1 exists
                 ' whenever a branch matches.
-                Stroka_as_array = Nastroika.Split("=")
+                Stroka_as_array = Nastroika.Split(New Char() {"="c}, 2)
 
                 ' Keys are matched by prefix, and the first matching branch wins. A new key that
                 ' starts with an existing key must be placed above it.
@@ -298,8 +298,8 @@ Partial Public Class Настр
                     ElseIf Nastroika.StartsWith("Прикр_Восст_звук_V=") Then
                         Прикр_Восст_звук_V.Checked = Stroka_as_array(1)
                     ElseIf Nastroika.StartsWith("http-сервер=") Then
-                        ' Text values are taken as they stand. Any part after a second "=" in the
-                        ' line is dropped by the split above.
+                        ' Text values are taken as they stand. Any further "=" in the value is
+                        ' kept by the split above.
                         http_сервер_ТБ.Text = Stroka_as_array(1)
                     ElseIf Nastroika.StartsWith("Браузер=") Then
                         Браузер_ТБ.Text = Stroka_as_array(1)

@@ -26,14 +26,18 @@ Public Class SettingsTests
                        н.HranitOt4eti_CB.Text = "30" : н.Horiz_CB.Text = "4" : н.Vert_CB.Text = "2"
                        н.TBscreen_W_TB.Text = "210" : н.TBscreen_H_TB.Text = "150"
                        н.ПоказыватьРамкуSCREENs_V.Checked = True : н.РазПоЗвукуНОЧЬЮ_нисп.Text = "7"
+                       Dim сервер = н.http_сервер_ТБ.Text
+                       н.http_сервер_ТБ.Text = "http://127.0.0.1/send.php?op=sms"
                        н.СохранитьНастрОбщ_кн_клк(Nothing, EventArgs.Empty)
                        Assert.Contains("Экранов по горизонтали=4", File.ReadAllText(Ини("ОбщНастройки.ini")))
                        н.HranitOt4eti_CB.Text = "2" : н.Horiz_CB.Text = "1" : н.Vert_CB.Text = "1"
                        н.TBscreen_W_TB.Text = "1" : н.TBscreen_H_TB.Text = "1"
                        н.ПоказыватьРамкуSCREENs_V.Checked = False : н.РазПоЗвукуНОЧЬЮ_нисп.Text = "1"
+                       н.http_сервер_ТБ.Text = ""
                        н.NastrFromINI()
-                       Assert.Equal({"30", "4", "2", "210", "150", "7", профиль},
-                                    {н.HranitOt4eti_CB.Text, н.Horiz_CB.Text, н.Vert_CB.Text, н.TBscreen_W_TB.Text, н.TBscreen_H_TB.Text, н.РазПоЗвукуНОЧЬЮ_нисп.Text, н.Behold_Aini_TB.Text})
+                       Assert.Equal({"30", "4", "2", "210", "150", "7", профиль, "http://127.0.0.1/send.php?op=sms"},
+                                    {н.HranitOt4eti_CB.Text, н.Horiz_CB.Text, н.Vert_CB.Text, н.TBscreen_W_TB.Text, н.TBscreen_H_TB.Text, н.РазПоЗвукуНОЧЬЮ_нисп.Text, н.Behold_Aini_TB.Text, н.http_сервер_ТБ.Text})
+                       н.http_сервер_ТБ.Text = сервер
                        Assert.True(н.ПоказыватьРамкуSCREENs_V.Checked)
                    End Sub)
     End Sub
