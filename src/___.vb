@@ -263,18 +263,21 @@ Public Class ФЗД
         End If
 
         FileOpen(FileFZD, F, OpenMode.Input)
-        While Not EOF(FileFZD)
-            BufStrF = LineInput(FileFZD)
-            Parametr = BufStrF.Split("=")
-            ' Only height and top are read back. Width and left are recomputed in
-            ' НастрРамкиЗамиранияФЗД, so the saved Ширина and Left lines are not applied. A bad
-            ' number throws from Int16.Parse. ФЗД_Load catches this and plays Pock, while the Q
-            ' key path does not catch it.
-            If BufStrF.StartsWith("Высота ФЗД=") Then Me.Height = Int16.Parse(Parametr(1)) : Continue While
+        Try
+            While Not EOF(FileFZD)
+                BufStrF = LineInput(FileFZD)
+                Parametr = BufStrF.Split("=")
+                ' Only height and top are read back. Width and left are recomputed in
+                ' НастрРамкиЗамиранияФЗД, so the saved Ширина and Left lines are not applied. A bad
+                ' number throws from Int16.Parse. ФЗД_Load catches this and plays Pock, while the Q
+                ' key path does not catch it.
+                If BufStrF.StartsWith("Высота ФЗД=") Then Me.Height = Int16.Parse(Parametr(1)) : Continue While
 
-            If BufStrF.StartsWith("ФЗД Top=") Then Me.Top = Int16.Parse(Parametr(1)) : Continue While
-        End While
-        FileClose(FileFZD)
+                If BufStrF.StartsWith("ФЗД Top=") Then Me.Top = Int16.Parse(Parametr(1)) : Continue While
+            End While
+        Finally
+            FileClose(FileFZD)
+        End Try
     End Sub
 
     Public Sub НастрРамкиЗамиранияФЗД()

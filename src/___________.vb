@@ -161,12 +161,15 @@ Public Class ФотоКартКан
 
         FileOpen(NumFile, ПутьИмяФайла, OpenMode.Input)
         Dim Элемент As String
-        Do While Not EOF(NumFile)
-            Элемент = LineInput(NumFile)
-            If Элемент.StartsWith("Width=") Then Width = Split(Элемент, "=")(1)
-            If Элемент.StartsWith("Height=") Then Height = Split(Элемент, "=")(1)
-        Loop
-        FileClose(NumFile)
+        Try
+            Do While Not EOF(NumFile)
+                Элемент = LineInput(NumFile)
+                If Элемент.StartsWith("Width=") Then Width = Split(Элемент, "=")(1)
+                If Элемент.StartsWith("Height=") Then Height = Split(Элемент, "=")(1)
+            Loop
+        Finally
+            FileClose(NumFile)
+        End Try
 
         ' This option overrides any position and puts the frame in the top-left corner.
         If Настр.ЭкранBeholdаНаМесте1гоКанала_V.Checked = True Then Top = 0 : Left = 0 'Если установлена опция показа рамки захвата картинок каналов Behold в верхнем левом углу рабочего стола, даже если в настройках рамки захвата есть ini-файл с настройками, то рамка вопреки настройкам ini-файла устанавливается в верхний-левый угол - ScreenBeholds
@@ -346,12 +349,13 @@ ERR1:
         If AlarmOnOff_Л.Text.Contains("On") Then
             AlarmOnOff_Л.Text = "    Off"
             AlarmOnOff_Л.Image = My.Resources.AlarmOff
-            If Инспектис.AlarmOffList.Contains(ChanalName_lbl.Text) = False Then Инспектис.AlarmOffList = Инспектис.AlarmOffList & "•" & ChanalName_lbl.Text
+            If (Инспектис.AlarmOffList & "•").Contains("•" & ChanalName_lbl.Text & "•") = False Then Инспектис.AlarmOffList = Инспектис.AlarmOffList & "•" & ChanalName_lbl.Text
             ЗаписВотчётт(Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00") & "        " & ChanalName_lbl.Text & "    Звуковое оповещение об аварии ВЫКЛючено")
         Else
             AlarmOnOff_Л.Text = "    On"
             AlarmOnOff_Л.Image = My.Resources.AlarmOn
-            Инспектис.AlarmOffList = Replace(Инспектис.AlarmOffList, "•" & ChanalName_lbl.Text, "")
+            Dim СписокОткл As String = Replace(Инспектис.AlarmOffList & "•", "•" & ChanalName_lbl.Text & "•", "•")
+            Инспектис.AlarmOffList = СписокОткл.Substring(0, СписокОткл.Length - 1)
             ЗаписВотчётт(Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00") & "        " & ChanalName_lbl.Text & "    Звуковое оповещение об аварии ВКЛючено")
         End If
         PLRs.PlaySound2("Vshick", "BG")
@@ -438,8 +442,8 @@ ERR1:
             ОбластьСнимка = Bounds
         End If
 
-        Dim bmp As Bitmap
-        Dim g As Graphics
+        Dim bmp As Bitmap = Nothing
+        Dim g As Graphics = Nothing
         Try
 
             bmp = New Bitmap(ОбластьСнимка.Width, ОбластьСнимка.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
@@ -457,6 +461,9 @@ ERR1:
         Catch ex As Exception
             ЗаписВотчётт(ВремяОтчёта & "        " & ChanalName_lbl.Text & "    Возможно, неверное название снимка экрана или ошибка захвата кадра фотоотчёта.")
             Exit Sub
+        Finally
+            If g IsNot Nothing Then g.Dispose()
+            If bmp IsNot Nothing Then bmp.Dispose()
         End Try
 
 
