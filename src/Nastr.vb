@@ -37,10 +37,11 @@ Partial Public Class Настр
         Dim Строка As String = Фест.ВремяОтчёта & "            " & Фест.ТемаОтчёта
         ЗаписВотчёт.ЗаписВотчётт(Строка)
         Try
-            Dim bmp As New Bitmap(Область.Width, Область.Height, PixelFormat.Format32bppArgb)
-            Graphics.FromImage(bmp).CopyFromScreen(Область.Location, Point.Empty, Область.Size)
-            Using Файл As FileStream = File.Create(Application.StartupPath & "\Отчёты\" & Now.ToShortDateString & "\" & Replace(Строка, ":", "-") & ".png")
-                bmp.Save(Файл, ImageFormat.Png)
+            Using bmp As New Bitmap(Область.Width, Область.Height, PixelFormat.Format32bppArgb), g As Graphics = Graphics.FromImage(bmp)
+                g.CopyFromScreen(Область.Location, Point.Empty, Область.Size)
+                Using Файл As FileStream = File.Create(Application.StartupPath & "\Отчёты\" & Format(Now.Day, "00") & "." & Format(Now.Month, "00") & "." & Format(Now.Year, "0000") & "\" & Replace(Строка, ":", "-") & ".png")
+                    bmp.Save(Файл, ImageFormat.Png)
+                End Using
             End Using
             NumberPP += 1
             KolvoSnyatuh_Lbl.Text = NumberPP - 10

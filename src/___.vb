@@ -415,17 +415,18 @@ Public Class ФЗД
         End If
 
         Dim Kol1 As Integer
+        Dim Порог As Byte
         For Kol1 = 0 To CType(Настр.СписокКаналов.Rows.Count - 1, Integer)
             ' Every row's СработокДоАварии cell is normalised: Nothing becomes "" and spaces are
             ' removed. This happens for all rows, not just this channel's.
             If Настр.СписокКаналов("СработокДоАварии", Kol1).Value = Nothing Then Настр.СписокКаналов("СработокДоАварии", Kol1).Value = ""
             Настр.СписокКаналов("СработокДоАварии", Kol1).Value = Replace(Настр.СписокКаналов("СработокДоАварии", Kol1).Value, " ", "")
             ' A numeric per-channel value overrides the global threshold and is raised by 1 at
-            ' night. For example, " 3 " becomes 3 by day and 4 at night. Byte.Parse throws on
-            ' values above 255.
-            If Настр.СписокКаналов("Канал", Kol1).Value = ChanalName_lbl.Text AndAlso IsNumeric(Настр.СписокКаналов("СработокДоАварии", Kol1).Value) Then
-                RazDoSrabotki = Byte.Parse(CStr(Настр.СписокКаналов("СработокДоАварии", Kol1).Value))
-                If Фест.ДеньНочь_кн.ForeColor = Color.DodgerBlue Then RazDoSrabotki += 1
+            ' night. For example, " 3 " becomes 3 by day and 4 at night. Only whole values 0..255
+            ' override, and at night the +1 stops at 255.
+            If Настр.СписокКаналов("Канал", Kol1).Value = ChanalName_lbl.Text AndAlso Byte.TryParse(CStr(Настр.СписокКаналов("СработокДоАварии", Kol1).Value), Порог) Then
+                RazDoSrabotki = Порог
+                If Фест.ДеньНочь_кн.ForeColor = Color.DodgerBlue AndAlso RazDoSrabotki < Byte.MaxValue Then RazDoSrabotki += 1
             End If
         Next Kol1
 
@@ -440,12 +441,13 @@ Public Class ФЗД
         End If
 
         Dim Kol1 As Integer
+        Dim Порог As Byte
         For Kol1 = 0 To CType(Настр.СписокКаналов.Rows.Count - 1, Integer)
             If Настр.СписокКаналов("СработокДоАварии", Kol1).Value = Nothing Then Настр.СписокКаналов("СработокДоАварии", Kol1).Value = ""
             Настр.СписокКаналов("СработокДоАварии", Kol1).Value = Replace(Настр.СписокКаналов("СработокДоАварии", Kol1).Value, " ", "")
-            If Настр.СписокКаналов("Канал", Kol1).Value = ChanalName_lbl.Text AndAlso IsNumeric(Настр.СписокКаналов("СработокДоАварии", Kol1).Value) Then
-                RazDoSrabotki = Byte.Parse(CStr(Настр.СписокКаналов("СработокДоАварии", Kol1).Value))
-                If Фест.ДеньНочь_кн.ForeColor = Color.DodgerBlue Then RazDoSrabotki += 1
+            If Настр.СписокКаналов("Канал", Kol1).Value = ChanalName_lbl.Text AndAlso Byte.TryParse(CStr(Настр.СписокКаналов("СработокДоАварии", Kol1).Value), Порог) Then
+                RazDoSrabotki = Порог
+                If Фест.ДеньНочь_кн.ForeColor = Color.DodgerBlue AndAlso RazDoSrabotki < Byte.MaxValue Then RazDoSrabotki += 1
             End If
         Next Kol1
 
@@ -1165,9 +1167,8 @@ Public Class ФЗД
     Public Sub ScreenShot(ByVal Прикреплять As Boolean)
 
 
-        ' The folder name follows the current culture's short date format. This is not necessarily
-        ' the dd.MM.yyyy form built in ФЗД_Load.
-        Dim ПутьДляТекущейДаты As String = Application.StartupPath & "\Отчёты\" & Now.ToShortDateString
+        ' Same dd.MM.yyyy day folder as ФЗД_Load.
+        Dim ПутьДляТекущейДаты As String = Application.StartupPath & "\Отчёты\" & Format(Now.Day, "00") & "." & Format(Now.Month, "00") & "." & Format(Now.Year, "0000")
         If Not (System.IO.Directory.Exists(ПутьДляТекущейДаты)) Then System.IO.Directory.CreateDirectory(ПутьДляТекущейДаты)
 
         Dim frmRect As Rectangle = Me.Bounds

@@ -245,7 +245,7 @@ Partial Public Class Фест
     ''' report time and topic.
     ''' </summary>
     Public Sub ScreenShot(ByVal Прикреплять As Boolean)
-        Dim s As String = Application.StartupPath & "\Отчёты\" & Now.ToShortDateString
+        Dim s As String = Application.StartupPath & "\Отчёты\" & Format(Now.Day, "00") & "." & Format(Now.Month, "00") & "." & Format(Now.Year, "0000")
         If Not Directory.Exists(s) Then Directory.CreateDirectory(s)
         Dim Область As Rectangle = ФотоКартКан.Bounds
         Dim g As Graphics = Nothing

@@ -15,7 +15,7 @@ Partial Public Class Настр
 
     Public Sub DutyFrames(ByVal Минут As String)
         ' There is one folder per day under Отчёты, created on the first report of that day.
-        Dim FilePath As String = Application.StartupPath() & "\Отчёты\" & Now.ToShortDateString
+        Dim FilePath As String = Application.StartupPath() & "\Отчёты\" & Format(Now.Day, "00") & "." & Format(Now.Month, "00") & "." & Format(Now.Year, "0000")
         If (Not System.IO.Directory.Exists(FilePath)) Then System.IO.Directory.CreateDirectory(FilePath)
         'есть папка Отчёты с отчётами по датам, в которую будем всё подряд сохранять
 

@@ -307,11 +307,12 @@ ERR1:
     ''' <summary>
     ''' Sets the alarm threshold. A day or night default is chosen by the colour of
     ''' Фест.ДеньНочь_кн, and if neither colour matches, the previous value stays. A numeric
-    ''' СработокДоАварии for this channel overrides it, plus one at night: "3" at night gives 4. The
-    ''' value must fit a Byte (0–255).
+    ''' СработокДоАварии for this channel overrides it, plus one at night: "3" at night gives 4. Only
+    ''' whole values that fit a Byte (0–255) override, and the +1 stops at 255.
     ''' </summary>
     Sub StartPictureControl()
 
+        Dim Порог As Byte
         If Фест.ДеньНочь_кн.ForeColor = Color.WhiteSmoke Then RazDoSrabotki = Byte.Parse(Настр.РазДоСработкиДНЁМ_нисп.Text)
         If Фест.ДеньНочь_кн.ForeColor = Color.DodgerBlue Then RazDoSrabotki = Byte.Parse(Настр.РазДоСработкиНОЧЬЮ_нисп.Text)
         For i = 0 To Настр.СписокКаналов.Rows.Count - 1
@@ -321,9 +322,9 @@ ERR1:
             Настр.СписокКаналов("СработокДоАварии", i).Value = Replace(Настр.СписокКаналов("СработокДоАварии", i).Value, " ", "")
 
             If Настр.СписокКаналов("Канал", i).Value = ChanalName_lbl.Text Then
-                If IsNumeric(Настр.СписокКаналов("СработокДоАварии", i).Value) = True Then
-                    RazDoSrabotki = Byte.Parse(Настр.СписокКаналов("СработокДоАварии", i).Value)
-                    If Фест.ДеньНочь_кн.ForeColor = Color.DodgerBlue Then RazDoSrabotki = RazDoSrabotki + 1
+                If Byte.TryParse(CStr(Настр.СписокКаналов("СработокДоАварии", i).Value), Порог) Then
+                    RazDoSrabotki = Порог
+                    If Фест.ДеньНочь_кн.ForeColor = Color.DodgerBlue AndAlso RazDoSrabotki < Byte.MaxValue Then RazDoSrabotki = RazDoSrabotki + 1
                 End If
             End If
         Next
@@ -429,7 +430,7 @@ ERR1:
     Public Sub ScreenShot(ByVal Прикреплять As Boolean)
         Dim ОбластьСнимка As Rectangle
 
-        Dim ПапкаОтчётовСкриншот As String = (Application.StartupPath & "\Отчёты\" & Now.ToShortDateString)
+        Dim ПапкаОтчётовСкриншот As String = (Application.StartupPath & "\Отчёты\" & Format(Now.Day, "00") & "." & Format(Now.Month, "00") & "." & Format(Now.Year, "0000"))
         If Not IO.Directory.Exists(ПапкаОтчётовСкриншот) Then
             IO.Directory.CreateDirectory(ПапкаОтчётовСкриншот)
         End If

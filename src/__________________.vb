@@ -129,6 +129,7 @@ Public Class ФЗ
             FileClose(H_File)
         Else
             FileOpen(H_File, NastroikaFZ, OpenMode.Input)
+            Try
             Do While Not EOF(H_File)
                 line = LineInput(H_File)
                 setupp = line.Split(New [Char]() {"="c})
@@ -142,7 +143,9 @@ Public Class ФЗ
                     Me.Top = Short.Parse(setupp(1))
                 End If
             Loop
+            Finally
             FileClose(H_File)
+            End Try
         End If
     End Sub
 
@@ -231,6 +234,7 @@ Public Class ФЗ
     ''' </summary>
     Public Sub ОпределяемРазДоСработки()
         'Опред кол-во разМерки COORDINATs до Замёрза
+        Dim Порог As Byte
         If Фест.ДеньНочь_кн.ForeColor = Color.WhiteSmoke Then RazDoSrabotki = Byte.Parse(Настр.РазДоСработкиДНЁМ_нисп.Text)
         If Фест.ДеньНочь_кн.ForeColor = Color.DodgerBlue Then RazDoSrabotki = Byte.Parse(Настр.РазДоСработкиНОЧЬЮ_нисп.Text)
         For I = 0 To Настр.СписокКаналов.Rows.Count - 1
@@ -239,12 +243,11 @@ Public Class ФЗ
             If Настр.СписокКаналов("СработокДоАварии", I).Value = Nothing Then Настр.СписокКаналов("СработокДоАварии", I).Value = ""
             Настр.СписокКаналов("СработокДоАварии", I).Value = Replace(Настр.СписокКаналов("СработокДоАварии", I).Value, " ", "")
             If Настр.СписокКаналов("Канал", I).Value = Me.ChanalName_lbl.Text AndAlso _
-               IsNumeric(Настр.СписокКаналов("СработокДоАварии", I).Value) Then
-                ' IsNumeric also accepts values that Byte.Parse rejects (fractions, negatives,
-                ' values over 255), and those throw here. At night, a value of 255 overflows on
-                ' the +1.
-                RazDoSrabotki = Byte.Parse(Настр.СписокКаналов("СработокДоАварии", I).Value)
-                If Фест.ДеньНочь_кн.ForeColor = Color.DodgerBlue Then RazDoSrabotki += 1   'Увеличиваем в ночных условиях видимости
+               Byte.TryParse(CStr(Настр.СписокКаналов("СработокДоАварии", I).Value), Порог) Then
+                ' Only whole values 0..255 override the global value; at night the +1 stops at
+                ' 255.
+                RazDoSrabotki = Порог
+                If Фест.ДеньНочь_кн.ForeColor = Color.DodgerBlue AndAlso RazDoSrabotki < Byte.MaxValue Then RazDoSrabotki += 1   'Увеличиваем в ночных условиях видимости
             End If
         Next
     End Sub
@@ -256,15 +259,16 @@ Public Class ФЗ
     ''' </summary>
     Public Sub StartPictureControl()
         'Опред кол-во разМерки COORDINATs до Замёрза
+        Dim Порог As Byte
         If Фест.ДеньНочь_кн.ForeColor = Color.WhiteSmoke Then RazDoSrabotki = Byte.Parse(Настр.РазДоСработкиДНЁМ_нисп.Text)
         If Фест.ДеньНочь_кн.ForeColor = Color.DodgerBlue Then RazDoSrabotki = Byte.Parse(Настр.РазДоСработкиНОЧЬЮ_нисп.Text)
         For I = 0 To Настр.СписокКаналов.Rows.Count - 1
             If Настр.СписокКаналов("СработокДоАварии", I).Value = Nothing Then Настр.СписокКаналов("СработокДоАварии", I).Value = ""
             Настр.СписокКаналов("СработокДоАварии", I).Value = Replace(Настр.СписокКаналов("СработокДоАварии", I).Value, " ", "")
             If Настр.СписокКаналов("Канал", I).Value = Me.ChanalName_lbl.Text AndAlso _
-               IsNumeric(Настр.СписокКаналов("СработокДоАварии", I).Value) Then
-                RazDoSrabotki = Byte.Parse(Настр.СписокКаналов("СработокДоАварии", I).Value)
-                If Фест.ДеньНочь_кн.ForeColor = Color.DodgerBlue Then RazDoSrabotki += 1   'Увеличиваем в ночных условиях видимости
+               Byte.TryParse(CStr(Настр.СписокКаналов("СработокДоАварии", I).Value), Порог) Then
+                RazDoSrabotki = Порог
+                If Фест.ДеньНочь_кн.ForeColor = Color.DodgerBlue AndAlso RazDoSrabotki < Byte.MaxValue Then RazDoSrabotki += 1   'Увеличиваем в ночных условиях видимости
             End If
         Next
         Расписание_Tmr.Start()
@@ -289,6 +293,7 @@ Public Class ФЗ
     Public Sub ТестКартинки(ByVal ChnlNB As Short)
         Dim hDeskTop As IntPtr = GetDesktopWindow()
         Dim hWindowDC As IntPtr = GetWindowDC(hDeskTop)
+        Try
         Dim hColor As Integer
         ' These locals shadow the PixelColor and R fields, so every call starts its sums at zero.
         Dim PixelColor(13) As Color
@@ -612,9 +617,8 @@ Public Class ФЗ
                 Else    ' обычный отчет - нет фотоотчёта
                     ЗаписВотчётт(ВремяОтчёта & "        " & ChanalName_lbl.Text & "    Замёрз КОНКРЕТНО " & (StaticFrameRaz - RazDoSrabotki + 1).ToString & " раз")
                 End If
-                ' Membership is a substring test on a "•"-joined string, so a name contained in
-                ' another listed name also counts as muted.
-                If Инспектис.AlarmOffList.Contains(Me.ChanalName_lbl.Text) = False Then
+                ' Membership matches whole entries of the "•"-joined string.
+                If (Инспектис.AlarmOffList & "•").Contains("•" + Me.ChanalName_lbl.Text + "•") = False Then
                     If File.Exists(Application.StartupPath & "\CHANNELs\" & ChanalName_lbl.Text & ".wav") = True Then
                         PLRs.PlaySoundCH(ChanalName_lbl.Text, "CHANNELs")
                     Else
@@ -713,7 +717,9 @@ Public Class ФЗ
         avR(36) = 0 : avR(37) = 0 : avR(38) = 0 : avR(39) = 0
         ' The desktop DC taken by GetWindowDC must be returned through ReleaseDC with the same
         ' window handle.
-        ReleaseDC(hDeskTop, hWindowDC)   'Освобождаем контекст рабочего стола
+        Finally
+            ReleaseDC(hDeskTop, hWindowDC)   'Освобождаем контекст рабочего стола
+        End Try
     End Sub
 
     ''' <summary>
@@ -742,14 +748,15 @@ Public Class ФЗ
         If AlarmOnOff_Л.Text.Contains("On") Then
             AlarmOnOff_Л.Text = "    Off"
             AlarmOnOff_Л.Image = My.Resources.AlarmOff
-            ' Muted names are stored each prefixed with "•". Removal replaces "•name", which also
-            ' cuts that prefix from a longer name that starts with it.
-            If Not Инспектис.AlarmOffList.Contains(Me.ChanalName_lbl.Text) Then Инспектис.AlarmOffList += "•" + Me.ChanalName_lbl.Text
+            ' Muted names are stored each prefixed with "•". Membership and removal match whole
+            ' entries between the separators.
+            If Not (Инспектис.AlarmOffList & "•").Contains("•" + Me.ChanalName_lbl.Text + "•") Then Инспектис.AlarmOffList += "•" + Me.ChanalName_lbl.Text
             ЗаписВотчётт(Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00") & "        " & Me.ChanalName_lbl.Text & "    Звуковое оповещение об аварии ВЫКЛючено")
         Else
             AlarmOnOff_Л.Text = "    On"
             AlarmOnOff_Л.Image = My.Resources.AlarmOn
-            Инспектис.AlarmOffList = Replace(Инспектис.AlarmOffList, "•" + Me.ChanalName_lbl.Text, "")
+            Dim Список As String = Replace(Инспектис.AlarmOffList & "•", "•" + Me.ChanalName_lbl.Text + "•", "•")
+            Инспектис.AlarmOffList = Список.Substring(0, Список.Length - 1)
             ЗаписВотчётт(Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00") & "        " & Me.ChanalName_lbl.Text & "    Звуковое оповещение об аварии ВКЛючено")
         End If
         PLRs.PlaySound2("Vshick", "BG")
@@ -805,9 +812,8 @@ Public Class ФЗ
     ''' failure the method logs and returns before the counter, icon and shutter sound are updated.
     ''' </summary>
     Public Sub ScreenShot(ByVal Прикреплять As Boolean)
-        ' ToShortDateString follows the current culture, so this folder matches the dd.MM.yyyy
-        ' folder of ФЗ_Load only where that is the short date format.
-        Dim ДеньОтчёта As String = Application.StartupPath & "\Отчёты\" & Now.ToShortDateString
+        ' Same dd.MM.yyyy day folder as ФЗ_Load.
+        Dim ДеньОтчёта As String = Application.StartupPath & "\Отчёты\" & Format(Now.Day, "00") & "." & Format(Now.Month, "00") & "." & Format(Now.Year, "0000")
         If Not IO.Directory.Exists(ДеньОтчёта) Then IO.Directory.CreateDirectory(ДеньОтчёта)
         Dim bnd As Rectangle = ФотоКартКан.Bounds
         Dim img As Bitmap
@@ -821,6 +827,9 @@ Public Class ФЗ
         Catch
             ЗаписВотчётт(ВремяОтчёта & "        " & Me.ChanalName_lbl.Text & "    Возможно, неверное название снимка экрана или ошибка захвата кадра фотоотчёта.")
             Exit Sub
+        Finally
+            If g IsNot Nothing Then g.Dispose()
+            If img IsNot Nothing Then img.Dispose()
         End Try
         Настр.KolvoSnyatuh_Lbl.Text = Настр.NumberPP - 10
         Настр.ScreenShot_кн.Image = My.Resources.Film22_16
