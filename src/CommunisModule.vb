@@ -5,7 +5,7 @@
 Module Communis
 
     ''' <summary>
-    ''' Text holds "&amp;&amp; echo" separated lines, as _____.12.vb passes them to cmd.exe. Never throws.
+    ''' Text holds "&amp;&amp; echo" separated lines, as TStmr.vb passes them to cmd.exe. Never throws.
     ''' </summary>
     Public Sub TeaChana(ByVal Текст As String)
         Try
