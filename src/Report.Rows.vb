@@ -10,68 +10,64 @@ Partial Public Class Отчёт
         ' The Catch is empty, so any exception, for example from a cell with no value or a bad
         ' number, ends the whole pass. Rows after that point stay uncoloured.
         Try
-            ' Each branch has its own loop counter. They are all Integer and are only used as
-            ' column indexes.
-            Dim i, m, m1, zh, n5z, a10, a11, ltdm, lvdm,
-ovm, cx, dx, sx, n8, n8nd, n9, nn, n22, v, k, n3rez, n5, n6n,
-s54, xa2, h2021, zzv, zzn3, za22, n00, n20, xx, xa2v As Integer
+            Dim i, Столбец As Integer
             With Tabl_Ot4et
                 For i = 0 To Tabl_Ot4et.Rows.Count - 1
                     ' String.Contains is case-sensitive. "Оттаяли" therefore never matches the
                     ' "ОТТАЯЛ" test, and "Замёрзли " never matches "Замёрз " because of the
                     ' trailing space.
                     If Tabl_Ot4et("Событие", i).Value.ToString.Contains("Контроль КАРТИНОК всех каналов ЗАПУЩЕН") Then
-                        For xa2 = 0 To Tabl_Ot4et.ColumnCount - 1
-                            .Item(xa2, i).Style.BackColor = Color.Green : .Item(xa2, i).Style.ForeColor = Color.White : Next
+                        For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                            .Item(Столбец, i).Style.BackColor = Color.Green : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                     ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Контроль КАРТИНОК всех каналов ОСТАНОВЛЕН") Then
-                        For xa2v = 0 To Tabl_Ot4et.ColumnCount - 1
-                            .Item(xa2v, i).Style.BackColor = Color.DarkRed : .Item(xa2v, i).Style.ForeColor = Color.White : Next
+                        For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                            .Item(Столбец, i).Style.BackColor = Color.DarkRed : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                     ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Все формы контроля каналов перезапущены кнопкой ОБНОВИТЬ") Then
-                        For ovm = 0 To Tabl_Ot4et.ColumnCount - 1
-                            .Item(ovm, i).Style.BackColor = Color.DarkRed : .Item(ovm, i).Style.ForeColor = Color.White : Next
+                        For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                            .Item(Столбец, i).Style.BackColor = Color.DarkRed : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                     ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Контроль Fn всех каналов ВКЛючен") Then
-                        For cx = 0 To Tabl_Ot4et.ColumnCount - 1
-                            .Item(cx, i).Style.BackColor = Color.Green : .Item(cx, i).Style.ForeColor = Color.White : Next
+                        For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                            .Item(Столбец, i).Style.BackColor = Color.Green : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                     ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Контроль Fn всех каналов ВЫКЛючен") Then
-                        For dx = 0 To Tabl_Ot4et.ColumnCount - 1
-                            .Item(dx, i).Style.BackColor = Color.DarkRed : .Item(dx, i).Style.ForeColor = Color.White : Next
+                        For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                            .Item(Столбец, i).Style.BackColor = Color.DarkRed : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                     ElseIf Tabl_Ot4et("Событие", i).Value = "Программа ОТКРЫТА" Then
-                        For n8 = 0 To Tabl_Ot4et.ColumnCount - 1
-                            .Item(n8, i).Style.BackColor = Color.LightGoldenrodYellow : .Item(n8, i).Style.ForeColor = Color.Black : Next
+                        For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                            .Item(Столбец, i).Style.BackColor = Color.LightGoldenrodYellow : .Item(Столбец, i).Style.ForeColor = Color.Black : Next
                     ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Программа ЗАКРЫТА") Or _
                            Tabl_Ot4et("Событие", i).Value.ToString.Contains("Пpoгрaммa ЗAКPЫTА") Then
-                        For nn = 0 To Tabl_Ot4et.ColumnCount - 1
-                            .Item(nn, i).Style.BackColor = Color.DarkRed : .Item(nn, i).Style.ForeColor = Color.White : Next
+                        For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                            .Item(Столбец, i).Style.BackColor = Color.DarkRed : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                     ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Звуковое оповещение об аварии ВЫКЛючено") Or _
                            Tabl_Ot4et("Событие", i).Value.ToString.Contains("Звуковое оповещение ВСЕХ каналов ВЫКЛючено") Then
-                        For zzn3 = 0 To Tabl_Ot4et.ColumnCount - 1
-                            .Item(zzn3, i).Style.BackColor = Color.DarkRed : .Item(zzn3, i).Style.ForeColor = Color.White : Next
+                        For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                            .Item(Столбец, i).Style.BackColor = Color.DarkRed : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                     ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Звуковое оповещение об аварии ВКЛючено") Or _
                            Tabl_Ot4et("Событие", i).Value.ToString.Contains("Звуковое оповещение ВСЕХ каналов ВКЛючено") Then
-                        For zzv = 0 To Tabl_Ot4et.ColumnCount - 1
-                            .Item(zzv, i).Style.BackColor = Color.Green : .Item(zzv, i).Style.ForeColor = Color.White : Next
+                        For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                            .Item(Столбец, i).Style.BackColor = Color.Green : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                     ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Контроль Fn данного канала ВЫКЛючен") Then
-                        For za22 = 0 To Tabl_Ot4et.ColumnCount - 1
-                            .Item(za22, i).Style.BackColor = Color.DarkRed : .Item(za22, i).Style.ForeColor = Color.White : Next
+                        For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                            .Item(Столбец, i).Style.BackColor = Color.DarkRed : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                     ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Контроль Fn данного канала ВКЛючен") Then
-                        For xx = 0 To Tabl_Ot4et.ColumnCount - 1
-                            .Item(xx, i).Style.BackColor = Color.Green : .Item(xx, i).Style.ForeColor = Color.White : Next
+                        For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                            .Item(Столбец, i).Style.BackColor = Color.Green : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                     ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Замёрз ") And Not _
                            Tabl_Ot4et("Событие", i).Value.ToString.Contains("КОНКРЕТНО") Then
                         ' The "КОНКРЕТНО" exclusion keeps these rows apart from the "Замёрз
                         ' КОНКРЕТНО" branch below, which gets a stronger colour.
-                        For n5z = 0 To Tabl_Ot4et.ColumnCount - 1
-                            .Item(n5z, i).Style.BackColor = Color.SandyBrown : .Item(n5z, i).Style.ForeColor = Color.Black : Next
+                        For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                            .Item(Столбец, i).Style.BackColor = Color.SandyBrown : .Item(Столбец, i).Style.ForeColor = Color.Black : Next
                     ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Замёрз КОНКРЕТНО") Then
-                        For a10 = 0 To Tabl_Ot4et.ColumnCount - 1
-                            .Item(a10, i).Style.BackColor = Color.OrangeRed : .Item(a10, i).Style.ForeColor = Color.White : Next
+                        For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                            .Item(Столбец, i).Style.BackColor = Color.OrangeRed : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                     Else
                         ' Branches below that end with Continue For skip the СМС/E-mail check at
                         ' the end. The "ОТТАЯЛ", "Звук ВОССТАНОВЛЕН" and "Fn восстановлена"
                         ' branches do not, so they can still be recoloured there.
                         If Tabl_Ot4et("Событие", i).Value.ToString.Contains("ОТТАЯЛ") Then
-                            For a11 = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(a11, i).Style.BackColor = Color.Aquamarine : .Item(a11, i).Style.ForeColor = Color.Black : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = Color.Aquamarine : .Item(Столбец, i).Style.ForeColor = Color.Black : Next
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Нет ЗВУКА") Then
                             Dim s3 As String
                             ' This strips the text down to the repeat count. For example, "Нет
@@ -87,69 +83,69 @@ s54, xa2, h2021, zzv, zzn3, za22, n00, n20, xx, xa2v As Integer
                             ' light orange. Text that is not a number, or a threshold field that
                             ' Short.Parse rejects, throws and ends the pass.
                             If s3 >= Short.Parse(Настр.РазПоЗвукуДНЁМ_нисп.Text) Then
-                                For ltdm = 0 To Tabl_Ot4et.ColumnCount - 1
-                                    .Item(ltdm, i).Style.BackColor = Color.Tomato : .Item(ltdm, i).Style.ForeColor = Color.Black : Next
+                                For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                    .Item(Столбец, i).Style.BackColor = Color.Tomato : .Item(Столбец, i).Style.ForeColor = Color.Black : Next
                             Else
-                                For lvdm = 0 To Tabl_Ot4et.ColumnCount - 1
-                                    .Item(lvdm, i).Style.BackColor = Color.FromArgb(255, 192, 128) : .Item(lvdm, i).Style.ForeColor = Color.Black : Next
+                                For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                    .Item(Столбец, i).Style.BackColor = Color.FromArgb(255, 192, 128) : .Item(Столбец, i).Style.ForeColor = Color.Black : Next
                             End If
                             Continue For
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Звук ВОССТАНОВЛЕН") Then
-                            For sx = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(sx, i).Style.BackColor = Color.FromArgb(192, 255, 192) : .Item(sx, i).Style.ForeColor = Color.Black : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = Color.FromArgb(192, 255, 192) : .Item(Столбец, i).Style.ForeColor = Color.Black : Next
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Кн.тригера серфинга") Then
-                            For n8nd = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(n8nd, i).Style.BackColor = Color.DimGray : .Item(n8nd, i).Style.ForeColor = Color.White : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = Color.DimGray : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                             Continue For
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Кн.тригера Behold") Then
-                            For n9 = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(n9, i).Style.BackColor = Color.DimGray : .Item(n9, i).Style.ForeColor = Color.White : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = Color.DimGray : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                             Continue For
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("нет Fn предв") Then
                             ' This must stay ahead of the plain "нет Fn" test, which would also
                             ' match these rows.
-                            For n22 = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(n22, i).Style.BackColor = Color.SandyBrown : .Item(n22, i).Style.ForeColor = Color.Black : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = Color.SandyBrown : .Item(Столбец, i).Style.ForeColor = Color.Black : Next
                             Continue For
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("нет Fn") Then
-                            For v = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(v, i).Style.BackColor = Color.OrangeRed : .Item(v, i).Style.ForeColor = Color.White : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = Color.OrangeRed : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                             Continue For
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Fn восстановлена") Then
-                            For k = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(k, i).Style.BackColor = Color.Aquamarine : .Item(k, i).Style.ForeColor = Color.Black : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = Color.Aquamarine : .Item(Столбец, i).Style.ForeColor = Color.Black : Next
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Снимок вручную") Then
-                            For n3rez = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(n3rez, i).Style.BackColor = Color.LightBlue : .Item(n3rez, i).Style.ForeColor = Color.Black : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = Color.LightBlue : .Item(Столбец, i).Style.ForeColor = Color.Black : Next
                             Continue For
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Периодич.фотоотчёт") Then
-                            For n5 = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(n5, i).Style.BackColor = Color.LightBlue : .Item(n5, i).Style.ForeColor = Color.Black : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = Color.LightBlue : .Item(Столбец, i).Style.ForeColor = Color.Black : Next
                             Continue For
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Пpoбный пeриoд paбoты пpoгpaммы зaкoнчился") Then
-                            For n6n = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(n6n, i).Style.BackColor = Color.OrangeRed : .Item(n6n, i).Style.ForeColor = Color.White : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = Color.OrangeRed : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                             Continue For
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Контр.карт. ВКЛ") Then
-                            For s54 = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(s54, i).Style.BackColor = Color.Green : .Item(s54, i).Style.ForeColor = Color.White : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = Color.Green : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                             Continue For
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Контр.карт. ВЫКЛ") Then
-                            For h2021 = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(h2021, i).Style.BackColor = Color.DarkRed : .Item(h2021, i).Style.ForeColor = Color.White : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = Color.DarkRed : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                             Continue For
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Режим НОЧЬ") Then
-                            For n00 = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(n00, i).Style.BackColor = Color.FromArgb(64, 64, 64) : .Item(n00, i).Style.ForeColor = Color.DodgerBlue : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = Color.FromArgb(64, 64, 64) : .Item(Столбец, i).Style.ForeColor = Color.DodgerBlue : Next
                             Continue For
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("Режим ДЕНЬ") Then
-                            For n20 = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(n20, i).Style.BackColor = Color.FromArgb(64, 64, 64) : .Item(n20, i).Style.ForeColor = Color.White : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = Color.FromArgb(64, 64, 64) : .Item(Столбец, i).Style.ForeColor = Color.White : Next
                             Continue For
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("не может быть воспроизведён") Then
-                            For zh = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(zh, i).Style.BackColor = Color.FromArgb(72, 72, 72)
-                                .Item(zh, i).Style.ForeColor = Color.Gainsboro : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = Color.FromArgb(72, 72, 72)
+                                .Item(Столбец, i).Style.ForeColor = Color.Gainsboro : Next
                             Continue For
                         ElseIf (Tabl_Ot4et("Событие", i).Value.ToString.Contains("Замёрзли ") And _
                                 Tabl_Ot4et("Событие", i).Value.ToString.Contains("отправлено ")) Or _
@@ -157,9 +153,9 @@ s54, xa2, h2021, zzv, zzn3, za22, n00, n20, xx, xa2v As Integer
                                 Tabl_Ot4et("Событие", i).Value.ToString.Contains("отправлено ")) Then
                             ' Sent notices for a group of channels get the default row background,
                             ' not the alarm or restore colour.
-                            For m = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(m, i).Style.BackColor = .RowsDefaultCellStyle.BackColor
-                                .Item(m, i).Style.ForeColor = Color.Black : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = .RowsDefaultCellStyle.BackColor
+                                .Item(Столбец, i).Style.ForeColor = Color.Black : Next
                             Continue For
                         End If
                         ' This check is reached only by rows that fell through the chain above. A
@@ -167,14 +163,14 @@ s54, xa2, h2021, zzv, zzn3, za22, n00, n20, xx, xa2v As Integer
                         ' background. Failed sends differ only in the dark red text.
                         If Tabl_Ot4et("Событие", i).Value.ToString.Contains("СМС отправлено") Or _
                             Tabl_Ot4et("Событие", i).Value.ToString.Contains("E-mail отправлено") Then
-                            For m1 = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(m1, i).Style.BackColor = .RowsDefaultCellStyle.BackColor
-                                .Item(m1, i).Style.ForeColor = Color.Black : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = .RowsDefaultCellStyle.BackColor
+                                .Item(Столбец, i).Style.ForeColor = Color.Black : Next
                         ElseIf Tabl_Ot4et("Событие", i).Value.ToString.Contains("СМС НЕ отправлено") Or _
                             Tabl_Ot4et("Событие", i).Value.ToString.Contains("E-mail НЕ отправлено") Then
-                            For m1 = 0 To Tabl_Ot4et.ColumnCount - 1
-                                .Item(m1, i).Style.BackColor = .RowsDefaultCellStyle.BackColor
-                                .Item(m1, i).Style.ForeColor = Color.DarkRed : Next
+                            For Столбец = 0 To Tabl_Ot4et.ColumnCount - 1
+                                .Item(Столбец, i).Style.BackColor = .RowsDefaultCellStyle.BackColor
+                                .Item(Столбец, i).Style.ForeColor = Color.DarkRed : Next
                         End If
                     End If
                 Next
