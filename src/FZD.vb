@@ -1125,14 +1125,14 @@ Public Class ФЗД
     End Sub
 
     Private Sub FnOnOff_lbl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FnOnOff_lbl.Click
-        Dim KoC As Short = 0
+        Dim Строка As Short = 0
         ' State is kept in the label text, and the V_Fn cells of rows matching this channel follow
         ' it.
         If FnOnOff_lbl.Text.Contains("Off") Then
             FnOnOff_lbl.Text = "    On"
-            For KoC = 0 To Настр.СписокКаналов.Rows.Count - 1
-                If Настр.СписокКаналов("Канал", KoC).Value = ChanalName_lbl.Text Then
-                    Настр.СписокКаналов("V_Fn", KoC).Value = True
+            For Строка = 0 To Настр.СписокКаналов.Rows.Count - 1
+                If Настр.СписокКаналов("Канал", Строка).Value = ChanalName_lbl.Text Then
+                    Настр.СписокКаналов("V_Fn", Строка).Value = True
                 End If
             Next
             FnOnOff_lbl.Image() = My.Resources.Fn_On
@@ -1140,9 +1140,9 @@ Public Class ФЗД
         Else
             FnOnOff_lbl.Text = "    Off"
             FnOnOff_lbl.Image() = My.Resources.Fn_Off
-            For KoC = 0 To Настр.СписокКаналов.Rows.Count - 1
-                If Настр.СписокКаналов("Канал", KoC).Value = ChanalName_lbl.Text Then
-                    Настр.СписокКаналов("V_Fn", KoC).Value = False
+            For Строка = 0 To Настр.СписокКаналов.Rows.Count - 1
+                If Настр.СписокКаналов("Канал", Строка).Value = ChanalName_lbl.Text Then
+                    Настр.СписокКаналов("V_Fn", Строка).Value = False
                 End If
             Next
             ЗаписВотчётт(Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00") & "        " & ChanalName_lbl.Text & "    Контроль Fn данного канала ВЫКЛючен")

@@ -30,19 +30,19 @@ Partial Public Class Фест
 
 
         If Настр.Visible Then
-            Dim myCf2 As Integer
+            Dim Строка As Integer
             ' The current row is painted orange and every other row is reset, so only one row
             ' stays highlighted. If сканФн2 is 0 or beyond the list, no row is highlighted.
-            For myCf2 = 0 To Настр.СписокКаналов.Rows.Count - 1    ' собств из настр
-                If myCf2 = сканФн2 - 1 Then
-                    Dim myRf As Integer
-                    For myRf = 0 To Настр.СписокКаналов.ColumnCount - 1    ' собств из настр
-                        Настр.СписокКаналов.Item(myRf, myCf2).Style.BackColor = Color.Orange
+            For Строка = 0 To Настр.СписокКаналов.Rows.Count - 1    ' собств из настр
+                If Строка = сканФн2 - 1 Then
+                    Dim Столбец As Integer
+                    For Столбец = 0 To Настр.СписокКаналов.ColumnCount - 1    ' собств из настр
+                        Настр.СписокКаналов.Item(Столбец, Строка).Style.BackColor = Color.Orange
                     Next
                 Else
-                    Dim myRf As Integer
-                    For myRf = 0 To Настр.СписокКаналов.ColumnCount - 1    ' собств из настр
-                        Настр.СписокКаналов.Item(myRf, myCf2).Style.BackColor = Color.FromKnownColor(KnownColor.Info)
+                    Dim Столбец As Integer
+                    For Столбец = 0 To Настр.СписокКаналов.ColumnCount - 1    ' собств из настр
+                        Настр.СписокКаналов.Item(Столбец, Строка).Style.BackColor = Color.FromKnownColor(KnownColor.Info)
                     Next
                 End If
             Next
@@ -162,12 +162,12 @@ Partial Public Class Фест
                             ' Prosmotr is shown fully transparent while the screenshots are taken,
                             ' then hidden and set back to opaque.
                             If Настр.ZonaProsmotra_T4k.Checked Then Prosmotr.Opacity = 0 : Prosmotr.Show()
-                            Dim kkkK2 As Integer
+                            Dim Кадр As Integer
                             ' One report line and one screenshot are written per frame. A setting
                             ' of 3 gives lines numbered 1 to 3.
-                            For kkkK2 = 1 To Short.Parse(Настр.KadrovOt4eta_CB.Text)
+                            For Кадр = 1 To Short.Parse(Настр.KadrovOt4eta_CB.Text)
 
-                                ТемаОтчёта = kkkK2.ToString & "    " & ChnnlName & "    " & "нет Fn " & НетFn & " раз"
+                                ТемаОтчёта = Кадр.ToString & "    " & ChnnlName & "    " & "нет Fn " & НетFn & " раз"
                                 ЗаписВотчётт(ВремяОтчёта & "    " & ТемаОтчёта)
                                 Настр.ScreenShot(ChnnlName, НетFn)
                             Next

@@ -390,7 +390,7 @@ Partial Public Class Настр
     Private WithEvents MyEvents As Button
     Private Sub ShowGLports()
         Dim dirInfo As New System.IO.DirectoryInfo(Application.StartupPath & "\НеопрашиваемыеПорты\")
-        Dim qw As Short = 0
+        Dim КнопокПортов As Short = 0
         Try
             For Each AControl As Control In Me.Controls
                 ' Removes the earlier port buttons before they are rebuilt. Buttons whose text is
@@ -402,28 +402,28 @@ Partial Public Class Настр
         Catch ex As Exception
         End Try
         If Directory.Exists(Application.StartupPath & "\НеопрашиваемыеПорты\") Then
-            Dim ff() As System.IO.FileInfo = dirInfo.GetFiles()
+            Dim Файлы() As System.IO.FileInfo = dirInfo.GetFiles()
             Dim f As System.IO.FileInfo
-            For Each f In ff
+            For Each f In Файлы
                 ' Only marker files with numeric names get a button.
                 If IsNumeric(f.ToString) Then
                     Try
                         For Each ctrl As Control In Me.Controls
-                            ' When a control already shows this number, no button is added, but qw
-                            ' still grows, so later buttons keep their slots.
+                            ' When a control already shows this number, no button is added, but
+                            ' КнопокПортов still grows, so later buttons keep their slots.
                             If f.ToString = ctrl.Text Then
-                                qw += 1
+                                КнопокПортов += 1
                                 GoTo 21
                             End If
                         Next
                     Catch ex As Exception
                     End Try
-                    Dim xG As New Button
-                    With xG
+                    Dim КнопкаПорта As New Button
+                    With КнопкаПорта
                         .Top = GL_bttn.Top
                         ' Buttons step leftwards from GL_bttn, overlapping by 1 px. With width 30
-                        ' and qw = 2, Left = GL_bttn.Left - 58.
-                        .Left = GL_bttn.Left - (GL_bttn.Width - 1) * qw
+                        ' and КнопокПортов = 2, Left = GL_bttn.Left - 58.
+                        .Left = GL_bttn.Left - (GL_bttn.Width - 1) * КнопокПортов
                         .Width = GL_bttn.Width
                         .Height = GL_bttn.Height
                         .FlatStyle = GL_bttn.FlatStyle
@@ -435,9 +435,9 @@ Partial Public Class Настр
                         .BackgroundImage = GL_bttn.BackgroundImage
                         .Visible = True
                         ' MyEvents ends up referring only to the last button added.
-                        MyEvents = xG
-                        Me.Controls.Add(xG)
-                        qw += 1
+                        MyEvents = КнопкаПорта
+                        Me.Controls.Add(КнопкаПорта)
+                        КнопокПортов += 1
                     End With
                 End If
 21:

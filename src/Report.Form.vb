@@ -428,7 +428,7 @@ Partial Public Class Отчёт
     Public Sub ВесьТХТвтаблицу(ByVal Datta As String)
         Dim Soxr As Byte = FreeFile()
 
-        Dim fff As String = Application.StartupPath & "\Отчёты\" & Datta & ".txt"
+        Dim ФайлОтчёта As String = Application.StartupPath & "\Отчёты\" & Datta & ".txt"
         Tabl_Ot4et.Rows.Clear()
         LastN = 0
 
@@ -437,7 +437,7 @@ Partial Public Class Отчёт
         NoOt4etFile_lbl.Visible = False
 
         Try
-            If Not System.IO.File.Exists(fff) Then
+            If Not System.IO.File.Exists(ФайлОтчёта) Then
                 NoOt4etFile_lbl.Text = "Отчёта на  " & Datta & vbCrLf & "не существует"
                 NoOt4etFile_lbl.Visible = True
                 PB.ImageLocation = ""
@@ -445,7 +445,7 @@ Partial Public Class Отчёт
             Else
                 Dim Строка_ТХТ, Строки_ТХТ() As String
                 Строка_ТХТ = ""
-                Строки_ТХТ = System.IO.File.ReadAllLines(fff, System.Text.Encoding.Default)
+                Строки_ТХТ = System.IO.File.ReadAllLines(ФайлОтчёта, System.Text.Encoding.Default)
                 If LastN >= Строки_ТХТ.Length Then
                     Tabl_Ot4et.Rows.Clear()
                     LastN = 0    'ОБНУЛЕНИЕ СЧЕТЧИКА СЧИТАННЫХ ДЛЯ ПЕРЕЧИТЫВАНИЯ С 1-Й СТРОКИ
@@ -480,20 +480,20 @@ Partial Public Class Отчёт
     Private Sub ДополнитьТаблицуОтчёта(ByVal Datta As String)
         Dim Soxr As Byte = FreeFile()
 
-        Dim fff As String = Application.StartupPath & "\Отчёты\" & Datta & ".txt"
+        Dim ФайлОтчёта As String = Application.StartupPath & "\Отчёты\" & Datta & ".txt"
 
         DlitAvarii_lbl.Text = "00:00:00"
         NoOt4etFile_lbl.Text = ""
         NoOt4etFile_lbl.Visible = False
 
         Try
-            If Not System.IO.File.Exists(fff) Then
+            If Not System.IO.File.Exists(ФайлОтчёта) Then
                 NoOt4etFile_lbl.Text = "Отчёта на  " & Datta & vbCrLf & "не существует"
                 NoOt4etFile_lbl.Visible = True
             Else
                 Dim Строка_ТХТ, Строки_ТХТ() As String
                 Строка_ТХТ = ""
-                Строки_ТХТ = System.IO.File.ReadAllLines(fff, System.Text.Encoding.Default)
+                Строки_ТХТ = System.IO.File.ReadAllLines(ФайлОтчёта, System.Text.Encoding.Default)
                 If LastN > Строки_ТХТ.Length Then
                     Tabl_Ot4et.Rows.Clear()
                     LastN = 0    'ОБНУЛЕНИЕ СЧЕТЧИКА СЧИТАННЫХ ДЛЯ ПЕРЕЧИТЫВАНИЯ С 1-Й СТРОКИ
@@ -521,7 +521,7 @@ Partial Public Class Отчёт
     ' The list is filled on MouseDown, before it opens: Mono raises no MouseClick for a ComboBox.
     Private Sub Kanal_CB_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Kanal_CB.MouseDown
         ОбновлОтчёта_тмр.Stop()
-        Dim fff As Boolean = False
+        Dim УжеВСписке As Boolean = False
         Kanal_CB.Items.Clear()
         Kanal_CB.Items.Add("ВСЕ каналы")
         Kanal_CB.Items.Add("ТОЛЬКО каналы")
@@ -531,13 +531,13 @@ Partial Public Class Отчёт
             ' A Nothing cell compares equal to "" in VB, so empty cells are skipped as well.
             KANAL = Tabl_Ot4et("Канал", n).Value
             If Not KANAL = "" Then
-                fff = False
+                УжеВСписке = False
                 ' Duplicates are checked against every item, the two fixed entries included, so
                 ' channels keep their first-seen order.
                 For Each s In Kanal_CB.Items
-                    If s = KANAL Then fff = True
+                    If s = KANAL Then УжеВСписке = True
                 Next
-                If Not fff Then
+                If Not УжеВСписке Then
                     Kanal_CB.Items.Add(KANAL)
                 End If
             End If
@@ -548,7 +548,7 @@ Partial Public Class Отчёт
 
     Private Sub Sobitie_CB_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Sobitie_CB.MouseDown
         ОбновлОтчёта_тмр.Stop()
-        Dim fff As Boolean = False
+        Dim УжеВСписке As Boolean = False
         ' The event list is fixed and rebuilt on every click.
         Sobitie_CB.Items.Clear()
         Sobitie_CB.Items.Add("ВСЕ события")

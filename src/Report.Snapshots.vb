@@ -76,7 +76,7 @@ Partial Public Class Отчёт
 
     Private Sub DlitAvarii()
         'Вставка Высчитывания длительности аварий
-        Dim aaa, ПереврIndx As Integer
+        Dim Строка, ПереврIndx As Integer
         Dim DTTM_ДригИндекс As DateTime
         Dim DifHour, DifMin, DifSec As Long
 
@@ -84,13 +84,13 @@ Partial Public Class Отчёт
         ' The start time comes from the first selected "Событие" row, scanning from the top. The
         ' end time comes from the last selected one, scanning from the bottom. If nothing is
         ' selected, both dates keep their default value and the label reads "00:00:00".
-        For aaa = 0 To Tabl_Ot4et.Rows.Count - 1
+        For Строка = 0 To Tabl_Ot4et.Rows.Count - 1
             Try
-                If Tabl_Ot4et("Событие", aaa).Selected Then
-                    DTTM_СтартИндекс = Date.Parse(Tabl_Ot4et("Время", aaa).Value)
+                If Tabl_Ot4et("Событие", Строка).Selected Then
+                    DTTM_СтартИндекс = Date.Parse(Tabl_Ot4et("Время", Строка).Value)
                     ' This flips the selection of the "Время" cell in the matched row, so the
                     ' method changes the selection as well as reading it.
-                    Tabl_Ot4et("Время", aaa).Selected = Not Tabl_Ot4et("Время", aaa).Selected
+                    Tabl_Ot4et("Время", Строка).Selected = Not Tabl_Ot4et("Время", Строка).Selected
                     Exit For
                 End If
             Catch ex As Exception

@@ -57,11 +57,11 @@ Module ТС
         End If
 
         Dim dd As New MainSms.Mainsms(Настр.Проект_ТБ.Text, Настр.КлючПроекта_ТБ.Text)
-        Dim hhh As ResponseBalance
-        hhh = dd.balance()
+        Dim Ответ As ResponseBalance
+        Ответ = dd.balance()
 
-        If hhh.status = "success" Then
-            Настр.Баланс_Л.Text = hhh.balance.ToString
+        If Ответ.status = "success" Then
+            Настр.Баланс_Л.Text = Ответ.balance.ToString
             ' Zero or less marks the balance red and asks for a top-up. Any other value is green,
             ' unless the alert below marks it orange.
             If Double.Parse(Настр.Баланс_Л.Text) <= 0 Then
@@ -85,7 +85,7 @@ Module ТС
                 End If
             End If
         Else
-            Настр.Табло_СМС_eeee.Text = hhh.message
+            Настр.Табло_СМС_eeee.Text = Ответ.message
             Настр.Табло_СМС_eeee.ForeColor = Color.OrangeRed
         End If
         Настр.Руб_Л.Left = Настр.Баланс_Л.Left + Настр.Баланс_Л.Width + 2
@@ -98,7 +98,7 @@ Module ТС
         End If
 
         Dim dd As New MainSms.Mainsms(Настр.Проект_ТБ.Text, Настр.КлючПроекта_ТБ.Text)
-        Dim hhh As ResponsePrice
+        Dim Ответ As ResponsePrice
         Dim J As Short = 0
         While J <= Настр.Tabl_СМС.Rows.Count - 1
             ' Value is an Object, and VB treats Nothing as equal to "", so blank rows, the last
@@ -114,9 +114,9 @@ Module ТС
                 ' Any failure for one number leaves that row's cells as they were and goes on to
                 ' the next row.
                 Try
-                    hhh = dd.price(Настр.Tabl_СМС.Item("Nтелефона", J).Value, "Запрос стоимости отправки сообщения на указанные номера")
-                    If hhh.status = "success" Then
-                        Настр.Tabl_СМС.Item("Стоимость", J).Value = hhh.price
+                    Ответ = dd.price(Настр.Tabl_СМС.Item("Nтелефона", J).Value, "Запрос стоимости отправки сообщения на указанные номера")
+                    If Ответ.status = "success" Then
+                        Настр.Tabl_СМС.Item("Стоимость", J).Value = Ответ.price
                         Настр.Tabl_СМС.Item("Стоимость", J).Style.ForeColor = Color.Green
                     Else
                         Настр.Табло_СМС_eeee.Text = "Проверить стоимость отправки СМС НЕ УДАЛОСЬ"
@@ -654,7 +654,7 @@ Module ТС
 
     Public Sub ОбновитьТаблицуСМС()
         Dim ИмяПерем As String 'путь и имя файла записи
-        Dim arrr(1), стринг As String
+        Dim Поля(1), стринг As String
         Dim ф As Short = 0
         ИмяПерем = Application.StartupPath & "\Настройки\НастрСМС.ini"
         Настр.Tabl_СМС.Rows.Clear()
@@ -674,12 +674,12 @@ Module ТС
             While Not EOF(27)
                 стринг = LineInput(27) ' Считать строку текста.
                 If стринг.Contains("•") Then
-                    arrr = стринг.Split(New Char() {"•"c})
+                    Поля = стринг.Split(New Char() {"•"c})
                     Настр.Tabl_СМС.Rows.Add()
-                    Настр.Tabl_СМС.Item("Nтелефона", ф).Value = arrr(0)
-                    Настр.Tabl_СМС.Item("Получатель", ф).Value = arrr(1)
+                    Настр.Tabl_СМС.Item("Nтелефона", ф).Value = Поля(0)
+                    Настр.Tabl_СМС.Item("Получатель", ф).Value = Поля(1)
                     ' Only the literal "True" ticks the row. Anything else leaves it unticked.
-                    If arrr(2) = "True" Then
+                    If Поля(2) = "True" Then
                         Настр.Tabl_СМС.Item("V", ф).Value = True
                     Else
                         Настр.Tabl_СМС.Item("V", ф).Value = False
@@ -687,7 +687,7 @@ Module ТС
                     ' A row whose number or recipient contains "=" becomes a label row. Its text
                     ' is copied across the columns and it is left unticked. The price, operator
                     ' and send loops skip it.
-                    If arrr(0).Contains("=") Or arrr(1).Contains("=") Then
+                    If Поля(0).Contains("=") Or Поля(1).Contains("=") Then
                         Настр.Tabl_СМС.Item("Получатель", ф).Value = Настр.Tabl_СМС.Item("Nтелефона", ф).Value
                         Настр.Tabl_СМС.Item("V", ф).Value = False
                         Настр.Tabl_СМС.Item("ОператорСС", ф).Value = Настр.Tabl_СМС.Item("Nтелефона", ф).Value
@@ -705,7 +705,7 @@ Module ТС
 
     Public Sub ОбновитьТаблицуEM()
         Dim ИмяПерем As String 'путь и имя файла записи
-        Dim arrr(1), стринг As String
+        Dim Поля(1), стринг As String
         Dim ф As Short = 0
         ИмяПерем = Application.StartupPath & "\Настройки\НастрEmail.ini"
         Настр.Tabl_EM.Rows.Clear()
@@ -723,18 +723,18 @@ Module ТС
             While Not EOF(27)
                 стринг = LineInput(27) ' Считать строку текста.
                 If стринг.Contains("•") Then
-                    arrr = стринг.Split(New Char() {"•"c})
+                    Поля = стринг.Split(New Char() {"•"c})
                     Настр.Tabl_EM.Rows.Add()
-                    Настр.Tabl_EM.Item("ИмяПолучателя", ф).Value = arrr(0)
-                    Настр.Tabl_EM.Item("ЭлПочта", ф).Value = arrr(1)
-                    If arrr(2) = "True" Then
+                    Настр.Tabl_EM.Item("ИмяПолучателя", ф).Value = Поля(0)
+                    Настр.Tabl_EM.Item("ЭлПочта", ф).Value = Поля(1)
+                    If Поля(2) = "True" Then
                         Настр.Tabl_EM.Item("V_EM", ф).Value = True
                     Else
                         Настр.Tabl_EM.Item("V_EM", ф).Value = False
                     End If
                     ' For e-mail label rows, the address cell also takes the name text and the row
                     ' is left unticked.
-                    If arrr(0).Contains("=") Or arrr(1).Contains("=") Then
+                    If Поля(0).Contains("=") Or Поля(1).Contains("=") Then
                         Настр.Tabl_EM.Item("ИмяПолучателя", ф).Value = Настр.Tabl_EM.Item("ИмяПолучателя", ф).Value
                         Настр.Tabl_EM.Item("ЭлПочта", ф).Value = Настр.Tabl_EM.Item("ИмяПолучателя", ф).Value
                         Настр.Tabl_EM.Item("V_EM", ф).Value = False
