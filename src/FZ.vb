@@ -578,7 +578,7 @@ Public Class ФЗ
                 ' The warning beep needs the option on, day mode (DodgerBlue marks night), and the
                 ' channel absent from AlarmOffList.
                 If Настр.ПикатьПриПредвПоЗамиранию_V.Checked = True And Фест.ДеньНочь_кн.ForeColor <> Color.DodgerBlue Then
-                    If Not (Инспектис.AlarmOffList & "•").Contains("•" + Me.ChanalName_lbl.Text + "•") Then PLRs.PlaySound2("Pic", "BG")
+                    If Not ЗвукОтключён(Me.ChanalName_lbl.Text) Then PLRs.PlaySound2("Pic", "BG")
                 End If
                 ФЗД.Opacity = Double.Parse(Настр.ПрозрФЗ_CB.Text) / 100
                 Настр.СписокКаналов("Карт", ChnlNB - 1).Value = StaticFrameRaz.ToString
@@ -618,7 +618,7 @@ Public Class ФЗ
                     ЗаписВотчётт(ВремяОтчёта & "        " & ChanalName_lbl.Text & "    Замёрз КОНКРЕТНО " & (StaticFrameRaz - RazDoSrabotki + 1).ToString & " раз")
                 End If
                 ' Membership matches whole entries of the "•"-joined string.
-                If (Инспектис.AlarmOffList & "•").Contains("•" + Me.ChanalName_lbl.Text + "•") = False Then
+                If ЗвукОтключён(Me.ChanalName_lbl.Text) = False Then
                     If File.Exists(Application.StartupPath & "\CHANNELs\" & ChanalName_lbl.Text & ".wav") = True Then
                         PLRs.PlaySoundCH(ChanalName_lbl.Text, "CHANNELs")
                     Else
@@ -750,13 +750,12 @@ Public Class ФЗ
             AlarmOnOff_Л.Image = My.Resources.AlarmOff
             ' Muted names are stored each prefixed with "•". Membership and removal match whole
             ' entries between the separators.
-            If Not (Инспектис.AlarmOffList & "•").Contains("•" + Me.ChanalName_lbl.Text + "•") Then Инспектис.AlarmOffList += "•" + Me.ChanalName_lbl.Text
+            If Not ЗвукОтключён(Me.ChanalName_lbl.Text) Then Инспектис.AlarmOffList += "•" + Me.ChanalName_lbl.Text
             ЗаписВотчётт(Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00") & "        " & Me.ChanalName_lbl.Text & "    Звуковое оповещение об аварии ВЫКЛючено")
         Else
             AlarmOnOff_Л.Text = "    On"
             AlarmOnOff_Л.Image = My.Resources.AlarmOn
-            Dim Список As String = Replace(Инспектис.AlarmOffList & "•", "•" + Me.ChanalName_lbl.Text + "•", "•")
-            Инспектис.AlarmOffList = Список.Substring(0, Список.Length - 1)
+            ВключитьЗвук(Me.ChanalName_lbl.Text)
             ЗаписВотчётт(Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00") & "        " & Me.ChanalName_lbl.Text & "    Звуковое оповещение об аварии ВКЛючено")
         End If
         PLRs.PlaySound2("Vshick", "BG")

@@ -774,7 +774,7 @@ Public Class ФЗД
                 ' AlarmOffList.
                 If Настр.ПикатьПриПредвПоЗамиранию_V.Checked _
                    And Фест.ДеньНочь_кн.ForeColor <> Color.DodgerBlue _
-                   AndAlso (Инспектис.AlarmOffList & "•").Contains("•" & ChanalName_lbl.Text & "•") = False _
+                   AndAlso ЗвукОтключён(ChanalName_lbl.Text) = False _
                    Then
                     PLRs.PlaySound2("Pic", "BG")
                 End If
@@ -864,7 +864,7 @@ Public Class ФЗД
 
                 ' A channel-specific .wav is played when it exists, and Sonar otherwise. Muted
                 ' channels get no sound, but the banner and report still run.
-                If (Инспектис.AlarmOffList & "•").Contains("•" & ChanalName_lbl.Text & "•") = False Then
+                If ЗвукОтключён(ChanalName_lbl.Text) = False Then
                     If System.IO.File.Exists(Application.StartupPath & "\CHANNELs\" & ChanalName_lbl.Text & ".wav") Then
                         PLRs.PlaySoundCH(ChanalName_lbl.Text, "CHANNELs")
                     Else
@@ -1108,12 +1108,12 @@ Public Class ФЗД
             AlarmOnOff_Л.Image() = My.Resources.AlarmOff
             ' AlarmOffList is a string of names, each preceded by •. A name is added only if it is
             ' not already listed.
-            If (Инспектис.AlarmOffList & "•").Contains("•" & ChanalName_lbl.Text & "•") = False Then Инспектис.AlarmOffList = Инспектис.AlarmOffList & "•" & ChanalName_lbl.Text
+            If ЗвукОтключён(ChanalName_lbl.Text) = False Then Инспектис.AlarmOffList = Инспектис.AlarmOffList & "•" & ChanalName_lbl.Text
             ЗаписВотчётт(Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00") & "        " & ChanalName_lbl.Text & "    Звуковое оповещение об аварии ВЫКЛючено")
         Else
             AlarmOnOff_Л.Text = "    On"
             AlarmOnOff_Л.Image() = My.Resources.AlarmOn
-            Инспектис.AlarmOffList = Replace(Инспектис.AlarmOffList & "•", "•" & ChanalName_lbl.Text & "•", "•").TrimEnd("•"c)
+            ВключитьЗвук(ChanalName_lbl.Text)
             ЗаписВотчётт(Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00") & "        " & ChanalName_lbl.Text & "    Звуковое оповещение об аварии ВКЛючено")
         End If
         PLRs.PlaySound2("Vshick", "BG")

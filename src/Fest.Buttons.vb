@@ -134,7 +134,7 @@ Partial Public Class Фест
                     ' AlarmOffList holds channel names, each prefixed with "•". A name is added
                     ' only if it is not already listed.
                     If Инспектис.AlarmOffList = Nothing Then Инспектис.AlarmOffList = ""
-                    If (Инспектис.AlarmOffList.ToString & "•").Contains("•" & DirectCast(frm, ФЗ).ChanalName_lbl.Text & "•") = False Then
+                    If ЗвукОтключён(DirectCast(frm, ФЗ).ChanalName_lbl.Text) = False Then
                         Инспектис.AlarmOffList = Инспектис.AlarmOffList & "•" & DirectCast(frm, ФЗ).ChanalName_lbl.Text
                     End If
                 End If
@@ -149,8 +149,7 @@ Partial Public Class Фест
                 If frm.Name = "ФЗ" Then
                     DirectCast(frm, ФЗ).AlarmOnOff_Л.Text = "    On"
                     DirectCast(frm, ФЗ).AlarmOnOff_Л.Image = My.Resources.AlarmOn
-                    Инспектис.AlarmOffList = Replace(Инспектис.AlarmOffList & "•", "•" & DirectCast(frm, ФЗ).ChanalName_lbl.Text & "•", "•")
-                    Инспектис.AlarmOffList = Инспектис.AlarmOffList.Substring(0, Инспектис.AlarmOffList.Length - 1)
+                    ВключитьЗвук(DirectCast(frm, ФЗ).ChanalName_lbl.Text)
                 End If
             Next frm
 

@@ -150,7 +150,7 @@ Partial Public Class Фест
                             End If
                             ' Channels in AlarmOffList stay silent but are still marked and
                             ' logged. A channel's own wav file is preferred over the Sonar sound.
-                            If Not (Инспектис.AlarmOffList & "•").Contains("•" & ChnlName & "•") Then
+                            If Not ЗвукОтключён(ChnlName) Then
                                 If System.IO.File.Exists(Application.StartupPath & "\CHANNELs\" & ChnlName & ".wav") Then
                                     PLRs.PlaySoundF(ChnlName, "CHANNELs")
                                 Else

@@ -177,7 +177,7 @@ Partial Public Class Фест
                         End If
 
                         ' Channels in AlarmOffList get the panel, borders and report but no sound.
-                        If (Инспектис.AlarmOffList & "•").Contains("•" & ChnnlName & "•") = False Then
+                        If ЗвукОтключён(ChnnlName) = False Then
                             ' A per-channel wav file is played if it exists, otherwise Sonar.
                             If System.IO.File.Exists(Application.StartupPath & "\CHANNELs\" & ChnnlName & ".wav") Then
                                 PLRs.PlaySoundF(ChnnlName, "CHANNELs")

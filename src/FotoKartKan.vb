@@ -343,20 +343,19 @@ ERR1:
     End Sub
 
     ''' <summary>
-    ''' AlarmOffList is one string of names each prefixed with "•". The Contains test keeps a name
+    ''' AlarmOffList is one string of names each prefixed with "•". ЗвукОтключён keeps a name
     ''' from being added twice.
     ''' </summary>
     Private Sub AlarmOnOff_Л_клк(ByVal sender As Object, ByVal e As System.EventArgs) Handles AlarmOnOff_Л.Click
         If AlarmOnOff_Л.Text.Contains("On") Then
             AlarmOnOff_Л.Text = "    Off"
             AlarmOnOff_Л.Image = My.Resources.AlarmOff
-            If (Инспектис.AlarmOffList & "•").Contains("•" & ChanalName_lbl.Text & "•") = False Then Инспектис.AlarmOffList = Инспектис.AlarmOffList & "•" & ChanalName_lbl.Text
+            If ЗвукОтключён(ChanalName_lbl.Text) = False Then Инспектис.AlarmOffList = Инспектис.AlarmOffList & "•" & ChanalName_lbl.Text
             ЗаписВотчётт(Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00") & "        " & ChanalName_lbl.Text & "    Звуковое оповещение об аварии ВЫКЛючено")
         Else
             AlarmOnOff_Л.Text = "    On"
             AlarmOnOff_Л.Image = My.Resources.AlarmOn
-            Dim СписокОткл As String = Replace(Инспектис.AlarmOffList & "•", "•" & ChanalName_lbl.Text & "•", "•")
-            Инспектис.AlarmOffList = СписокОткл.Substring(0, СписокОткл.Length - 1)
+            ВключитьЗвук(ChanalName_lbl.Text)
             ЗаписВотчётт(Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00") & "        " & ChanalName_lbl.Text & "    Звуковое оповещение об аварии ВКЛючено")
         End If
         PLRs.PlaySound2("Vshick", "BG")
