@@ -118,7 +118,7 @@ Partial Public Class Отчёт
         If My.Forms.Настр.ЗащитаОтВыходаЗаЭкран_V.Checked = True Then
             ' Left and top are clamped first. If the form is taller or wider than the working
             ' area, the later far-edge clamps win and Top or Left ends up negative.
-            Dim wa As Rectangle = System.Windows.Forms.Screen.FromControl(Me).WorkingArea
+            Dim wa As Rectangle = Screen.FromControl(Me).WorkingArea
             If Left < wa.Left Then
                 Left = wa.Left
             End If
