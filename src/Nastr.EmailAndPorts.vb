@@ -91,9 +91,9 @@ Partial Public Class Настр
                     Кому = Tabl_EM("ЭлПочта", i).Value
                     Тема = Replace(ТемаEM, "            ", " ")
                     Текст = Replace(ТекстEM, "            ", " ")
+                    Тема = Replace(Тема, Microsoft.VisualBasic.Chr(13) & Microsoft.VisualBasic.Chr(10), "•")
                     Тема = Replace(Тема, Microsoft.VisualBasic.Chr(13), "•")
-                    Тема = Replace(Тема, Microsoft.VisualBasic.Chr(13) & Microsoft.VisualBasic.Chr(10), "•")
-                    Тема = Replace(Тема, Microsoft.VisualBasic.Chr(13) & Microsoft.VisualBasic.Chr(10), "•")
+                    Тема = Replace(Тема, Microsoft.VisualBasic.Chr(10), "•")
                     Dim Mail = New MailMessage(ОтКогоАдрес, Кому, Тема, Текст)
 
                     Dim SmtpServer As SmtpClient

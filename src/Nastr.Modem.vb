@@ -117,11 +117,16 @@ Partial Public Class Настр
                 ' Chr(26) (Ctrl+Z) ends the message body and tells the modem to send it.
                 SMSport.WriteLine(ТекстСообщ & Chr(26)) : Threading.Thread.Sleep(200)
 
-                ' The reply is read once, about 600 ms after the first command. If no bytes have
+                ' The reply is first read about 600 ms after the first command. If no bytes have
                 ' arrived by then, the modem counts as not ready, the row is not coloured and the
-                ' result is only logged.
+                ' result is only logged. Otherwise the reading goes on, line by line, up to the
+                ' send's own answer ("+CMGS: n", then OK, or an ERROR), which a modem gives
+                ' seconds later, so that none of it is left for the next send.
                 If SMSport.BytesToRead > 0 Then
                     ОткликОтМодема = SMSport.ReadExisting
+                    Do Until ОткликОтМодема.Contains("ERROR") Or (ОткликОтМодема.Contains("+CMGS:") And ОткликОтМодема.EndsWith("OK" & vbCrLf))
+                        ОткликОтМодема &= SMSport.ReadLine() & vbCrLf
+                    Loop
                 Else
                     Табло_СМС_eeee.Text = "Порт  " & Port_CB.Text & "  НЕ готов." & vbCrLf & "Сообщение не может быть отправлено."
                     Табло_СМС_eeee.ForeColor = Color.Tomato : Табло_СМС_eeee.Refresh()
@@ -129,7 +134,7 @@ Partial Public Class Настр
                     Exit Sub
                 End If
 
-                ' The three commands are answered in one read, so an "OK" to AT+CMGF together with
+                ' The three commands' answers are judged together, so an "OK" to AT+CMGF with
                 ' an "ERROR" to AT+CMGS still counts as a failure. Only a reply with "OK" and no
                 ' "ERROR" at all marks the row green.
                 If ОткликОтМодема.Contains("OK") And Not ОткликОтМодема.Contains("ERROR") Then

@@ -6,7 +6,7 @@ Partial Public Class Отчёт
         ' With no rows CurrentRow is Nothing, so every key is ignored here, not only Delete.
         If Tabl_Ot4et.RowCount = 0 Then Exit Sub
 
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete And Tabl_Ot4et.CurrentRow IsNot Nothing Then
             Tabl_Ot4et.Rows.RemoveAt(Tabl_Ot4et.CurrentRow.Index)
             PLRs.PlaySound2("Vshick", "BG") 'gray "click!"
         End If

@@ -190,7 +190,10 @@ Module ТС
         ' Time stamp for every log line of this call, as hh:mm:ss, e.g. 09:05:03.
         Dim Время As String = Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00")
 
-        Dim dd As New MainSms.Mainsms(Настр.Проект_ТБ.Text, Настр.КлючПроекта_ТБ.Text)
+        ' The service object is made by name, and only for the gateway, so that this method also
+        ' loads and runs without the library.
+        Dim dd As Object = Nothing
+        If Настр.Шлюз_тчк.Checked Then dd = Activator.CreateInstance(Type.GetType("MainSms.Mainsms, MainSms", True), Настр.Проект_ТБ.Text, Настр.КлючПроекта_ТБ.Text)
 
         Настр.Табло_СМС_eeee.Text = ""
         Настр.Табло_СМС_http.Text = ""
@@ -263,7 +266,7 @@ Module ТС
 
                         ' The service gets the cell value as typed, not the normalised Nтелефона;
                         ' the project name goes as the first argument.
-                        Dim k As ResponseSend = dd.send(Настр.Проект_ТБ.Text, Настр.Tabl_СМС.Item("Nтелефона", J).Value, ТекстСообщ)
+                        Dim k As Object = dd.send(Настр.Проект_ТБ.Text, Настр.Tabl_СМС.Item("Nтелефона", J).Value, ТекстСообщ)
 
                         If k.status = "success" Then
                             Настр.Tabl_СМС.Item("Nтелефона", J).Style.BackColor = Color.Green
@@ -323,6 +326,10 @@ Module ТС
                         Try
                             If Настр.ВстроенныйБраузер_V.Checked = True Then
                                 Настр.MyWBrowser.Navigate(full_http)
+                                ' Navigate only starts the loading; the page is read once it has come.
+                                Do Until Настр.MyWBrowser.ReadyState = WebBrowserReadyState.Complete
+                                    Application.DoEvents()
+                                Loop
                                 Try
                                     str = Настр.MyWBrowser.DocumentText
                                 Catch ex As Exception

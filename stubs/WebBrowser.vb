@@ -7,6 +7,7 @@ Public Class WebBrowser
     Inherits System.Windows.Forms.WebBrowser
 
     Private Страница As String = ""
+    Private Загружено As Boolean
 
     Public Shadows Sub Navigate(ByVal urlString As String)
         ' A malformed address throws UriFormatException, as the browser does.
@@ -23,11 +24,19 @@ Public Class WebBrowser
         Catch ex As Net.WebException
             Страница = "Действие отменено" & vbCrLf & ex.Message
         End Try
+        Загружено = True
     End Sub
 
     Public Shadows ReadOnly Property DocumentText As String
         Get
             Return Страница
+        End Get
+    End Property
+
+    ' Navigate returns with the page loaded, so the page is complete once it has been called.
+    Public Shadows ReadOnly Property ReadyState As WebBrowserReadyState
+        Get
+            Return If(Загружено, WebBrowserReadyState.Complete, WebBrowserReadyState.Uninitialized)
         End Get
     End Property
 

@@ -2,7 +2,8 @@
  * route. It opens a pseudo-terminal and links its slave side under a port name (default
  * /dev/ttyUSB0, which SerialPort.GetPortNames lists), then answers the AT commands the program
  * sends, with echo on as a modem has it: AT, AT+CGMM (its model), AT+CMGF=0/1 (PDU/text mode) and,
- * in text mode, AT+CMGS="number" followed by the text and Ctrl-Z. Each message it is given is
+ * in text mode, AT+CMGS="number" followed by the text and Ctrl-Z, which it answers a second later,
+ * as a modem does once the network has taken the message. Each message it is given is
  * appended to its outbox (default GsmModem.outbox.txt beside this program) as
  * "date time<TAB>number<TAB>text". Mono needs the port's modem lines: see ptylines.c.
  * Usage: gsmmodem [port-link [outbox]]; it runs until SIGTERM/SIGINT and then removes the link. */
@@ -71,6 +72,7 @@ int main(int argc, char **argv)
                     if (f) { fprintf(f, "%s\t%s\t%s\n", when, number, text); fclose(f); }
                     char r[64];
                     snprintf(r, sizeof r, "\r\n+CMGS: %d\r\n\r\nOK\r\n", f ? ++sent : 0);
+                    sleep(1);
                     say(f ? r : "\r\n+CMS ERROR: 500\r\n");
                     composing = 0, tl = 0;
                 } else if (c == 27) { /* Esc: cancel */

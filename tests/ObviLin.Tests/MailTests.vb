@@ -54,7 +54,7 @@ Public Class MailTests
         Ui.Run(Sub()
                    Dim н = Forms.Настр
                    с = Почта(СвободныйПорт(), {"Иванов", "ivanov@example.ru", True})
-                   н.ТемаEM_ТБ.Text = "Авария" : н.ТекстEM_ТБ.Text = "Текст"
+                   н.ТемаEM_ТБ.Text = "Авария" & vbCrLf & "сети" : н.ТекстEM_ТБ.Text = "Текст"
                    For Each случай In {(н.ИмяСервера, "Не указано  Имя сервера."), (н.ИмяУчЗаписи, "Не указано  Имя учётной записи."), (н.ОтКого, "Не указан  адрес эл.почты отправителя.")}
                        Dim было = случай.Item1.Text
                        случай.Item1.Text = ""
@@ -67,7 +67,8 @@ Public Class MailTests
                    Assert.Equal(Color.OrangeRed, н.Tabl_EM.Item("ЭлПочта", 0).Style.BackColor)
                End Sub)
         с.Вернуть()
-        Assert.Contains("Авария•E-mail отправить НЕ УДАЛОСЬ Иванов", ТекстОтчёта().Substring(длина))
+        ' A two-line subject goes to the server as one line.
+        Assert.Contains("Авария•сети•E-mail отправить НЕ УДАЛОСЬ Иванов", ТекстОтчёта().Substring(длина))
     End Sub
 
     <Fact>

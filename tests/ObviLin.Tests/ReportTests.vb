@@ -54,6 +54,10 @@ Public Class ReportTests
                    Assert.Equal({"09:00:05", "09:00:10", "09:03:00"}, Видимые(ф))
                    Нажать(ф.Sobitie_CB, "нет Fn")
                    Assert.Equal({"09:00:10"}, Видимые(ф))
+                   ' With every row filtered out there is no current row for Delete to remove.
+                   Нажать(ф.Kanal_CB, "Первый")
+                   Assert.Empty(Видимые(ф))
+                   Выз(ф, "Tabl_Ot4et_KeyDown", ф.Tabl_Ot4et, New KeyEventArgs(Keys.Delete))
                    Нажать(ф.Kanal_CB, "ВСЕ каналы")
                    Нажать(ф.Sobitie_CB, "Замёрз КОНКРЕТНО  &  нет Fn")
                    Assert.Equal({"08:10:10", "09:00:05", "09:00:10"}, Видимые(ф))

@@ -102,11 +102,17 @@ Public Class SmsTests
                        н.Port_CB.Text = порт : н.Potok_CB.Text = "9600" : н.ПаузаМеждуСМС_нисп.Text = "0.2" : н.Transliter_USB_V.Checked = True
                        с = Отправить(н.Модем_тчк, "Канал 3 замёрз", {"+7 912 345-67-89", "Иванов", True})
                        Assert.Equal(Color.Green, н.Tabl_СМС.Item("Nтелефона", 0).Style.BackColor)
+                       Assert.EndsWith(vbTab & "89123456789" & vbTab & "Kanal 3 zamerz", File.ReadAllText(ящик).TrimEnd())
+                       ' The modem answers a send a second late: a message it cannot send, with
+                       ' no outbox, comes out red, whatever the last send left.
+                       File.Delete(ящик) : Directory.CreateDirectory(ящик)
+                       Выз(н.ОтправитьСМС_Кн, "OnClick", EventArgs.Empty)
+                       Directory.Delete(ящик)
+                       Assert.Equal(Color.OrangeRed, н.Tabl_СМС.Item("Nтелефона", 0).Style.BackColor)
                        Выз(н.ClosePort_кн, "OnClick", EventArgs.Empty)
                        с2.Вернуть()
                    End Sub)
         End Using
-        Assert.EndsWith(vbTab & "89123456789" & vbTab & "Kanal 3 zamerz", File.ReadAllText(ящик).TrimEnd())
         Assert.Contains("Kanal 3 zamerz•Иванов СМС отправлено вручную через модем", ТекстОтчёта().Substring(было))
         ' With the modem gone the port cannot be opened.
         Ui.Run(Sub()
