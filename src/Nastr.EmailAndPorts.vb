@@ -23,6 +23,8 @@ Partial Public Class Настр
         Табло_Em.Visible = True
         Табло_Em.Refresh()
         ТемаEM = Replace(ТемаEM, "            ", " ")
+        ' A two-line subject stays on one line in every report line below.
+        ТемаEM = Replace(Replace(Replace(ТемаEM, vbCrLf, "•"), vbCr, "•"), vbLf, "•")
         Dim ОтКогоАдрес As String, Кому As String, Тема As String, Текст As String, ВремяЛога As String
         ВремяЛога = Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00")
         ' The last grid row is never read; in a grid that lets users add rows, this is the blank

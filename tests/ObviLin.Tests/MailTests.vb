@@ -29,7 +29,7 @@ Public Class MailTests
                        Dim н = Forms.Настр
                        с = Почта(порт, {"Иванов", "ivanov@example.ru", True}, {"Петров", "petrov@example.ru", False}, {"Сидоров", "sidorov@example.ru", True}, {"Без собаки", "nobody.example.ru", True})
                        Forms.Фест.СкриныДляEmail.Add(снимок)
-                       н.ТемаEM_ТБ.Text = "Авария" : н.ТекстEM_ТБ.Text = "Канал 3 замёрз"
+                       н.ТемаEM_ТБ.Text = "Авария" & vbCrLf & "сети" : н.ТекстEM_ТБ.Text = "Канал 3 замёрз"
                        Выз(н.ОтправитьEm_Кн, "OnClick", EventArgs.Empty)
                        Assert.Equal(Color.Green, н.Tabl_EM.Item("ЭлПочта", 2).Style.BackColor)
                        Assert.Equal("nobody.example.ru  не является адресом эл.почты.", н.Табло_Em.Text)
@@ -44,8 +44,9 @@ Public Class MailTests
         End Using
         с.Вернуть()
         Ui.Run(Sub() Assert.Equal(0, Forms.Фест.СкриныДляEmail.Count))
-        Assert.Contains("Авария•E-mail отправлено вручную Сидоров", ТекстОтчёта().Substring(было))
-        Assert.Contains("Авария•Без собаки E-mail НЕ отправлено, т.к. nobody.example.ru не является адресом эл.почты.", ТекстОтчёта().Substring(было))
+        ' A two-line subject goes out, and into the report, on one line.
+        Assert.Contains("Авария•сети•E-mail отправлено вручную Сидоров", ТекстОтчёта().Substring(было))
+        Assert.Contains("Авария•сети•Без собаки E-mail НЕ отправлено, т.к. nobody.example.ru не является адресом эл.почты.", ТекстОтчёта().Substring(было))
     End Sub
 
     <Fact>
@@ -54,7 +55,7 @@ Public Class MailTests
         Ui.Run(Sub()
                    Dim н = Forms.Настр
                    с = Почта(СвободныйПорт(), {"Иванов", "ivanov@example.ru", True})
-                   н.ТемаEM_ТБ.Text = "Авария" & vbCrLf & "сети" : н.ТекстEM_ТБ.Text = "Текст"
+                   н.ТемаEM_ТБ.Text = "Авария" : н.ТекстEM_ТБ.Text = "Текст"
                    For Each случай In {(н.ИмяСервера, "Не указано  Имя сервера."), (н.ИмяУчЗаписи, "Не указано  Имя учётной записи."), (н.ОтКого, "Не указан  адрес эл.почты отправителя.")}
                        Dim было = случай.Item1.Text
                        случай.Item1.Text = ""
@@ -67,8 +68,7 @@ Public Class MailTests
                    Assert.Equal(Color.OrangeRed, н.Tabl_EM.Item("ЭлПочта", 0).Style.BackColor)
                End Sub)
         с.Вернуть()
-        ' A two-line subject goes to the server as one line.
-        Assert.Contains("Авария•сети•E-mail отправить НЕ УДАЛОСЬ Иванов", ТекстОтчёта().Substring(длина))
+        Assert.Contains("Авария•E-mail отправить НЕ УДАЛОСЬ Иванов", ТекстОтчёта().Substring(длина))
     End Sub
 
     <Fact>
