@@ -23,7 +23,7 @@ Partial Public Class Настр
         Табло_Em.Visible = True
         Табло_Em.Refresh()
         ТемаEM = Replace(ТемаEM, "            ", " ")
-        ' A two-line subject stays on one line in every report line below.
+        ' A two-line subject stays on one line, in the letter and in every report line below.
         ТемаEM = Replace(Replace(Replace(ТемаEM, vbCrLf, "•"), vbCr, "•"), vbLf, "•")
         Dim ОтКогоАдрес As String, Кому As String, Тема As String, Текст As String, ВремяЛога As String
         ВремяЛога = Format(Now.Hour, "00") & ":" & Format(Now.Minute, "00") & ":" & Format(Now.Second, "00")
@@ -93,9 +93,6 @@ Partial Public Class Настр
                     Кому = Tabl_EM("ЭлПочта", i).Value
                     Тема = Replace(ТемаEM, "            ", " ")
                     Текст = Replace(ТекстEM, "            ", " ")
-                    Тема = Replace(Тема, Microsoft.VisualBasic.Chr(13) & Microsoft.VisualBasic.Chr(10), "•")
-                    Тема = Replace(Тема, Microsoft.VisualBasic.Chr(13), "•")
-                    Тема = Replace(Тема, Microsoft.VisualBasic.Chr(10), "•")
                     Dim Mail = New MailMessage(ОтКогоАдрес, Кому, Тема, Текст)
 
                     Dim SmtpServer As SmtpClient
